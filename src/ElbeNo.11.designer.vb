@@ -1,0 +1,55 @@
+Partial Class ElbeNo
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents Label27 As System.Windows.Forms.Label
+    Friend WithEvents Button2 As System.Windows.Forms.Button
+    Friend WithEvents tbXDebug2 As System.Windows.Forms.TabPage
+    Friend WithEvents tbVOR As System.Windows.Forms.TabPage
+    Friend WithEvents Apc_VorAm0 As apcontrol.apc_small
+    Friend WithEvents GroupBox18 As System.Windows.Forms.GroupBox
+    Friend WithEvents rbVorMan As System.Windows.Forms.RadioButton
+    Friend WithEvents rbVorNorth As System.Windows.Forms.RadioButton
+    Friend WithEvents GPIBConf As System.Windows.Forms.Button
+    Friend WithEvents Label28 As System.Windows.Forms.Label
+    Friend WithEvents rbVorSouth As System.Windows.Forms.RadioButton
+    Friend WithEvents rbVorWest As System.Windows.Forms.RadioButton
+    Friend WithEvents rbVorEast As System.Windows.Forms.RadioButton
+    Friend WithEvents rbVorTest2 As System.Windows.Forms.RadioButton
+    Friend WithEvents rbVorTest1 As System.Windows.Forms.RadioButton
+    Friend WithEvents Label31 As System.Windows.Forms.Label
+    Friend WithEvents Apc_VorFm As apcontrol.apc_small
+    Friend WithEvents Label30 As System.Windows.Forms.Label
+    Friend WithEvents Apc_VorAm1 As apcontrol.apc_small
+    Friend WithEvents btnVORstart As System.Windows.Forms.Button
+    Friend WithEvents Apc_VorBear As apcontrol.apc_small
+    Friend WithEvents Label33 As System.Windows.Forms.Label
+    Friend WithEvents tbILS As System.Windows.Forms.TabPage
+    Friend WithEvents Apc_IlsAm0 As apcontrol.apc_small
+    Friend WithEvents Label35 As System.Windows.Forms.Label
+    Friend WithEvents Apc_IlsAm1 As apcontrol.apc_small
+    Friend WithEvents Label39 As System.Windows.Forms.Label
+    Friend WithEvents ILSstart As System.Windows.Forms.Button
+    Friend WithEvents gpGlidePath As System.Windows.Forms.GroupBox
+    Friend WithEvents rbGsFlag As System.Windows.Forms.RadioButton
+    Friend WithEvents rbGsDown As System.Windows.Forms.RadioButton
+    Friend WithEvents rbGsUp As System.Windows.Forms.RadioButton
+    Friend WithEvents rbGsMan As System.Windows.Forms.RadioButton
+    Friend WithEvents rbGsAngle As System.Windows.Forms.RadioButton
+    Friend WithEvents gpLocalizer As System.Windows.Forms.GroupBox
+    Friend WithEvents rbLocFlag As System.Windows.Forms.RadioButton
+    Friend WithEvents rbLocRight As System.Windows.Forms.RadioButton
+    Friend WithEvents rbLocLeft As System.Windows.Forms.RadioButton
+    Friend WithEvents rbLocMan As System.Windows.Forms.RadioButton
+    Friend WithEvents rbLocCenterline As System.Windows.Forms.RadioButton
+    Friend WithEvents GroupBox21 As System.Windows.Forms.GroupBox
+    Friend WithEvents rbIlsGs As System.Windows.Forms.RadioButton
+    Friend WithEvents rbIlsLoc As System.Windows.Forms.RadioButton
+    Friend WithEvents btnRFOnOff6 As System.Windows.Forms.Button
+    Friend WithEvents btnRFOnOff7 As System.Windows.Forms.Button
+    Friend WithEvents pbBattery As System.Windows.Forms.ProgressBar
+    Friend WithEvents lblBatteryVoltage As System.Windows.Forms.Label
+    Friend WithEvents Label34 As System.Windows.Forms.Label
+    Friend WithEvents Appwr1 As apcontrol.apc_small
+    Friend WithEvents tbCHIRP As System.Windows.Forms.TabPage
+    Friend WithEvents tbAM As System.Windows.Forms.TabPage
+End Class

@@ -1,0 +1,57 @@
+Partial Class ElbeNo
+	Inherits System.Windows.Forms.Form
+
+	Friend WithEvents Span As System.Windows.Forms.Label
+	Friend WithEvents chirpPanelTime As System.Windows.Forms.Panel
+	Friend WithEvents Label41 As System.Windows.Forms.Label
+	Friend WithEvents chirPanelFreq As System.Windows.Forms.Panel
+	Friend WithEvents Label42 As System.Windows.Forms.Label
+	Friend WithEvents Panel3 As System.Windows.Forms.Panel
+	Friend WithEvents chirPanelCount As System.Windows.Forms.Panel
+	Friend WithEvents chirpDirBOx As System.Windows.Forms.GroupBox
+	Friend WithEvents chirpBiDir As System.Windows.Forms.CheckBox
+	Friend WithEvents chirpDirUp As System.Windows.Forms.RadioButton
+	Friend WithEvents chirpDirDown As System.Windows.Forms.RadioButton
+	Friend WithEvents Label43 As System.Windows.Forms.Label
+	Friend WithEvents chirpCountInf As System.Windows.Forms.CheckBox
+	Friend WithEvents chirpCount As System.Windows.Forms.NumericUpDown
+	Friend WithEvents rbTrigSlopNp As System.Windows.Forms.RadioButton
+	Friend WithEvents rbTrigSlopPn As System.Windows.Forms.RadioButton
+	Friend WithEvents rbFmRampDownShape As System.Windows.Forms.RadioButton
+	Friend WithEvents PmShapeBox As System.Windows.Forms.GroupBox
+	Friend WithEvents rbPmRdShape As System.Windows.Forms.RadioButton
+	Friend WithEvents rbPmSquShape As System.Windows.Forms.RadioButton
+	Friend WithEvents rbPmRuShape As System.Windows.Forms.RadioButton
+	Friend WithEvents rbPmTriShape As System.Windows.Forms.RadioButton
+	Friend WithEvents rbPmSineShape As System.Windows.Forms.RadioButton
+	Friend WithEvents gpRefSel As System.Windows.Forms.GroupBox
+	Friend WithEvents rbRefInt As System.Windows.Forms.RadioButton
+	Friend WithEvents rbRefSlave As System.Windows.Forms.RadioButton
+	Friend WithEvents rbRefExt As System.Windows.Forms.RadioButton
+	Friend WithEvents panelRef As System.Windows.Forms.Panel
+	Friend WithEvents apfref1 As apcontrol.apc_small
+	Friend WithEvents gpRefOutp As System.Windows.Forms.GroupBox
+	Friend WithEvents rbRefOutp100 As System.Windows.Forms.RadioButton
+	Friend WithEvents rbRefOutp10 As System.Windows.Forms.RadioButton
+	Friend WithEvents rbRefOutpDis As System.Windows.Forms.RadioButton
+	Friend WithEvents extRefLabel As System.Windows.Forms.Label
+	Friend WithEvents Panel4 As System.Windows.Forms.Panel
+	Friend WithEvents labelMemory As System.Windows.Forms.Label
+	Friend WithEvents labelConnections As System.Windows.Forms.Label
+	Friend WithEvents panelStatusRunning As System.Windows.Forms.Panel
+	Friend WithEvents lblStatusControl As System.Windows.Forms.Label
+	Friend WithEvents lblDeviceControl As System.Windows.Forms.Label
+	Friend WithEvents btnModAll As System.Windows.Forms.Button
+	Friend WithEvents cbLoNoise As System.Windows.Forms.CheckBox
+	Friend WithEvents panelRef2 As System.Windows.Forms.Panel
+	Friend WithEvents extRefLabel2 As System.Windows.Forms.Label
+	Friend WithEvents apfref2 As apcontrol.apc_small
+	Friend WithEvents gpRefSel2 As System.Windows.Forms.GroupBox
+	Friend WithEvents rbRefSlave2 As System.Windows.Forms.RadioButton
+	Friend WithEvents rbRefExt2 As System.Windows.Forms.RadioButton
+	Friend WithEvents rbRefInt2 As System.Windows.Forms.RadioButton
+	Friend WithEvents gpRefOutp2 As System.Windows.Forms.GroupBox
+	Friend WithEvents rbRefOutp1002 As System.Windows.Forms.RadioButton
+	Friend WithEvents rbRefOutp102 As System.Windows.Forms.RadioButton
+	Friend WithEvents rbRefOutpDis2 As System.Windows.Forms.RadioButton
+End Class

@@ -1,0 +1,54 @@
+Partial Class ElbeNo
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents tbCW2 As System.Windows.Forms.TabPage
+    Friend WithEvents gbFreq2 As System.Windows.Forms.GroupBox
+    Friend WithEvents apfreq2 As apcontrol.apc_small
+    Friend WithEvents gbFreq1b As System.Windows.Forms.GroupBox
+    Friend WithEvents apfreq1b As apcontrol.apc_small
+    Friend WithEvents dpPhase1b As System.Windows.Forms.GroupBox
+    Friend WithEvents Apphase1b As apcontrol.apc_small
+    Friend WithEvents gbPhase2 As System.Windows.Forms.GroupBox
+    Friend WithEvents Apphase2 As apcontrol.apc_small
+    Friend WithEvents btnFreqSync As System.Windows.Forms.Button
+    Friend WithEvents btnPhaseSync As System.Windows.Forms.Button
+    Friend WithEvents btnModAllb As System.Windows.Forms.Button
+    Friend WithEvents btnrfonoffb As System.Windows.Forms.Button
+    Friend WithEvents cbFreqLock As System.Windows.Forms.CheckBox
+    Friend WithEvents cbPhaseLock As System.Windows.Forms.CheckBox
+    Friend WithEvents lblctmp As System.Windows.Forms.Label
+    Friend WithEvents lblTaxVal As System.Windows.Forms.Label
+    Friend WithEvents RestoreFactorySettingsToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents gbDIO As System.Windows.Forms.GroupBox
+    Friend WithEvents tbAnswer As System.Windows.Forms.TextBox
+    Friend WithEvents btnQuery As System.Windows.Forms.Button
+    Friend WithEvents btnRead As System.Windows.Forms.Button
+    Friend WithEvents btnSend As System.Windows.Forms.Button
+    Friend WithEvents tbCommand As System.Windows.Forms.TextBox
+    Friend WithEvents lblCommand As System.Windows.Forms.Label
+    Friend WithEvents brnResumePolling As System.Windows.Forms.Button
+    Friend WithEvents AutoUpdateButton As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ColumnHeader5 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents groupbox_trigger_output As System.Windows.Forms.GroupBox
+    Friend WithEvents rbTrigOutPoin As System.Windows.Forms.RadioButton
+    Friend WithEvents rbTrigOutGate As System.Windows.Forms.RadioButton
+    Friend WithEvents rbTrigOutNorm As System.Windows.Forms.RadioButton
+    Friend WithEvents Panel5 As System.Windows.Forms.Panel
+    Friend WithEvents Label44 As System.Windows.Forms.Label
+    Friend WithEvents btnDeviceCustomName As System.Windows.Forms.Button
+    Friend WithEvents apfstopfreq As apcontrol.apc_small
+    Friend WithEvents apfstartfreq As apcontrol.apc_small
+    Friend WithEvents gbAlcSweFreq As GroupBox
+    Friend WithEvents rbAlcHold_SweFreq As RadioButton
+    Friend WithEvents rbAlcOn_SweFreq As RadioButton
+    Friend WithEvents cbSweDelAuto_tbFreq As CheckBox
+    Friend WithEvents gbrepetitionmode As GroupBox
+    Friend WithEvents FrSwInf As CheckBox
+    Friend WithEvents lblstartfsweep As Label
+    Friend WithEvents gbsweepmode As GroupBox
+    Friend WithEvents FrSwRand As CheckBox
+    Friend WithEvents rblog As RadioButton
+    Friend WithEvents rblinear As RadioButton
+    Friend WithEvents ToolStripChanSelectionLbl As ToolStripLabel
+    Friend WithEvents cbChirpBlankRF As CheckBox
+End Class

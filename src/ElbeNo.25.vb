@@ -1,0 +1,7 @@
+Option Explicit On
+
+
+Partial Public Class ElbeNo
+    Inherits System.Windows.Forms.Form
+
+End Class

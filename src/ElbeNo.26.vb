@@ -1,0 +1,4 @@
+Partial Public Class ElbeNo
+    Inherits System.Windows.Forms.Form
+
+End Class

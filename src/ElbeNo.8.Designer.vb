@@ -1,0 +1,57 @@
+Partial Class ElbeNo
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents rbLsweepUp As System.Windows.Forms.RadioButton
+    Friend WithEvents rbLsweepDown As System.Windows.Forms.RadioButton
+    Friend WithEvents btnLsweepSend As System.Windows.Forms.Button
+    Friend WithEvents btnLsweep As System.Windows.Forms.Button
+    Friend WithEvents tbReference As System.Windows.Forms.TabPage
+    Friend WithEvents tbTrigger As System.Windows.Forms.TabPage
+    Friend WithEvents GroupBox5 As System.Windows.Forms.GroupBox
+    Friend WithEvents rbTrigTypeGate As System.Windows.Forms.RadioButton
+    Friend WithEvents btnTrigApply As System.Windows.Forms.Button
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents tbTrigDel As System.Windows.Forms.TextBox
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents rbTrigTypePoin As System.Windows.Forms.RadioButton
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents rbTrigTypeNorm As System.Windows.Forms.RadioButton
+    Friend WithEvents tbTrigECO As System.Windows.Forms.TextBox
+    Friend WithEvents trigger_use_every_label As System.Windows.Forms.Label
+    Friend WithEvents GroupBox3 As System.Windows.Forms.GroupBox
+    Friend WithEvents rbTrigSourBus As System.Windows.Forms.RadioButton
+    Friend WithEvents groupbox_trigger_edge As System.Windows.Forms.GroupBox
+    Friend WithEvents rbTrigSlopNeg As System.Windows.Forms.RadioButton
+    Friend WithEvents rbTrigSlopPos As System.Windows.Forms.RadioButton
+    Friend WithEvents rbTrigSourImm As System.Windows.Forms.RadioButton
+    Friend WithEvents rbTrigSourExt1 As System.Windows.Forms.RadioButton
+    Friend WithEvents rbTrigSourExt2 As System.Windows.Forms.RadioButton
+    Friend WithEvents GroupBox1 As System.Windows.Forms.GroupBox
+    Friend WithEvents btnInitImm As System.Windows.Forms.Button
+    Friend WithEvents rbTrigContOn As System.Windows.Forms.RadioButton
+    Friend WithEvents rbTrigContOff As System.Windows.Forms.RadioButton
+    Friend WithEvents TabPageDebug As System.Windows.Forms.TabPage
+    Friend WithEvents PwSwInf As System.Windows.Forms.CheckBox
+    Friend WithEvents btnTrig As System.Windows.Forms.Button
+    Friend WithEvents btnRFOnOff1 As System.Windows.Forms.Button
+    Friend WithEvents btnRFOnOff2 As System.Windows.Forms.Button
+    Friend WithEvents btnRFOnOff3 As System.Windows.Forms.Button
+    Friend WithEvents ImageList1 As System.Windows.Forms.ImageList
+    Friend WithEvents DirectoryEntry1 As System.DirectoryServices.DirectoryEntry
+    Friend WithEvents btnListEditor As System.Windows.Forms.Button
+    Friend WithEvents tbLFO As System.Windows.Forms.TabPage
+    Friend WithEvents Timer1 As System.Windows.Forms.Timer
+    Friend WithEvents Label16 As System.Windows.Forms.Label
+    Friend WithEvents Label14 As System.Windows.Forms.Label
+    Friend WithEvents gbLfoLfg As System.Windows.Forms.GroupBox
+    Friend WithEvents Label29 As System.Windows.Forms.Label
+    Friend WithEvents gbLfoSour As System.Windows.Forms.GroupBox
+    Friend WithEvents rbLfoShapSqu As System.Windows.Forms.RadioButton
+    Friend WithEvents rbLfoShapTri As System.Windows.Forms.RadioButton
+    Friend WithEvents rbLfoShapSine As System.Windows.Forms.RadioButton
+    Friend WithEvents rbLfoSourLfg As System.Windows.Forms.RadioButton
+    Friend WithEvents rbLfoSourTrig As System.Windows.Forms.RadioButton
+    Friend WithEvents rbLfoSourPulm As System.Windows.Forms.RadioButton
+    Friend WithEvents btnLfoStat As System.Windows.Forms.Button
+    Friend WithEvents lblQuesPow As System.Windows.Forms.Label
+End Class
