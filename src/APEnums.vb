@@ -101,8 +101,17 @@ End Enum
 ''' </summary>
 Public Enum ViStatus
     VI_SUCCESS = 0
+    VI_ERR_NONE = 0
     VI_ERROR_SYSTEM_ERROR = -1073807360
     VI_ERROR_TMO = -1073807339
     VI_ERROR_CONN_LOST = -1073807194
     VI_ERROR_INV_RSRC_NAME = -1073807342
+End Enum
+
+Public Enum SERIALNUMBER_ID
+    UNIT = 0
+    CH1 = 1
+    CH2 = 2
+    CH3 = 3
+    CH4 = 4
 End Enum

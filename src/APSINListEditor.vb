@@ -289,7 +289,7 @@ Public Class APSINListEditor
         End If
     End Sub
 
-    Private Sub ListRAMUpdateCb(ByVal result As VB6.VISA32.ViStatus, ByVal rcvString As String)
+    Private Sub ListRAMUpdateCb(ByVal result As ViStatus, ByVal rcvString As String)
         PoinRAM = APConv.StrToI32(rcvString)
         Call ListRAMOverview()
     End Sub
@@ -304,8 +304,8 @@ Public Class APSINListEditor
         apg.apc.AJob(New APQUERY("MEM:FILE:LIST? NEXT", AddressOf MemListOverviewCb))
     End Sub
 
-    Private Sub MemListOverviewCb(ByVal result As VB6.VISA32.ViStatus, ByVal rcvString As String)
-        If result <> VB6.VISA32.ViStatus.VI_SUCCESS Then
+    Private Sub MemListOverviewCb(ByVal result As ViStatus, ByVal rcvString As String)
+        If result <> ViStatus.VI_SUCCESS Then
             Return
         End If
         Dim filename As String = APConv.ScpiStrToStr(rcvString)
@@ -328,8 +328,8 @@ Public Class APSINListEditor
         End If
     End Sub
 
-    Private Sub MemListOverviewAllCb(ByVal result As VB6.VISA32.ViStatus, ByVal rcvString As String)
-        If result <> VB6.VISA32.ViStatus.VI_SUCCESS Then
+    Private Sub MemListOverviewAllCb(ByVal result As ViStatus, ByVal rcvString As String)
+        If result <> ViStatus.VI_SUCCESS Then
             MsgBox(LanguageHelper.getStringInCurrentLanguage("Error whilst reading List Memory"))
             Return
         End If
@@ -439,7 +439,7 @@ Public Class APSINListEditor
         apg.apc.AJob(New APWRITEBD("MEM" + ChannelStr + ":FILE:LIST:WRITE", AddressOf ListSendCb, ramListFile))
     End Sub
 
-    Private Sub ListSendCb(ByVal status As VB6.VISA32.ViStatus)
+    Private Sub ListSendCb(ByVal status As ViStatus)
         apg.sweepwin.Hide()
         Call disposeTempRamListFile(ramListFile)
         ProgressObj = Nothing
@@ -511,7 +511,7 @@ Public Class APSINListEditor
         apg.apc.AJob(New APWRITEBD("MEM:FILE:LIST:WRITE " + APConv.StrToScpiStr(filename), AddressOf ListSendMemCb, ramListFile))
     End Sub
 
-    Private Sub ListSendMemCb(ByVal status As VB6.VISA32.ViStatus)
+    Private Sub ListSendMemCb(ByVal status As ViStatus)
         apg.sweepwin.Hide()
         Call disposeTempRamListFile(ramListFile)
         ProgressObj = Nothing
@@ -538,17 +538,17 @@ Public Class APSINListEditor
 
     End Sub
 
-    Private Sub ListRecvCb(ByVal result As VB6.VISA32.ViStatus)
+    Private Sub ListRecvCb(ByVal result As ViStatus)
 
         ' On success the received temp file is loaded into the grid. A timeout ends without a
         ' message, while other failures show the status code. The temp file is deleted either way.
-        If result = VB6.VISA32.ViStatus.VI_SUCCESS Then
+        If result = ViStatus.VI_SUCCESS Then
             Dim le As ListError = New ListError
             Call UserfileToListEditor(ramListFile, le)
             apg.sweepwin.Hide()
         Else
             apg.sweepwin.Hide()
-            If result <> VB6.VISA32.ViStatus.VI_ERROR_TMO Then
+            If result <> ViStatus.VI_ERROR_TMO Then
                 MsgBox(LanguageHelper.getStringInCurrentLanguage("Error receiving List") + " - " + APConv.ToStr(result), MsgBoxStyle.Critical, LanguageHelper.getStringInCurrentLanguage("SIGNAL GENERATOR error"))
             End If
         End If
@@ -582,14 +582,14 @@ Public Class APSINListEditor
 
     End Sub
 
-    Private Sub ListRecvMemCb(ByVal result As VB6.VISA32.ViStatus)
-        If result = VB6.VISA32.ViStatus.VI_SUCCESS Then
+    Private Sub ListRecvMemCb(ByVal result As ViStatus)
+        If result = ViStatus.VI_SUCCESS Then
             Dim le As ListError = New ListError
             Call UserfileToListEditor(ramListFile, le)
             apg.sweepwin.Hide()
         Else
             apg.sweepwin.Hide()
-            If result <> VB6.VISA32.ViStatus.VI_ERROR_TMO Then
+            If result <> ViStatus.VI_ERROR_TMO Then
                 MsgBox(LanguageHelper.getStringInCurrentLanguage("Error receiving List") + " - " + APConv.ToStr(result), MsgBoxStyle.Critical, LanguageHelper.getStringInCurrentLanguage("SIGNAL GENERATOR error"))
             End If
         End If

@@ -2,15 +2,6 @@ Imports System.Xml
 Imports System.IO
 
 ''' <summary>
-''' Contains a category of a setting, eg. DSG or AFG.
-''' </summary>
-''' <remarks></remarks>
-Public Enum SettingsCategory
-    DSG
-    AFG
-End Enum
-
-''' <summary>
 ''' This class contains a setting category, a setting name and a setting value.
 ''' </summary>
 ''' <remarks></remarks>

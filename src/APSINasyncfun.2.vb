@@ -418,7 +418,7 @@ Public Class APSETTMO
 
     Private tmoMs As Integer
     Private Callback As CallbackDel
-    Sub New(ByVal tmoMs As Integer, ByVal callback As CallbackDel)
+    Sub New(ByVal tmoMs As Integer, Optional ByVal callback As CallbackDel = Nothing)
         Me.Callback = callback
         MyType = APSINAsyncFunTypes.OTHERS
         Me.tmoMs = tmoMs

@@ -516,7 +516,7 @@ Public Class APSINpoll
         apsincomm.AJob(New APQUERY("SYST:ERR:ALL?", AddressOf doNothingCallback))
     End Sub
 
-    Private Sub refLockValid_Callback(ByVal status As MFDevice.ViStatus, ByVal rcvStr As String)
+    Private Sub refLockValid_Callback(ByVal status As ViStatus, ByVal rcvStr As String)
         If rcvStr = "" Then Exit Sub
         Dim state As Boolean = rcvStr = "1"
         ' Pattern shared by the flag callbacks below. An empty reply is ignored, "1" means on and
@@ -529,7 +529,7 @@ Public Class APSINpoll
     End Sub
 
 
-    Private Sub dmeModStateCallback(ByVal status As MFDevice.ViStatus, ByVal rcvStr As String)
+    Private Sub dmeModStateCallback(ByVal status As ViStatus, ByVal rcvStr As String)
         If rcvStr = "" Then Exit Sub
         Dim Val As Boolean = rcvStr = "1"
         If (Val <> Me.dme_mod_enabled) Or (Not firstReadCompleted) Then
@@ -537,7 +537,7 @@ Public Class APSINpoll
             RaiseEvent dme_mod_enabled_changed(Val)
         End If
     End Sub
-    Private Sub pulseModStateCallback(ByVal status As MFDevice.ViStatus, ByVal rcvStr As String)
+    Private Sub pulseModStateCallback(ByVal status As ViStatus, ByVal rcvStr As String)
         If rcvStr = "" Then Exit Sub
         Dim Val As Boolean = rcvStr = "1"
         If (Val <> Me.pulse_mod_enabled) Or (Not firstReadCompleted) Then
@@ -546,7 +546,7 @@ Public Class APSINpoll
         End If
     End Sub
 
-    Private Sub amModStateCallback(ByVal status As MFDevice.ViStatus, ByVal rcvStr As String)
+    Private Sub amModStateCallback(ByVal status As ViStatus, ByVal rcvStr As String)
         If rcvStr = "" Then Exit Sub
         Dim Val As Boolean = rcvStr = "1"
         If (Val <> Me.am_mod_enabled) Or (Not firstReadCompleted) Then
@@ -555,7 +555,7 @@ Public Class APSINpoll
         End If
     End Sub
 
-    Private Sub fmModStateCallback(ByVal status As MFDevice.ViStatus, ByVal rcvStr As String)
+    Private Sub fmModStateCallback(ByVal status As ViStatus, ByVal rcvStr As String)
 
         If rcvStr = "" Then Exit Sub
         Dim Val As Boolean = rcvStr = "1"
@@ -565,7 +565,7 @@ Public Class APSINpoll
         End If
     End Sub
 
-    Private Sub pmModStateCallback(ByVal status As MFDevice.ViStatus, ByVal rcvStr As String)
+    Private Sub pmModStateCallback(ByVal status As ViStatus, ByVal rcvStr As String)
         If rcvStr = "" Then Exit Sub
         Dim Val As Boolean = rcvStr = "1"
         If (Val <> Me.pm_mod_enabled) Or (Not firstReadCompleted) Then
@@ -574,7 +574,7 @@ Public Class APSINpoll
         End If
     End Sub
 
-    Private Sub chirpModStateCallback(ByVal status As MFDevice.ViStatus, ByVal rcvStr As String)
+    Private Sub chirpModStateCallback(ByVal status As ViStatus, ByVal rcvStr As String)
         If rcvStr = "" Then Exit Sub
         ' Only the FREQ:MODE? reply "CHIR" counts as enabled; any other mode counts as off.
         Dim Val As Boolean = rcvStr = "CHIR"
@@ -584,7 +584,7 @@ Public Class APSINpoll
         End If
     End Sub
 
-    Private Sub vorModStateCallback(ByVal status As MFDevice.ViStatus, ByVal rcvStr As String)
+    Private Sub vorModStateCallback(ByVal status As ViStatus, ByVal rcvStr As String)
         If rcvStr = "" Then Exit Sub
         Dim Val As Boolean = rcvStr = "1"
         If (Val <> Me.vor_mod_enabled) Or (Not firstReadCompleted) Then
@@ -592,7 +592,7 @@ Public Class APSINpoll
             RaiseEvent vor_mod_enabled_changed(Val)
         End If
     End Sub
-    Private Sub ilsLOCModStateCallback(ByVal status As MFDevice.ViStatus, ByVal rcvStr As String)
+    Private Sub ilsLOCModStateCallback(ByVal status As ViStatus, ByVal rcvStr As String)
         If rcvStr = "" Then Exit Sub
         Dim Val As Boolean = rcvStr = "1"
         If (Val <> Me.ils_loc_mod_enabled) Or (Not firstReadCompleted) Then
@@ -603,7 +603,7 @@ Public Class APSINpoll
             RaiseEvent ils_mod_enabled_changed(Val)
         End If
     End Sub
-    Private Sub ilsGSModStateCallback(ByVal status As MFDevice.ViStatus, ByVal rcvStr As String)
+    Private Sub ilsGSModStateCallback(ByVal status As ViStatus, ByVal rcvStr As String)
         If rcvStr = "" Then Exit Sub
         Dim Val As Boolean = rcvStr = "1"
         If (Val <> Me.ils_gs_mod_enabled) Or (Not firstReadCompleted) Then
@@ -613,7 +613,7 @@ Public Class APSINpoll
         End If
     End Sub
 
-    Private Sub chirpTimeCallback(ByVal status As MFDevice.ViStatus, ByVal rcvStr As String)
+    Private Sub chirpTimeCallback(ByVal status As ViStatus, ByVal rcvStr As String)
         If rcvStr = "" Then Exit Sub
         Dim Val As Double
         If Double.TryParse(rcvStr, NumberStyles.Any, CultureInfo.InvariantCulture, Val) Then
@@ -633,7 +633,7 @@ Public Class APSINpoll
             Console.WriteLine("TryParse Failed")
         End If
     End Sub
-    Private Sub chirpRepetitionPeriodCallback(ByVal status As MFDevice.ViStatus, ByVal rcvStr As String)
+    Private Sub chirpRepetitionPeriodCallback(ByVal status As ViStatus, ByVal rcvStr As String)
         If rcvStr = "" Then Exit Sub
         Dim Val As Double
         If Double.TryParse(rcvStr, NumberStyles.Any, CultureInfo.InvariantCulture, Val) Then
@@ -648,7 +648,7 @@ Public Class APSINpoll
             Console.WriteLine("TryParse Failed")
         End If
     End Sub
-    Private Sub outputOffModeCallback(ByVal status As MFDevice.ViStatus, ByVal rcvStr As String)
+    Private Sub outputOffModeCallback(ByVal status As ViStatus, ByVal rcvStr As String)
 
         If rcvStr = "" Then Exit Sub
         If (rcvStr <> output_off_mode) Or (Not firstReadCompleted) Then
@@ -657,7 +657,7 @@ Public Class APSINpoll
         End If
 
     End Sub
-    Private Sub outputBlankingCallback(ByVal status As MFDevice.ViStatus, ByVal rcvStr As String)
+    Private Sub outputBlankingCallback(ByVal status As ViStatus, ByVal rcvStr As String)
         If rcvStr = "" Then Exit Sub
         Dim Val As Boolean = rcvStr = "1"
         If (Val <> Me.output_blanking_state) Or (Not firstReadCompleted) Then
@@ -667,7 +667,7 @@ Public Class APSINpoll
     End Sub
 
 
-    Private Sub ilsGsAm1DepthCallback(ByVal status As MFDevice.ViStatus, ByVal rcvStr As String)
+    Private Sub ilsGsAm1DepthCallback(ByVal status As ViStatus, ByVal rcvStr As String)
         If rcvStr = "" Then Exit Sub
 
         Dim Val As Double
@@ -680,7 +680,7 @@ Public Class APSINpoll
         RaiseEvent ils_gs_am1_depth_changed(Val, "gs")
 
     End Sub
-    Private Sub ilsGsAm0DepthCallback(ByVal status As MFDevice.ViStatus, ByVal rcvStr As String)
+    Private Sub ilsGsAm0DepthCallback(ByVal status As ViStatus, ByVal rcvStr As String)
         If rcvStr = "" Then Exit Sub
 
         Dim Val As Double
@@ -690,7 +690,7 @@ Public Class APSINpoll
         Me.ils_gs_am0_depth = Val
         RaiseEvent ils_gs_am0_depth_changed(Val, "gs")
     End Sub
-    Private Sub ilsLocAm1DepthCallback(ByVal status As MFDevice.ViStatus, ByVal rcvStr As String)
+    Private Sub ilsLocAm1DepthCallback(ByVal status As ViStatus, ByVal rcvStr As String)
         If rcvStr = "" Then Exit Sub
 
         Dim Val As Double
@@ -700,7 +700,7 @@ Public Class APSINpoll
         Me.ils_loc_am1_depth = Val
         RaiseEvent ils_loc_am1_depth_changed(Val, "loc")
     End Sub
-    Private Sub ilsLocAm0DepthCallback(ByVal status As MFDevice.ViStatus, ByVal rcvStr As String)
+    Private Sub ilsLocAm0DepthCallback(ByVal status As ViStatus, ByVal rcvStr As String)
         If rcvStr = "" Then Exit Sub
 
         Dim Val As Double
@@ -711,7 +711,7 @@ Public Class APSINpoll
         RaiseEvent ils_loc_am0_depth_changed(Val, "loc")
     End Sub
 
-    Private Sub trigOutpPolarityCallback(ByVal status As MFDevice.ViStatus, ByVal rcvStr As String)
+    Private Sub trigOutpPolarityCallback(ByVal status As ViStatus, ByVal rcvStr As String)
 
         If rcvStr = "" Then Exit Sub
 
@@ -721,7 +721,7 @@ Public Class APSINpoll
             RaiseEvent trig_outp_polarity_changed(Val)
         End If
     End Sub
-    Private Sub amStateCallback(ByVal status As MFDevice.ViStatus, ByVal rcvStr As String)
+    Private Sub amStateCallback(ByVal status As ViStatus, ByVal rcvStr As String)
         If rcvStr = "" Then Exit Sub
         Dim Val As Boolean = rcvStr = "1"
         If (Val <> Me.am_state) Or (Not firstReadCompleted) Then
@@ -730,7 +730,7 @@ Public Class APSINpoll
         End If
     End Sub
 
-    Private Sub lfoSourceCallback(ByVal status As MFDevice.ViStatus, ByVal rcvStr As String)
+    Private Sub lfoSourceCallback(ByVal status As ViStatus, ByVal rcvStr As String)
         If rcvStr = "" Then Exit Sub
         ' Only the reply "LFG" sets source_lfg.
         Dim Val As Boolean = rcvStr = "LFG"
@@ -740,7 +740,7 @@ Public Class APSINpoll
         End If
     End Sub
 
-    Private Sub lfoStateCallback(ByVal status As MFDevice.ViStatus, ByVal rcvStr As String)
+    Private Sub lfoStateCallback(ByVal status As ViStatus, ByVal rcvStr As String)
         If rcvStr = "" Then Exit Sub
         Dim Val As Boolean = rcvStr = "1"
         If (Val <> Me.lfo_state) Or (Not firstReadCompleted) Then
@@ -749,7 +749,7 @@ Public Class APSINpoll
         End If
     End Sub
 
-    Private Sub pulmIntPulseWidthCallback(ByVal status As MFDevice.ViStatus, ByVal rcvStr As String)
+    Private Sub pulmIntPulseWidthCallback(ByVal status As ViStatus, ByVal rcvStr As String)
         If rcvStr = "" Then Exit Sub
 
         Dim Val As Double
@@ -762,7 +762,7 @@ Public Class APSINpoll
         End If
     End Sub
 
-    Private Sub pulmIntPeriodCallback(ByVal status As MFDevice.ViStatus, ByVal rcvStr As String)
+    Private Sub pulmIntPeriodCallback(ByVal status As ViStatus, ByVal rcvStr As String)
         If rcvStr = "" Then Exit Sub
 
         Dim Val As Double
@@ -776,7 +776,7 @@ Public Class APSINpoll
         End If
     End Sub
 
-    Private Sub listRepetitionsCallback(ByVal status As MFDevice.ViStatus, ByVal rcvStr As String)
+    Private Sub listRepetitionsCallback(ByVal status As ViStatus, ByVal rcvStr As String)
         If rcvStr = "" Then Exit Sub
 
         ' Same handling as for the sweep count: "INF" sets only the flag, and a number clears it
@@ -803,7 +803,7 @@ Public Class APSINpoll
         End If
     End Sub
 
-    Private Sub sweepDelayAutoCallback(ByVal status As MFDevice.ViStatus, ByVal rcvStr As String)
+    Private Sub sweepDelayAutoCallback(ByVal status As ViStatus, ByVal rcvStr As String)
 
         If rcvStr = "" Then Exit Sub
         Dim Val As Boolean = rcvStr = "1"
@@ -813,7 +813,7 @@ Public Class APSINpoll
         End If
     End Sub
 
-    Private Sub sweepBlankingCallback(ByVal status As MFDevice.ViStatus, ByVal rcvStr As String)
+    Private Sub sweepBlankingCallback(ByVal status As ViStatus, ByVal rcvStr As String)
         If rcvStr = "" Then Exit Sub
         Dim Val As Boolean = Me.sweep_blanking
         Try
@@ -828,7 +828,7 @@ Public Class APSINpoll
         End If
     End Sub
 
-    Private Sub sweepDirectionCallback(ByVal status As MFDevice.ViStatus, ByVal rcvStr As String)
+    Private Sub sweepDirectionCallback(ByVal status As ViStatus, ByVal rcvStr As String)
         If rcvStr = "" Then Exit Sub
 
         Dim Val As String = rcvStr
@@ -837,7 +837,7 @@ Public Class APSINpoll
             RaiseEvent sweep_direction_changed(Val)
         End If
     End Sub
-    Private Sub sweepDwellTimeCallback(ByVal status As MFDevice.ViStatus, ByVal rcvStr As String)
+    Private Sub sweepDwellTimeCallback(ByVal status As ViStatus, ByVal rcvStr As String)
         If rcvStr = "" Then Exit Sub
 
         Dim Val As Double
@@ -852,7 +852,7 @@ Public Class APSINpoll
         End If
     End Sub
 
-    Private Sub sweepDelayTimeCallback(ByVal status As MFDevice.ViStatus, ByVal rcvStr As String)
+    Private Sub sweepDelayTimeCallback(ByVal status As ViStatus, ByVal rcvStr As String)
         If rcvStr = "" Then Exit Sub
 
         Dim Val As Double
@@ -867,7 +867,7 @@ Public Class APSINpoll
         End If
     End Sub
 
-    Private Sub sweepRepetitionsCallback(ByVal status As MFDevice.ViStatus, ByVal rcvStr As String)
+    Private Sub sweepRepetitionsCallback(ByVal status As ViStatus, ByVal rcvStr As String)
         If rcvStr = "" Then Exit Sub
 
         ' "INF" only sets the infinite flag and leaves num_sweep_reps untouched. A numeric reply
@@ -895,7 +895,7 @@ Public Class APSINpoll
         End If
     End Sub
 
-    Private Sub sweepSpacingCallback(ByVal status As MFDevice.ViStatus, ByVal rcvStr As String)
+    Private Sub sweepSpacingCallback(ByVal status As ViStatus, ByVal rcvStr As String)
 
         If rcvStr = "" Then Exit Sub
         Dim Val As String = rcvStr
@@ -905,7 +905,7 @@ Public Class APSINpoll
         End If
     End Sub
 
-    Private Sub sweepPointsCallback(ByVal status As MFDevice.ViStatus, ByVal rcvStr As String)
+    Private Sub sweepPointsCallback(ByVal status As ViStatus, ByVal rcvStr As String)
 
         If rcvStr = "" Then Exit Sub
         Dim Val As Integer
@@ -919,7 +919,7 @@ Public Class APSINpoll
             RaiseEvent num_sweep_points_changed(Val)
         End If
     End Sub
-    Private Sub startPowCallback(ByVal status As MFDevice.ViStatus, ByVal rcvStr As String)
+    Private Sub startPowCallback(ByVal status As ViStatus, ByVal rcvStr As String)
         If rcvStr = "" Then Exit Sub
 
         Dim Val As Double
@@ -931,7 +931,7 @@ Public Class APSINpoll
             RaiseEvent start_pow_changed(Val)
         End If
     End Sub
-    Private Sub stopPowCallback(ByVal status As MFDevice.ViStatus, ByVal rcvStr As String)
+    Private Sub stopPowCallback(ByVal status As ViStatus, ByVal rcvStr As String)
         If rcvStr = "" Then Exit Sub
 
         Dim Val As Double
@@ -943,7 +943,7 @@ Public Class APSINpoll
             RaiseEvent stop_pow_changed(Val)
         End If
     End Sub
-    Private Sub startFreqCallback(ByVal status As MFDevice.ViStatus, ByVal rcvStr As String)
+    Private Sub startFreqCallback(ByVal status As ViStatus, ByVal rcvStr As String)
         If rcvStr = "" Then Exit Sub
 
         Dim Val As Double
@@ -956,7 +956,7 @@ Public Class APSINpoll
         End If
 
     End Sub
-    Private Sub stopFreqCallback(ByVal status As MFDevice.ViStatus, ByVal rcvStr As String)
+    Private Sub stopFreqCallback(ByVal status As ViStatus, ByVal rcvStr As String)
         If rcvStr = "" Then Exit Sub
 
         Dim Val As Double
@@ -969,7 +969,7 @@ Public Class APSINpoll
         End If
 
     End Sub
-    Private Sub freqSpanCallback(ByVal status As MFDevice.ViStatus, ByVal rcvStr As String)
+    Private Sub freqSpanCallback(ByVal status As ViStatus, ByVal rcvStr As String)
         If rcvStr = "" Then Exit Sub
 
         Dim Val As Double
@@ -983,7 +983,7 @@ Public Class APSINpoll
         End If
 
     End Sub
-    Private Sub freqCentreCallback(ByVal status As MFDevice.ViStatus, ByVal rcvStr As String)
+    Private Sub freqCentreCallback(ByVal status As ViStatus, ByVal rcvStr As String)
         If rcvStr = "" Then Exit Sub
 
         Dim Val As Double
@@ -1002,11 +1002,11 @@ Public Class APSINpoll
     ''' callbacks that test the flag raise their event for every reply, changed or not. As a result,
     ''' Start yields one full round of events even for values that equal the defaults.
     ''' </summary>
-    Private Sub doNothingCallback(ByVal status As MFDevice.ViStatus, ByVal rcvStr As String)
+    Private Sub doNothingCallback(ByVal status As ViStatus, ByVal rcvStr As String)
         firstReadCompleted = True
     End Sub
 
-    Private Sub lfoFreqCallback(ByVal status As MFDevice.ViStatus, ByVal rcvStr As String)
+    Private Sub lfoFreqCallback(ByVal status As ViStatus, ByVal rcvStr As String)
         If rcvStr = "" Then Exit Sub
 
         Dim Val As Double
@@ -1018,7 +1018,7 @@ Public Class APSINpoll
             RaiseEvent lfo_freq_changed(Val)
         End If
     End Sub
-    Private Sub RefOutpFreqMaxCallback(ByVal status As MFDevice.ViStatus, ByVal rcvStr As String)
+    Private Sub RefOutpFreqMaxCallback(ByVal status As ViStatus, ByVal rcvStr As String)
         If rcvStr = "" Then Exit Sub
 
         Dim Val As Double
@@ -1029,7 +1029,7 @@ Public Class APSINpoll
             RaiseEvent ref_out_max_changed(Val)
         End If
     End Sub
-    Private Sub RefOutpFreqMinCallback(ByVal status As MFDevice.ViStatus, ByVal rcvStr As String)
+    Private Sub RefOutpFreqMinCallback(ByVal status As ViStatus, ByVal rcvStr As String)
         If rcvStr = "" Then Exit Sub
 
         Dim Val As Double
@@ -1040,7 +1040,7 @@ Public Class APSINpoll
             RaiseEvent ref_out_min_changed(Val)
         End If
     End Sub
-    Private Sub RefOutpFreqCallback(ByVal status As MFDevice.ViStatus, ByVal rcvStr As String)
+    Private Sub RefOutpFreqCallback(ByVal status As ViStatus, ByVal rcvStr As String)
         If rcvStr = "" Then Exit Sub
 
         Dim Val As Double
@@ -1054,7 +1054,7 @@ Public Class APSINpoll
 
     End Sub
 
-    Private Sub VarRefOutpFreqCallback(ByVal status As MFDevice.ViStatus, ByVal rcvStr As String)
+    Private Sub VarRefOutpFreqCallback(ByVal status As ViStatus, ByVal rcvStr As String)
 
         If rcvStr = "" Then Exit Sub
         Dim Val As Double
@@ -1070,8 +1070,8 @@ Public Class APSINpoll
 
     End Sub
 
-    Private Sub PollTaxValueCallback(ByVal status As MFDevice.ViStatus, ByVal rcvStr As String)
-        If status = MFDevice.ViStatus.VI_SUCCESS Then
+    Private Sub PollTaxValueCallback(ByVal status As ViStatus, ByVal rcvStr As String)
+        If status = ViStatus.VI_SUCCESS Then
             ' Reports only when the query succeeded; an empty reply is shown as "N/A".
             If rcvStr <> "" Then
                 RaiseEvent evTaxValue(rcvStr)
@@ -1081,8 +1081,8 @@ Public Class APSINpoll
         End If
     End Sub
 
-    Private Sub PollAlcdacValueCallback(ByVal status As MFDevice.ViStatus, ByVal rcvStr As String)
-        If status = MFDevice.ViStatus.VI_SUCCESS Then
+    Private Sub PollAlcdacValueCallback(ByVal status As ViStatus, ByVal rcvStr As String)
+        If status = ViStatus.VI_SUCCESS Then
             If rcvStr <> "" Then
                 RaiseEvent evAlcdacValue(rcvStr)
             Else
@@ -1091,7 +1091,7 @@ Public Class APSINpoll
         End If
     End Sub
 
-    Private Sub PollContTempCallback(ByVal status As MFDevice.ViStatus, ByVal rcvStr As String)
+    Private Sub PollContTempCallback(ByVal status As ViStatus, ByVal rcvStr As String)
 
         If rcvStr = "" Then Exit Sub
 
@@ -1111,7 +1111,7 @@ Public Class APSINpoll
             RaiseEvent evContTemp("N/A")
         End If
     End Sub
-    Private Sub PollRFOnOffCallback(ByVal status As MFDevice.ViStatus, ByVal rcvStr As String)
+    Private Sub PollRFOnOffCallback(ByVal status As ViStatus, ByVal rcvStr As String)
         Dim RFOnOff_new As Boolean = RFState
         Dim i As Integer
         Try
@@ -1134,7 +1134,7 @@ Public Class APSINpoll
         End If
     End Sub
 
-    Private Sub PollSourSelCallback(ByVal status As MFDevice.ViStatus, ByVal rcvStr As String)
+    Private Sub PollSourSelCallback(ByVal status As ViStatus, ByVal rcvStr As String)
         Dim NewSourSel As Integer = CInt(RFState)
         Dim i As Integer
 
@@ -1153,7 +1153,7 @@ Public Class APSINpoll
         End If
     End Sub
 
-    Private Sub PollSweFreqCallback(ByVal status As MFDevice.ViStatus, ByVal rcvStr As String)
+    Private Sub PollSweFreqCallback(ByVal status As ViStatus, ByVal rcvStr As String)
         Dim state As Boolean = False
         ' Any reply containing "SWE" counts as sweeping. There is no init flag, so the event fires
         ' only when the state differs from the cached one, which starts as False.
@@ -1164,7 +1164,7 @@ Public Class APSINpoll
         End If
     End Sub
 
-    Private Sub PollSwePowCallback(ByVal status As MFDevice.ViStatus, ByVal rcvStr As String)
+    Private Sub PollSwePowCallback(ByVal status As ViStatus, ByVal rcvStr As String)
         Dim state As Boolean = False
         If rcvStr.Contains("SWE") Then
             state = True
@@ -1175,7 +1175,7 @@ Public Class APSINpoll
         End If
     End Sub
 
-    Private Sub PollSweBlanCallback(ByVal status As MFDevice.ViStatus, ByVal rcvStr As String)
+    Private Sub PollSweBlanCallback(ByVal status As ViStatus, ByVal rcvStr As String)
         Dim NewSweBlan As Boolean = False
         Dim i As Integer
 
@@ -1199,7 +1199,7 @@ Public Class APSINpoll
 
     End Sub
 
-    Private Sub PollQuesCondCallback2(ByVal status As MFDevice.ViStatus, ByVal rcvStr As String)
+    Private Sub PollQuesCondCallback2(ByVal status As ViStatus, ByVal rcvStr As String)
         Dim RefState2_new As Boolean = RefState2
         Dim cond As Integer = 0
         Try
@@ -1216,7 +1216,7 @@ Public Class APSINpoll
 
     End Sub
 
-    Private Sub PollQuesCondCallback(ByVal status As MFDevice.ViStatus, ByVal rcvStr As String)
+    Private Sub PollQuesCondCallback(ByVal status As ViStatus, ByVal rcvStr As String)
         Dim RefState_new As Boolean = RefState
         Dim QuesPow_new As Boolean = QuesPow
 
@@ -1253,12 +1253,12 @@ Public Class APSINpoll
         If ques_cond And 128 Then
             apsincomm.AJob(New APQUERY("STAT:QUES:MOD:COND?", AddressOf PollQuesModCondCallback))
         Else
-            PollQuesModCondCallback(MFDevice.ViStatus.VI_SUCCESS, "0")
+            PollQuesModCondCallback(ViStatus.VI_SUCCESS, "0")
         End If
         InitQuesCond = False
     End Sub
 
-    Private Sub PollQuesModCondCallback2(ByVal status As MFDevice.ViStatus, ByVal rcvStr As String)
+    Private Sub PollQuesModCondCallback2(ByVal status As ViStatus, ByVal rcvStr As String)
         Dim QuesModCond2_new As Integer = QuesModCond2
         Try
             QuesModCond2_new = APConv.StrToI32(rcvStr)
@@ -1270,7 +1270,7 @@ Public Class APSINpoll
         End If
 
     End Sub
-    Private Sub PollQuesModCondCallback(ByVal status As MFDevice.ViStatus, ByVal rcvStr As String)
+    Private Sub PollQuesModCondCallback(ByVal status As ViStatus, ByVal rcvStr As String)
         Dim QuesModCond_new As Integer = QuesModCond
         Try
             QuesModCond_new = APConv.StrToI32(rcvStr)
@@ -1283,7 +1283,7 @@ Public Class APSINpoll
         End If
     End Sub
 
-    Private Sub PollRefFreqCallback2(ByVal status As MFDevice.ViStatus, ByVal rcvBuf As String)
+    Private Sub PollRefFreqCallback2(ByVal status As ViStatus, ByVal rcvBuf As String)
 
         Try
             RefFreqNew2 = APConv.StrToD(rcvBuf)
@@ -1293,7 +1293,7 @@ Public Class APSINpoll
 
     End Sub
 
-    Private Sub PollRefSourCallback2(ByVal status As MFDevice.ViStatus, ByVal rcvBuf As String)
+    Private Sub PollRefSourCallback2(ByVal status As ViStatus, ByVal rcvBuf As String)
         Dim newSour As String = rcvBuf
 
         ' Same -1.0 marker as for the first source. A failed frequency parse keeps RefFreq2.
@@ -1308,7 +1308,7 @@ Public Class APSINpoll
 
     End Sub
 
-    Private Sub PollRefFreqCallback(ByVal status As MFDevice.ViStatus, ByVal rcvBuf As String)
+    Private Sub PollRefFreqCallback(ByVal status As ViStatus, ByVal rcvBuf As String)
         Try
             RefFreqNew = APConv.StrToD(rcvBuf)
         Catch ex As Exception
@@ -1316,7 +1316,7 @@ Public Class APSINpoll
         End Try
     End Sub
 
-    Private Sub PollRefSourCallback(ByVal status As MFDevice.ViStatus, ByVal rcvBuf As String)
+    Private Sub PollRefSourCallback(ByVal status As ViStatus, ByVal rcvBuf As String)
         Dim newSour As String = rcvBuf
 
         ' -1.0 is the marker PollRefFreqCallback stores when the frequency reply fails to parse.
@@ -1332,7 +1332,7 @@ Public Class APSINpoll
         End If
     End Sub
 
-    Private Sub Poll_ref_clk_out_callback(ByVal status As MFDevice.ViStatus, ByVal rcvBuf As String)
+    Private Sub Poll_ref_clk_out_callback(ByVal status As ViStatus, ByVal rcvBuf As String)
         Dim _ref_clk_out As Boolean
         ' Both "1" and "ON" count as enabled; any other reply counts as disabled.
         _ref_clk_out = (rcvBuf = "1") Or (rcvBuf = "ON")
@@ -1345,7 +1345,7 @@ Public Class APSINpoll
 
     End Sub
 
-    Private Sub PollRefOutFreqCallback(ByVal status As MFDevice.ViStatus, ByVal rcvBuf As String)
+    Private Sub PollRefOutFreqCallback(ByVal status As ViStatus, ByVal rcvBuf As String)
         Try
             RefOutFreqNew = APConv.StrToD(rcvBuf)
         Catch ex As Exception
@@ -1354,7 +1354,7 @@ Public Class APSINpoll
         End Try
     End Sub
 
-    Private Sub PollRefOutCallback(ByVal status As MFDevice.ViStatus, ByVal rcvBuf As String)
+    Private Sub PollRefOutCallback(ByVal status As ViStatus, ByVal rcvBuf As String)
         Try
             Dim newSour As String = rcvBuf
 
@@ -1372,21 +1372,21 @@ Public Class APSINpoll
         End Try
     End Sub
 
-    Private Sub PollFreqCallback(ByVal status As MFDevice.ViStatus, ByVal rcvBuf As String)
+    Private Sub PollFreqCallback(ByVal status As ViStatus, ByVal rcvBuf As String)
         Dim FreqD As Double
 
-        If status = MFDevice.ViStatus.VI_SUCCESS Then
+        If status = ViStatus.VI_SUCCESS Then
             Try
                 FreqD = APConv.StrToD(rcvBuf)
             Catch ex As Exception
-                status = MFDevice.ViStatus.VI_ERROR_SYSTEM_ERROR
+                status = ViStatus.VI_ERROR_SYSTEM_ERROR
             End Try
             ' Readings above 1e11 or below 1 are rejected. A reply that fails to parse leaves
             ' FreqD at 0 and is rejected here as well.
             If FreqD > 1.0E+11 Or FreqD < 1.0 Then
-                status = MFDevice.ViStatus.VI_ERROR_SYSTEM_ERROR
+                status = ViStatus.VI_ERROR_SYSTEM_ERROR
             End If
-            If status = MFDevice.ViStatus.VI_SUCCESS Then
+            If status = ViStatus.VI_SUCCESS Then
                 ' The change test compares the raw reply text, so two spellings of the same
                 ' frequency count as a change. The event carries that text, not the parsed number.
                 If (rcvBuf <> Freq Or InitFreq) And Not omitnext Then
@@ -1401,19 +1401,19 @@ Public Class APSINpoll
         End If
     End Sub
 
-    Private Sub PollFreqDual1Callback(ByVal status As MFDevice.ViStatus, ByVal rcvBuf As String)
+    Private Sub PollFreqDual1Callback(ByVal status As ViStatus, ByVal rcvBuf As String)
         Dim FreqD As Double
 
-        If status = MFDevice.ViStatus.VI_SUCCESS Then
+        If status = ViStatus.VI_SUCCESS Then
             Try
                 FreqD = APConv.StrToD(rcvBuf)
             Catch ex As Exception
-                status = MFDevice.ViStatus.VI_ERROR_SYSTEM_ERROR
+                status = ViStatus.VI_ERROR_SYSTEM_ERROR
             End Try
             If FreqD > 1.0E+11 Or FreqD < 1.0 Then
-                status = MFDevice.ViStatus.VI_ERROR_SYSTEM_ERROR
+                status = ViStatus.VI_ERROR_SYSTEM_ERROR
             End If
-            If status = MFDevice.ViStatus.VI_SUCCESS Then
+            If status = ViStatus.VI_SUCCESS Then
                 If (rcvBuf <> FreqDual1 Or InitFreq) And Not omitnext Then
                     FreqDual1 = rcvBuf
                     RaiseEvent evFreqDual1Ch(FreqDual1)
@@ -1424,19 +1424,19 @@ Public Class APSINpoll
         End If
     End Sub
 
-    Private Sub PollFreqDual2Callback(ByVal status As MFDevice.ViStatus, ByVal rcvBuf As String)
+    Private Sub PollFreqDual2Callback(ByVal status As ViStatus, ByVal rcvBuf As String)
         Dim FreqD As Double
 
-        If status = MFDevice.ViStatus.VI_SUCCESS Then
+        If status = ViStatus.VI_SUCCESS Then
             Try
                 FreqD = APConv.StrToD(rcvBuf)
             Catch ex As Exception
-                status = MFDevice.ViStatus.VI_ERROR_SYSTEM_ERROR
+                status = ViStatus.VI_ERROR_SYSTEM_ERROR
             End Try
             If FreqD > 1.0E+11 Or FreqD < 1.0 Then
-                status = MFDevice.ViStatus.VI_ERROR_SYSTEM_ERROR
+                status = ViStatus.VI_ERROR_SYSTEM_ERROR
             End If
-            If status = MFDevice.ViStatus.VI_SUCCESS Then
+            If status = ViStatus.VI_SUCCESS Then
                 If (rcvBuf <> FreqDual2 Or InitFreq) And Not omitnext Then
                     FreqDual2 = rcvBuf
                     RaiseEvent evFreqDual2Ch(FreqDual2)
@@ -1447,16 +1447,16 @@ Public Class APSINpoll
         End If
     End Sub
 
-    Private Sub PollPhaseCallback(ByVal status As MFDevice.ViStatus, ByVal rcvBuf As String)
+    Private Sub PollPhaseCallback(ByVal status As ViStatus, ByVal rcvBuf As String)
         Dim phaseDouble As Double
-        If status = MFDevice.ViStatus.VI_SUCCESS Then
+        If status = ViStatus.VI_SUCCESS Then
             Try
                 ' The reply is in radians and is reported in degrees: 1.5707963 becomes 90.
                 phaseDouble = APConv.StrToD(rcvBuf) / Math.PI * 180.0
             Catch ex As Exception
-                status = MFDevice.ViStatus.VI_ERROR_SYSTEM_ERROR
+                status = ViStatus.VI_ERROR_SYSTEM_ERROR
             End Try
-            If status = MFDevice.ViStatus.VI_SUCCESS Then
+            If status = ViStatus.VI_SUCCESS Then
                 ' PhaseStd starts as Nothing, which compares equal to "" in VB, so the first
                 ' non-empty reply always raises. There is no init flag, so after ForceInit an
                 ' unchanged phase is not reported again.
@@ -1469,15 +1469,15 @@ Public Class APSINpoll
         End If
     End Sub
 
-    Private Sub PollPhaseDual1Callback(ByVal status As MFDevice.ViStatus, ByVal rcvBuf As String)
+    Private Sub PollPhaseDual1Callback(ByVal status As ViStatus, ByVal rcvBuf As String)
         Dim phaseDouble As Double
-        If status = MFDevice.ViStatus.VI_SUCCESS Then
+        If status = ViStatus.VI_SUCCESS Then
             Try
                 phaseDouble = APConv.StrToD(rcvBuf) / Math.PI * 180.0
             Catch ex As Exception
-                status = MFDevice.ViStatus.VI_ERROR_SYSTEM_ERROR
+                status = ViStatus.VI_ERROR_SYSTEM_ERROR
             End Try
-            If status = MFDevice.ViStatus.VI_SUCCESS Then
+            If status = ViStatus.VI_SUCCESS Then
                 If rcvBuf <> PhaseDual1 And Not omitnext Then
                     PhaseDual1 = rcvBuf
                     RaiseEvent evPhaseDual1Ch(APConv.ToStr(phaseDouble))
@@ -1487,15 +1487,15 @@ Public Class APSINpoll
         End If
     End Sub
 
-    Private Sub PollPhaseDual2Callback(ByVal status As MFDevice.ViStatus, ByVal rcvBuf As String)
+    Private Sub PollPhaseDual2Callback(ByVal status As ViStatus, ByVal rcvBuf As String)
         Dim phaseDouble As Double
-        If status = MFDevice.ViStatus.VI_SUCCESS Then
+        If status = ViStatus.VI_SUCCESS Then
             Try
                 phaseDouble = APConv.StrToD(rcvBuf) / Math.PI * 180.0
             Catch ex As Exception
-                status = MFDevice.ViStatus.VI_ERROR_SYSTEM_ERROR
+                status = ViStatus.VI_ERROR_SYSTEM_ERROR
             End Try
-            If status = MFDevice.ViStatus.VI_SUCCESS Then
+            If status = ViStatus.VI_SUCCESS Then
                 If rcvBuf <> PhaseDual2 And Not omitnext Then
                     PhaseDual2 = rcvBuf
                     RaiseEvent evPhaseDual2Ch(APConv.ToStr(phaseDouble))
@@ -1504,10 +1504,10 @@ Public Class APSINpoll
             End If
         End If
     End Sub
-    Private Sub PollPowCallback(ByVal status As MFDevice.ViStatus, ByVal rcvBuf As String)
+    Private Sub PollPowCallback(ByVal status As ViStatus, ByVal rcvBuf As String)
         Dim PowD As Double
 
-        If status = MFDevice.ViStatus.VI_SUCCESS Then
+        If status = ViStatus.VI_SUCCESS Then
             PowD = Me.Pow
             Try
                 PowD = APConv.StrToD(rcvBuf)
@@ -1523,9 +1523,9 @@ Public Class APSINpoll
             End If
         End If
     End Sub
-    Private Sub PollADCValCallback(ByVal status As MFDevice.ViStatus, ByVal rcvBuf As String)
+    Private Sub PollADCValCallback(ByVal status As ViStatus, ByVal rcvBuf As String)
 
-        If status = MFDevice.ViStatus.VI_SUCCESS Then
+        If status = ViStatus.VI_SUCCESS Then
             Dim val As Integer = Me.ADCVal
             Try
                 val = APConv.StrToI32(rcvBuf)
@@ -1542,9 +1542,9 @@ Public Class APSINpoll
     End Sub
 
 
-    Private Sub PollBatteryVoltageCallback(ByVal status As MFDevice.ViStatus, ByVal rcvBuf As String)
+    Private Sub PollBatteryVoltageCallback(ByVal status As ViStatus, ByVal rcvBuf As String)
 
-        If status = MFDevice.ViStatus.VI_SUCCESS Then
+        If status = ViStatus.VI_SUCCESS Then
             Dim val As Double = Me.BatteryVoltage
             Try
                 val = APConv.StrToD(rcvBuf)
@@ -1572,11 +1572,11 @@ Public Class APSINpoll
         PollStatOperEven = False
     End Sub
 
-    Private Sub PollStatOperEvenCallback(ByVal status As MFDevice.ViStatus, ByVal rcvbuf As String)
+    Private Sub PollStatOperEvenCallback(ByVal status As ViStatus, ByVal rcvbuf As String)
 
         ' Replies that arrive after StopPollStatOperEven are ignored. Only nonzero values are
         ' passed to the delegate; a failed parse counts as 0 and is dropped.
-        If PollStatOperEven = True And status = MFDevice.ViStatus.VI_SUCCESS Then
+        If PollStatOperEven = True And status = ViStatus.VI_SUCCESS Then
             Dim val As Integer
             Try
                 val = APConv.StrToI32(rcvbuf)
@@ -1593,9 +1593,9 @@ Public Class APSINpoll
 
     End Sub
 
-    Private Sub PollSystErrCallback(ByVal status As MFDevice.ViStatus, ByVal rcvBuf As String)
+    Private Sub PollSystErrCallback(ByVal status As ViStatus, ByVal rcvBuf As String)
 
-        If status = MFDevice.ViStatus.VI_SUCCESS Then
+        If status = ViStatus.VI_SUCCESS Then
             ' Only the text before the first comma is read as the code. A code that fails to parse
             ' counts as 0 and ends the collection.
             Dim ssplit() As String = rcvBuf.Split(",")
@@ -1629,7 +1629,7 @@ Public Class APSINpoll
         End If
     End Sub
 
-    Private Sub PollFMCallback(ByVal status As MFDevice.ViStatus, ByVal rcvBuf As String)
+    Private Sub PollFMCallback(ByVal status As ViStatus, ByVal rcvBuf As String)
         Dim NewFMSour As Boolean = FMSour
 
         If My.Forms.ElbeNo.IsMsg(rcvBuf, "EXT") Then
@@ -1646,7 +1646,7 @@ Public Class APSINpoll
         End If
     End Sub
 
-    Private Sub PollPMCallback(ByVal status As MFDevice.ViStatus, ByVal rcvBuf As String)
+    Private Sub PollPMCallback(ByVal status As ViStatus, ByVal rcvBuf As String)
         Dim NewPMSour As Boolean = PMSour
 
         If My.Forms.ElbeNo.IsMsg(rcvBuf, "EXT") Then

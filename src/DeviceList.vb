@@ -13,7 +13,7 @@ Public Class DeviceList
     ''' ind must be non-negative. An index past the end returns a placeholder device with ID -1
     ''' instead of throwing.
     ''' </summary>
-    Public Function getDeviceAt(ByVal ind As Integer) As ElbeNo.Device
+    Public Function getDeviceAt(ByVal ind As Integer) As Device
         If (ind < Device.Count) Then
             Return Device.Item(ind)
         Else

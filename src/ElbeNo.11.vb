@@ -6,6 +6,10 @@ Imports System.Environment
 Partial Public Class ElbeNo
     Inherits System.Windows.Forms.Form
 
+    Private Function attrVal(ByVal cat As SettingsCategory, ByVal name As String) As String
+        Return uFunc.attrVal(cat, name)
+    End Function
+
     ''' <summary>
     ''' Loads the stored phase-modulation settings into the PM controls. Range limits are applied
     ''' before values, and the on/off state is applied before the source, so the signal-list entry

@@ -349,7 +349,7 @@ Partial Public Class ElbeNo
 
         Dim dev_list As DeviceList = New DeviceList()
         'enumerate and create DeviceList
-        If APSINcomm.ALLCOMobj.find_device(dev_list, scanGPIBbox.Checked, default_network_interface) <> connectionDataError.NO_ERROR Then
+        If APSINcomm.ALLCOMobj.find_device(dev_list, scanGPIBbox.Checked, default_network_interface) <> ViStatus.VI_SUCCESS Then
             MsgBox(LanguageHelper.getStringInCurrentLanguage("Error retrieving device list"))
         End If
         sort_deviceList(dev_list)
@@ -379,7 +379,7 @@ Partial Public Class ElbeNo
         While True
             Dim dev_list As DeviceList = New DeviceList()
             'enumerate and create DeviceList
-            If APSINcomm.ALLCOMobj.find_device(dev_list, mode, default_network_interface) <> connectionDataError.NO_ERROR Then
+            If APSINcomm.ALLCOMobj.find_device(dev_list, mode, default_network_interface) <> ViStatus.VI_SUCCESS Then
                 MsgBox(LanguageHelper.getStringInCurrentLanguage("Error retrieving device list"))
             End If
 

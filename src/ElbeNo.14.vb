@@ -552,7 +552,7 @@ Partial Public Class ElbeNo
         End If
     End Sub
 
-    Private Sub adread_response(ByVal status As VISA98.ViStatus, ByVal rcvStr As String)
+    Private Sub adread_response(ByVal status As ViStatus, ByVal rcvStr As String)
         MsgBox("adread_response " & rcvStr)
     End Sub
 

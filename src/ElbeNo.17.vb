@@ -260,7 +260,7 @@ Partial Public Class ElbeNo
                         sweepwin.Show(ProgressObj, FILEDIR.SEND)
                         ' Socket timeout for the transfer. sendCalCallback sets it back to 12000
                         ' ms when the write ends, whatever the outcome.
-                        APSINcomm.COMobj.timeout_ms(apc.sock_id) = 6000
+                        APSINcomm.COMobj.set_timeout_ms(apc.sock_id, 6000)
                         apc.AJob(New WRITEFILETOFILE("diag:cal:write", pth, ProgressObj, New WRITEFILETOFILE.CallbackDel(AddressOf sendCalCallback)))
                     End If
                 End If
@@ -286,7 +286,7 @@ Partial Public Class ElbeNo
     ''' gone.
     ''' </summary>
     Private Sub sendCalCallback(status As ViStatus, rcvBuf As String)
-        APSINcomm.COMobj.timeout_ms(apc.sock_id) = 12000
+        APSINcomm.COMobj.set_timeout_ms(apc.sock_id, 12000)
         apsinpoll.resu()
         If status = ViStatus.VI_SUCCESS Then
             If rcvBuf.Contains("No error") Then

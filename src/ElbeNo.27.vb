@@ -33,7 +33,7 @@ Partial Public Class ElbeNo
     Public Delegate Sub fwcb(ByVal ms() As String)
 
     ''' <summary>
-    ''' Each member is a distinct power of two, so several modes can be combined with Or and tested
+    ''' Each single mode is a distinct power of two, so several modes can be combined with Or and tested
     ''' with And. NONE = 0 sets no bit, and AM_INT Or PULSE_INT gives 80.
     ''' </summary>
     Private Enum SLMEnum
@@ -54,6 +54,7 @@ Partial Public Class ElbeNo
         VOR = 8192
         ILS = 16384
         CHIRP = 32768
+        SWE_LIST_FREQ_POW = LIST_FREQ Or LIST_POW
     End Enum
 
     ''' <summary>

@@ -26,8 +26,8 @@ Partial Public Class ElbeNo
 
 #Region "Ils, Gs Lochfrequenzpunkt"
 
-    Private Sub ils_gs_state_check(ByVal result As pi.ViStatus, ByVal rcvstr As String)
-        If result = pi.ViStatus.VI_SUCCESS Then
+    Private Sub ils_gs_state_check(ByVal result As ViStatus, ByVal rcvstr As String)
+        If result = ViStatus.VI_SUCCESS Then
 
             ' Only a reply of "1" checks the button; any other reply or a failed query leaves it
             ' unchanged.
@@ -49,10 +49,10 @@ Partial Public Class ElbeNo
         End If
     End Sub
 
-    Private Sub PulmIntWidt_jumperror(ByVal status As pi.ViStatus, ByVal rcvStr As String)
+    Private Sub PulmIntWidt_jumperror(ByVal status As ViStatus, ByVal rcvStr As String)
         ' Only the exact reply 0,"No error" counts as success; then period and width are read back
         ' from the device to refresh the controls.
-        If (status = pi.ViStatus.VI_SUCCESS) AndAlso (rcvStr = "0,""No error""") Then
+        If (status = ViStatus.VI_SUCCESS) AndAlso (rcvStr = "0,""No error""") Then
             If rbPSelectNorm.Checked Then
                 apc.AJob(New APQUERY("PULM:INT:PER?", AddressOf pulmintpercb))
                 apc.AJob(New APQUERY("PULM:INT:WIDT?", AddressOf pulmintwidthcb))
@@ -69,8 +69,8 @@ Partial Public Class ElbeNo
     End Sub
 
 
-    Private Sub PulmIntPer_jumperror(ByVal status As pi.ViStatus, ByVal rcvStr As String)
-        If (status = pi.ViStatus.VI_SUCCESS) AndAlso (rcvStr = "0,""No error""") Then
+    Private Sub PulmIntPer_jumperror(ByVal status As ViStatus, ByVal rcvStr As String)
+        If (status = ViStatus.VI_SUCCESS) AndAlso (rcvStr = "0,""No error""") Then
             apc.AJob(New APQUERY("PULM:INT:PER?", AddressOf pulmintpercb))
             apc.AJob(New APQUERY("PULM:INT:WIDT?", AddressOf pulmintwidthcb))
         Else

@@ -22,7 +22,7 @@ Partial Public Class ElbeNo
     Private Sub OpenConnectionTo(ByVal ShortTimeout As Boolean, Optional IPAddr As String = Nothing, Optional port As Integer = 18)
 
         ' Fresh sync-sweep data for every connection attempt.
-        mySyncSweepData = New SyncSweepClass.SyncSweepDataClass()
+        mySyncSweepData = New SyncSweepDataClass()
 
         ' Auto search is stopped before the instrument list is read and a connection is opened.
         StopAutoSearch()
@@ -59,7 +59,7 @@ Partial Public Class ElbeNo
             ' A different device is still connected: close it before opening the new one. The same
             ' device cannot be reopened.
             If device_list.Device(device_list.getConDev).IP <> apc.ConnectedIP Then
-                markAP(apc.ConnectedIP)      'entfernt die Markierung aller nicht verbundenen Geräte vor neuer Markierung
+                markAP(apc.ConnectedIP, False)      'entfernt die Markierung aller nicht verbundenen Geräte vor neuer Markierung
                 CloseConnection()
                 busyWinInProgress()
 

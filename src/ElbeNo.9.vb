@@ -145,13 +145,13 @@ Partial Public Class ElbeNo
 
     ''' <summary>
     ''' Nothing is queued when not connected. Echo is turned on before the configuration is read
-    ''' into the temp XML file that uFunc.setDeviceConfig handles.
+    ''' into the temp XML file that uFunc.xmlBinaryDataCallback handles.
     ''' </summary>
     Public Sub requestDeviceConfiguration()
 
         If (apc.connected) Then
             apc.AJob(New APWRITE("SYST:COMM:QUER:ECHO ON", AddressOf dummycb, ReplaceID.NONE))
-            apc.AJob(New APREADBD("DIAG:CONF?", AddressOf uFunc.setDeviceConfig, System.IO.Path.GetTempPath & "HW_options_configuration.xml"))
+            apc.AJob(New APREADBD("DIAG:CONF?", AddressOf uFunc.xmlBinaryDataCallback, System.IO.Path.GetTempPath & "HW_options_configuration.xml"))
         End If
     End Sub
 

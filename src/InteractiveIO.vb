@@ -57,7 +57,7 @@ Public Class InteractiveIO
         ' below it.
         Dim currentText As String = tbAnswer.Text
         tbAnswer.Text = lastSend + vbNewLine
-        If result <> Vi.SUCCESS Then
+        If result <> ViStatus.VI_SUCCESS Then
             tbAnswer.Text = failureText + vbNewLine
         End If
         tbAnswer.Text += currentText
@@ -70,7 +70,7 @@ Public Class InteractiveIO
 
     Private Sub InteractiveIOReadCb(result As ViStatus, rcvStr As String)
         Dim currentText As String = tbAnswer.Text
-        If result <> Vi.SUCCESS Then
+        If result <> ViStatus.VI_SUCCESS Then
             tbAnswer.Text = "--> " + LanguageHelper.getStringInCurrentLanguage("Read Failed") + vbNewLine
         Else
             tbAnswer.Text = "--> " + rcvStr + vbNewLine
@@ -99,7 +99,7 @@ Public Class InteractiveIO
     End Sub
 
     Private Sub InteractiveIOCb(result As ViStatus, rcvStr As String)
-        If result <> Vi.SUCCESS Then
+        If result <> ViStatus.VI_SUCCESS Then
             tbAnswer.Text = LanguageHelper.getStringInCurrentLanguage("Failure!")
         End If
         Dim currentText As String = tbAnswer.Text

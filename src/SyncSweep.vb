@@ -624,8 +624,8 @@ Partial Public Class SyncSweep
             TextBox4.Text = .TriggerDelayMs.ToString
 
 
-            ' Any blanking value other than ALWAYS or INDIVIDUAL selects RadioButton1.
-            If .RfBlanking = RF_BLANKING.ALWAYS Then
+            ' Any blanking value other than NONE or INDIVIDUAL selects RadioButton1.
+            If .RfBlanking = RF_BLANKING.NONE Then
                 RadioButton3.Checked = True
             ElseIf .RfBlanking = RF_BLANKING.INDIVIDUAL Then
                 RadioButton2.Checked = True
