@@ -117,6 +117,14 @@ Partial Public Class ElbeNo
 
         Me.Update()
 
+        'Checking and installation of Update starts once the window handle exists
+        If Not GuiVersion = GUIVERSIONS.DEBUG And Not GuiSupplier = "Torrance" Then
+            ' The update check runs on its own thread so loading is not held up.
+            ' searchForUpdates hands the result to the UI thread through Invoke.
+            Dim th1 As New System.Threading.Thread(AddressOf startUpdateSearch)
+            th1.Start()
+        End If
+
         ' To avoid that GUI_Shown() is executed twice
         GUI_Shown(Nothing, Nothing)
     End Sub

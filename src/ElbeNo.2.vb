@@ -56,13 +56,6 @@ Partial Public Class ElbeNo
         setTabPageStatus(tabs_front, tab_dme, False)
 
         AutoUpdateButton.Visible = False ' security
-        'Checking and installation of Update has to start at very begin
-        If Not GuiVersion = GUIVERSIONS.DEBUG And Not GuiSupplier = "Torrance" Then
-            ' The update check runs on its own thread so the constructor is not held up.
-            ' searchForUpdates hands the result to the UI thread through Invoke.
-            Dim th1 As New Thread(AddressOf startUpdateSearch)
-            th1.Start()
-        End If
         If lookForIvi() Then
             gblancon.Text = LanguageHelper.getStringInCurrentLanguage("Detected Devices - USB available")
         Else

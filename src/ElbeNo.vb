@@ -14,7 +14,7 @@ Imports System.DirectoryServices
 Partial Public Class ElbeNo
     Inherits System.Windows.Forms.Form
 
-    Public language As String
+    Public language As String = "English"
     Private InputsEnabled As Boolean
     Private DebugLastPuts As String
     ''' <summary>
@@ -36,14 +36,14 @@ Partial Public Class ElbeNo
     Private Pow As Double
 
     ''' <summary>
-    ''' Each helper window field below is Nothing until a window is created and assigned. Calling a
-    ''' member through one of them before that throws NullReferenceException.
+    ''' Helper windows. ethc, busyWin and sweepwin are created with the form; the others stay
+    ''' Nothing until a window is created and assigned.
     ''' </summary>
-    Private ethc As ethconf
-    Public busyWin As APSINBusyWin
+    Private ethc As New ethconf
+    Public busyWin As New APSINBusyWin
     Private ListEdit As APSINListEditor 'declare class variable for listEditor here
     Private autocalwin As autocal 'declare class variable for autocal here
-    Public sweepwin As sweeptbl 'declare class variable for frequency sweep table
+    Public sweepwin As New sweeptbl 'declare class variable for frequency sweep table
     Private frd As fread
     Private fsd As fsend
     ''' <summary>
@@ -152,11 +152,10 @@ Partial Public Class ElbeNo
 
     Private ForceQuiet As Boolean
     ''' <summary>
-    ''' Public and Nothing until a list is assigned. Callers outside this class must not assume it
-    ''' exists.
+    ''' Public, so callers outside this class may read the list of blocking conflicts.
     ''' </summary>
-    Public conflictsList As System.Collections.Generic.List(Of String)
-    Public device_list As DeviceList
+    Public conflictsList As New System.Collections.Generic.List(Of String)
+    Public device_list As New DeviceList
     Private global_path As String
 
     Private modulation As String
@@ -181,13 +180,12 @@ Partial Public Class ElbeNo
     ''' SynchronizingObject is set, so a handler must marshal to the UI thread before touching any
     ''' control on this form.
     ''' </summary>
-    Private aTimer As System.Timers.Timer
+    Private aTimer As New System.Timers.Timer
     ''' <summary>
-    ''' If this is passed to SyncLock it must be assigned first, because SyncLock on Nothing throws.
     ''' Every access to the guarded data must lock this same object for the lock to mean anything.
     ''' </summary>
-    Private DeviceListLock As Object
-    Public crtlParent As Control
+    Private DeviceListLock As New Object
+    Public crtlParent As Control = Me
 
     ''' <summary>
     ''' Starts False. It is set only where the code assigns it, so do not read it as "the form is

@@ -14,7 +14,7 @@ Partial Public Class SyncSweep
     ''' One editor per channel, indexed 0 to 7 by openListEditor; every slot a button can reach must
     ''' be assigned before it is clicked.
     ''' </summary>
-    Public ApsinListEditor() As APSINListEditor
+    Public ApsinListEditor(7) As APSINListEditor
     ''' <summary>
     ''' Set only by the on/off time check in TextBoxEx_Leave and read only by btnsweep_Click, so it
     ''' reflects the most recent check of those two boxes.
