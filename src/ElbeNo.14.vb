@@ -124,6 +124,8 @@ Partial Public Class ElbeNo
             Dim th1 As New System.Threading.Thread(AddressOf startUpdateSearch)
             th1.Start()
         End If
+        ' The search thread Invokes on the form, so it also starts once the handle exists.
+        Me.autoSearch()
 
         ' To avoid that GUI_Shown() is executed twice
         GUI_Shown(Nothing, Nothing)

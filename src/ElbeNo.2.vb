@@ -86,7 +86,6 @@ Partial Public Class ElbeNo
         panelStatusRunning.Visible = False
         btnAttCalUpload.Visible = False
         Me.readDefaultNetworkInterfaceSetting()
-        Me.autoSearch()
         lv1.Columns(0).Width = 29
         lv1.Columns(1).Width = 170
         lv1.Columns(2).Width = 147

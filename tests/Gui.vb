@@ -1,0 +1,125 @@
+Imports System.Reflection
+Imports System.Threading
+Imports MainForm = ElbeNo.ElbeNo
+
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
+''' <summary>
+''' Runs the program's main window as the program does (its default instance, on a UI thread of
+''' its own with a message loop), and the instrument stand-in on a free port of this machine.
+''' Message boxes the program shows are closed and their texts kept in Messages.
+''' </summary>
+Public Module Gui
+    Private mainWin As MainForm
+    Private standIn As Instrument.InstrumentServer
+    Private watcher As Timer
+    Public ReadOnly Messages As New List(Of String)
+
+    Public ReadOnly Property Instr As Instrument.InstrumentServer
+        Get
+            If standIn Is Nothing Then
+                standIn = New Instrument.InstrumentServer(0)
+                standIn.SweepTimeScale = 0.01
+                standIn.Start()
+                Environment.SetEnvironmentVariable("AP_COMM_FIND_TARGETS", "127.0.0.1:" & standIn.Port)
+            End If
+            Return standIn
+        End Get
+    End Property
+
+    Public ReadOnly Property Form As MainForm
+        Get
+            If mainWin Is Nothing Then
+                Dim dummy = Instr
+                Dim ready As New ManualResetEvent(False)
+                Dim t As New Thread(Sub()
+                                        mainWin = Global.ElbeNo.My.MyProject.Forms.ElbeNo
+                                        AddHandler mainWin.Shown, Sub() ready.Set()
+                                        Application.Run(mainWin)
+                                    End Sub)
+                t.SetApartmentState(ApartmentState.STA)
+                t.IsBackground = True
+                t.Start()
+                Assert.True(ready.WaitOne(60000), "the main window did not show")
+                watcher = New Timer(AddressOf CloseMessageBoxes, Nothing, 200, 200)
+            End If
+            Return mainWin
+        End Get
+    End Property
+
+    Public Sub Ui(ByVal a As Action)
+        Form.Invoke(a)
+    End Sub
+
+    Public Function Ui(Of T)(ByVal f As Func(Of T)) As T
+        Return CType(Form.Invoke(f), T)
+    End Function
+
+    ''' <summary>Calls a method of the main window that is not public, on the UI thread.</summary>
+    Public Function Run(ByVal name As String, ParamArray args() As Object) As Object
+        Dim m = GetType(MainForm).GetMethod(name, BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public)
+        Return Ui(Function() m.Invoke(Form, args))
+    End Function
+
+    Public Function Field(ByVal name As String) As Object
+        Return GetType(MainForm).GetField(name, BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public).GetValue(Form)
+    End Function
+
+    Public Function WaitFor(ByVal cond As Func(Of Boolean), Optional ByVal seconds As Double = 15) As Boolean
+        Dim sw = Diagnostics.Stopwatch.StartNew()
+        Do
+            If Ui(cond) Then Return True
+            Thread.Sleep(50)
+        Loop While sw.Elapsed.TotalSeconds < seconds
+        Return False
+    End Function
+
+    ''' <summary>Waits until the stand-in has received a line that starts with text (case-insensitive).</summary>
+    Public Function Received(ByVal text As String, Optional ByVal seconds As Double = 10) As Boolean
+        Dim sw = Diagnostics.Stopwatch.StartNew()
+        Do
+            If Instr.Log.Any(Function(l) l.StartsWith(text, StringComparison.OrdinalIgnoreCase)) Then Return True
+            Thread.Sleep(50)
+        Loop While sw.Elapsed.TotalSeconds < seconds
+        Return False
+    End Function
+
+    ''' <summary>Connects by typed address and port, as a user does, and waits until polling runs.</summary>
+    Public Sub Connect()
+        If Ui(Function() Form.apc.connected()) Then Return
+        Ui(Sub()
+               Form.tbIPAddr.Text = "127.0.0.1"
+               Form.tbPort.Text = Instr.Port.ToString()
+               Form.btnConnectTo.PerformClick()
+           End Sub)
+        Assert.True(WaitFor(Function() Form.apc.connected()), "no connection")
+        Assert.True(Received("STAT:QUES:COND?", 20), "no polling")
+    End Sub
+
+    Public Sub Disconnect()
+        If Ui(Function() Form.apc.connected()) Then Run("CloseConnection", False)
+    End Sub
+
+    Private Sub CloseMessageBoxes(ByVal state As Object)
+        Try
+            mainWin.BeginInvoke(Sub()
+                                    For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
+                                        If f.GetType().Name = "MessageBoxForm" Then
+                                            Dim text = f.GetType().GetField("msgbox_text", BindingFlags.Instance Or BindingFlags.NonPublic)
+                                            SyncLock Messages
+                                                Messages.Add(If(text Is Nothing, f.Text, CStr(text.GetValue(f))))
+                                            End SyncLock
+                                            f.Close()
+                                        End If
+                                    Next
+                                End Sub)
+        Catch
+        End Try
+    End Sub
+
+    Public Function LastMessage() As String
+        SyncLock Messages
+            Return Messages.LastOrDefault()
+        End SyncLock
+    End Function
+End Module

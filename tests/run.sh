@@ -1,0 +1,16 @@
+#!/bin/bash
+# Installs what the build and tests need (Debian's packages), builds everything and runs the tests.
+set -e
+cd "$(dirname "$0")/.."
+if ! command -v mono >/dev/null || ! command -v xvfb-run >/dev/null || ! command -v gcc >/dev/null; then
+    apt-get update -qq && DEBIAN_FRONTEND=noninteractive apt-get install -y -qq mono-devel xvfb xauth gcc >/dev/null
+fi
+dotnet build tests/ElbeNo.Tests.vbproj -nologo -v q
+runner="$(dotnet nuget locals global-packages --list | sed 's/^global-packages: //')xunit.runner.console/2.9.3/tools/net452/xunit.console.exe"
+profile="$(mktemp -d)"
+cd tests/bin/Debug/net48
+set +e
+XDG_DATA_HOME="$profile" HOME="$profile" MONO_IOMAP=all xvfb-run -a -s "-screen 0 1280x1024x24" mono "$runner" ElbeNo.Tests.dll -noshadow -parallel none -xml results.xml "$@"
+rc=$?
+sed -n 's/.*<assembly [^>]*passed="\([0-9]*\)" failed="\([0-9]*\)".*/\1 passed, \2 failed/p' results.xml
+exit $rc
