@@ -10,7 +10,7 @@ runner="$(dotnet nuget locals global-packages --list | sed 's/^global-packages: 
 profile="$(mktemp -d)"
 cd tests/bin/Debug/net48
 set +e
-XDG_DATA_HOME="$profile" HOME="$profile" MONO_IOMAP=all xvfb-run -a -s "-screen 0 1280x1024x24" mono "$runner" ElbeNo.Tests.dll -noshadow -parallel none -xml results.xml "$@"
+XDG_DATA_HOME="$profile" HOME="$profile" TMPDIR="$profile" MONO_IOMAP=all xvfb-run -a -s "-screen 0 1280x1024x24" mono "$runner" ElbeNo.Tests.dll -noshadow -parallel none -xml results.xml "$@"
 rc=$?
 sed -n 's/.*<assembly [^>]*passed="\([0-9]*\)" failed="\([0-9]*\)".*/\1 passed, \2 failed/p' results.xml
 exit $rc
