@@ -283,6 +283,12 @@ Public Class InstrumentJobsTests
         Assert.Equal("19", Instr.GetSetting("SYST:COMM:LAN:PORT"))
         Assert.Equal("DHCP", Instr.GetSetting("SYST:COMM:LAN:CONF"))
         Assert.True(WaitFor(Function() Not Form.apc.connected() AndAlso Not dlg.Visible))
+        ' Now without a connection, the jobs say so.
+        n = Messages.Count
+        Ui(Sub() Form.Button3.PerformClick())
+        Assert.True(MessageAfter(n, "No device connected."))
+        Ui(Sub() Form.InteractiveIO_ToolStripItem.PerformClick())
+        Assert.False(Ui(Function() Form.InteractiveIO_ToolStripItem.Checked))
         Instr.SetSetting("SYST:COMM:LAN:PORT", "18")
         Instr.SetSetting("SYST:COMM:LAN:CONF", "MAN")
     End Sub
@@ -394,5 +400,81 @@ Public Class InstrumentJobsTests
             Ui(Sub() io.btnOK.PerformClick())
         End Try
         Assert.False(Ui(Function() Form.InteractiveIO_ToolStripItem.Checked))
+    End Sub
+
+    ' ---------------------------------------------------------------- refusals and error paths
+
+    <Fact>
+    Public Sub JobsRefuseBadInputAndReportFailures()
+        Connect()
+        ' Settings memory with no slot selected: a warning, nothing saved.
+        Ui(Sub()
+               Form.tabs.SelectedTab = Form.tbctrl
+               Form.Button3.PerformClick()
+           End Sub)
+        Dim mem = Find(Of xmem)()
+        Instr.ClearLog()
+        Dim n = Messages.Count
+        Ui(Sub()
+               mem.lbMemory.SelectedIndex = -1
+               mem.btnSaveCurrentSettings.PerformClick()
+               mem.Close()
+           End Sub)
+        Assert.True(MessageAfter(n, "Please select a settings memory first"))
+
+        ' Network settings: a malformed manual address is refused and the LAN is not restarted.
+        Ui(Sub() Form.btnnetconf.PerformClick())
+        Dim net = Find(Of ethconf)()
+        Assert.True(WaitFor(Function() net.tbIp.Text = "127.0.0.1"))
+        n = Messages.Count
+        Ui(Sub()
+               net.AddressingMode_Manual.Checked = True
+               net.tbIp.Text = "300.1.2.3"
+               net.btn_save.PerformClick()
+           End Sub)
+        Assert.True(MessageAfter(n, "Invalid IP address format!"))
+        Ui(Sub() net.btn_cancel.PerformClick())
+        Assert.False(Ui(Function() net.Visible))
+
+        ' A CSV list with a non-numeric or fractional value leaves the editor's grid as it was.
+        Ui(Sub()
+               Form.tabs.SelectedTab = Form.tbFCP
+               Form.rbListMode.Checked = True
+               Form.btnFCPModifyList.PerformClick()
+           End Sub)
+        Dim ed = Find(Of fcpListEditor)()
+        Try
+            For Each bad In {"100,abc", "100,1.5"}
+                Dim csv = Path.Combine(Temp, Guid.NewGuid().ToString() & ".csv")
+                File.WriteAllText(csv, bad)
+                n = Messages.Count
+                Ui(Sub() ed.BeginInvoke(Sub() ed.btnListOpen.PerformClick()))
+                AnswerFileDialog(csv)
+                Assert.True(MessageAfter(n, If(bad.Contains("abc"), "non-numeric", "Invalid frequency value")))
+                Assert.False(Ui(Function() ed.btnUploadFCPList.Enabled))
+            Next
+        Finally
+            Ui(Sub()
+                   ed.Close()
+                   Form.rbFreqMode.Checked = True
+                   Form.tabs.SelectedTab = Form.tbctrl
+               End Sub)
+        End Try
+
+        ' A failing self-test shows the fail result.
+        Instr.SetSetting("*TST", "1")
+        Try
+            Start(Sub() Form.tsmiSelftest.PerformClick())
+            Dim box = Find(Function(f) f.Text = "Self-Test Results")
+            Assert.Contains("result fail", Ui(Function() box.Controls.OfType(Of Label)().First().Text))
+            Ui(Sub() box.Controls.OfType(Of Button)().First().PerformClick())
+            Dim report = Path.Combine(Temp, Guid.NewGuid().ToString() & ".txt")
+            AnswerFileDialog(report)
+            Assert.True(WaitFor(Function() File.Exists(report)))
+        Finally
+            Instr.SetSetting("*TST", "0")
+        End Try
+        Assert.DoesNotContain(Instr.Log, Function(l) l.StartsWith("*SAV") OrElse l.StartsWith("SYST:COMM:LAN:REST"))
+
     End Sub
 End Class
