@@ -179,6 +179,7 @@ Public Class InstrumentJobsTests
             Assert.True(Received("*RCL3"))
             Assert.True(MessageAfter(n, "Loaded settings from memory"))
             Assert.Equal(3000000000.0, Double.Parse(Instr.GetSetting("FREQ"), Globalization.CultureInfo.InvariantCulture))
+            Assert.True(WaitFor(Function() Math.Abs(Form.Apfreq1.GetVal() - 3000000000.0) < 1))
 
             n = Messages.Count
             Ui(Sub() mem.btnSaveFactoryDefaults.PerformClick())
@@ -229,6 +230,8 @@ Public Class InstrumentJobsTests
         Assert.True(WaitFor(Function() Not Form.apc.connected()))
         Dim bar = Find(Of FWBusyWin)()
         Assert.NotNull(bar)
+        Assert.False(Ui(Function() Form.Enabled))
+        Assert.True(WaitFor(Function() bar.pbProgress.Value > 0))
         ' Lets the progress bar run out at its next tick; it gives the window back.
         Ui(Sub() SetField("FwUpdateTimePassedS", 1000000.0))
         Assert.True(WaitFor(Function() Form.Enabled AndAlso Field("myFwBusyWin") Is Nothing))
