@@ -197,21 +197,29 @@ Public Class InstrumentJobsTests
     End Sub
 
     <Fact>
-    Public Sub ResetAndFactoryRestoreFromTheDeviceMenu()
+    Public Sub ResetSystemResetsTheInstrumentAndTheWindow()
         Connect()
         Instr.SetSetting("FREQ", "3e9")
+        Assert.True(WaitFor(Function() Math.Abs(Form.Apfreq1.GetVal() - 3000000000.0) < 1))
         Instr.ClearLog()
         AnswerYes(Sub() Form.ResetSystemToolStripMenuItem.PerformClick())
         Assert.True(Received("*RST"))
-        Assert.NotEqual("3000000000", Instr.GetSetting("FREQ"))
+        Dim freq = Function() Double.Parse(Instr.GetSetting("FREQ"), Globalization.CultureInfo.InvariantCulture)
+        Assert.NotEqual(3000000000.0, freq())
+        Assert.True(WaitFor(Function() Math.Abs(Form.Apfreq1.GetVal() - freq()) < 1))
+    End Sub
 
+    <Fact>
+    Public Sub RestoreFactorySettingsClearsEverySlotAndTheStoredLists()
+        Connect()
         Instr.ClearLog()
         Dim n = Messages.Count
         AnswerYes(Sub() Form.RestoreFactorySettingsToolStripMenuItem.PerformClick())
         Assert.True(Received("MEM:FILE:LIST:DEL ALL"))
         Assert.True(Received("MEM:FILE:CORR:FLAT:DEL ALL"))
         Assert.True(MessageAfter(n, "Factory Defaults Restored."))
-        Assert.Contains(Instr.Log, Function(l) l.Contains("SDS999"))
+        Assert.Contains(Instr.Log, Function(l) l = "SDS0")
+        Assert.Contains(Instr.Log, Function(l) l = "SDS999")
     End Sub
 
     ' ---------------------------------------------------------------- maintenance and information
@@ -425,8 +433,9 @@ Public Class InstrumentJobsTests
            End Sub)
         Assert.True(MessageAfter(n, "Please select a settings memory first"))
 
-        ' Network settings: a malformed manual address is refused and the LAN is not restarted.
-        Ui(Sub() Form.btnnetconf.PerformClick())
+        ' Network settings (from the Device menu): a malformed manual address is refused and the
+        ' LAN is not restarted.
+        Ui(Sub() Form.NetworkSettingsToolStripMenuItem.PerformClick())
         Dim net = Find(Of ethconf)()
         Assert.True(WaitFor(Function() net.tbIp.Text = "127.0.0.1"))
         n = Messages.Count
