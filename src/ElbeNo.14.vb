@@ -153,13 +153,16 @@ Partial Public Class ElbeNo
                 Next
             End If
             ' Auto-selects the first listed device only when no remembered device was found and
-            ' autoconnect is on.
+            ' autoconnect is on; a remembered device that was found is selected and connected.
             If lastFoundDevInList = -1 Then
                 If AutoconnectToolStripMenuItem.Checked Then
                     If lv1.Items.Count > 0 Then
                         lv1.Items(0).Selected = True
                     End If
                 End If
+            Else
+                lv1.Items(lastFoundDevInList).Selected = True
+                lv1_Select(Nothing, Nothing)
             End If
 
             ' Adjust margin of status_text to be somewhere between port text field and form left edge
