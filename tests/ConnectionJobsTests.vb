@@ -258,7 +258,14 @@ Public Class ConnectionJobsTests
         Finally
             If win IsNot Nothing AndAlso Not win.IsDisposed Then Ui(Sub() win.Close())
             Disconnected()
-            Ui(Sub() ps.write_default_port("18"))
+            Ui(Sub()
+                   ps.write_default_port("18")
+                   Dim path = CStr(Field("my_application_path"))
+                   Dim sd = Global.ElbeNo.SerializationHelper.getSerialData(path)
+                   Global.ElbeNo.SerializationHelper.writeToFile(sd, "tool", "default_network_interface_index", "-1")
+                   Global.ElbeNo.SerializationHelper.setSerialData(sd, path)
+               End Sub)
+            Run("readDefaultNetworkInterfaceSetting")
         End Try
     End Sub
 
