@@ -288,7 +288,8 @@ Public Class ConnectionJobsTests
             WhenIdle(Sub() Form.combobox_SelectedChannel.SelectedIndex = 1)
             Assert.True(WaitFor(Function() two.Execute("SOUR:SEL?") = "2"), "channel 2 not selected")
             Assert.True(WaitFor(Function() two.Log.Contains("DIAG:CONF?")), "options not read again")
-            Assert.Equal(1, Ui(Function() Form.combobox_SelectedChannel.SelectedIndex))
+            ' The options read again rebuild the selector; the polled SOUR:SEL? sets it to channel 2.
+            Assert.True(WaitFor(Function() Form.combobox_SelectedChannel.SelectedIndex = 1))
 
             ' Switched at the instrument: the polled SOUR:SEL? moves the selector.
             two.Execute("SOUR:SEL 1")
