@@ -124,8 +124,6 @@ Partial Public Class ElbeNo
             Dim th1 As New System.Threading.Thread(AddressOf startUpdateSearch)
             th1.Start()
         End If
-        ' The search thread Invokes on the form, so it also starts once the handle exists.
-        Me.autoSearch()
 
         ' To avoid that GUI_Shown() is executed twice
         GUI_Shown(Nothing, Nothing)
@@ -138,6 +136,9 @@ Partial Public Class ElbeNo
     Private Sub GUI_Shown(ByVal sender As Object, ByVal e As System.EventArgs)
         If WasValidatedOnce = False Then
             search_devices()
+            ' The search thread Invokes on the form, so it starts once the handle exists and the
+            ' first list is shown.
+            Me.autoSearch()
             'Looks for a device MAC that was found earlier
             Dim lastFoundDevInList As Integer = FindMACInList()
             ' AutoResizeColumns needs the list view handle. With ColumnContent called last, each

@@ -96,8 +96,15 @@ Public Module Gui
         Assert.True(Received("STAT:QUES:COND?", 20), "no polling")
     End Sub
 
+    ''' <summary>Disconnects while the comm thread is idle: under Mono, closing while a callback
+    ''' waits for the UI thread can hang the join of the comm thread.</summary>
     Public Sub Disconnect()
-        If Ui(Function() Form.apc.connected()) Then Run("CloseConnection", False)
+        Assert.True(WaitFor(Function()
+                                If Not Form.apc.connected() Then Return True
+                                If Form.apc.Busy Then Return False
+                                Run("CloseConnection", False)
+                                Return True
+                            End Function), "the comm thread was never idle")
     End Sub
 
     Private Sub CloseMessageBoxes(ByVal state As Object)
