@@ -66,9 +66,9 @@ Partial Public Class ElbeNo
         ' conflictsList. Otherwise both PM entries are cleared.
         If (attrVal(SettingsCategory.phase_modulation_settings, "enabled") = "1") And Not (conflictsList.Contains("PM INT") Or conflictsList.Contains("PM EXT")) Then
             setBtnStatus(True, btnPmStat)
-            ' This reads the shared FM/PM source radio. The block below then sets the PM source
-            ' radios from the settings and sets the entry again if the button is on.
-            If rbFmpmSourExt.Checked = True Then
+            ' The block below then sets the PM source radios from the settings and sets the entry
+            ' again if the button is on.
+            If rbPmExt.Checked = True Then
                 setSLM(SLMEnum.PM_EXT)
             Else
                 setSLM(SLMEnum.PM_INT)
@@ -390,8 +390,9 @@ Partial Public Class ElbeNo
     End Sub
 
     Private Sub pulmintwidthcb(ByVal result As ViStatus, ByVal rcvstr As String)
-
-
+        If result = VI_SUCCESS Then
+            Appulsewidth1.SetVal(StrToD(rcvstr) * 1000, True)
+        End If
     End Sub
 
     Private Sub pulmintwidthmincb(ByVal result As ViStatus, ByVal rcvstr As String)
@@ -403,7 +404,9 @@ Partial Public Class ElbeNo
     End Sub
 
     Private Sub pulmintpercb(ByVal result As ViStatus, ByVal rcvstr As String)
-
+        If result = VI_SUCCESS Then
+            appwPulmIntPer.SetVal(StrToD(rcvstr) * 1000, True)
+        End If
     End Sub
 
     Private Sub pulmintpermincb(ByVal result As ViStatus, ByVal rcvstr As String)
@@ -679,11 +682,11 @@ Partial Public Class ElbeNo
 
     Private Sub fmfreqmaxcb(ByVal result As ViStatus, ByVal rcvstr As String)
         If result = VI_SUCCESS Then
-            ' If tbFmPm is showing, tab index 1 is selected while the limits change, and tbFmPm is
+            ' If tbFM is showing, tab index 1 is selected while the limits change, and tbFM is
             ' selected again afterwards. The switch back happens even when rcvstr is empty.
             Dim switchback As Boolean = False
             If (tabs_front.TabCount <> 0) Then
-                If (tabs_front.SelectedTab.Name = "tbFmPm") Then
+                If (tabs_front.SelectedTab.Name = "tbFM") Then
 
                     tabs_front.SelectTab(1)
                     switchback = True
@@ -695,7 +698,7 @@ Partial Public Class ElbeNo
                 apFmPmFreq.DigitsInt = L10
                 apFmPmFreq.MaxVal = StrToD(rcvstr)
             End If
-            If switchback = True Then tabs_front.SelectTab("tbFmPm")
+            If switchback = True Then tabs_front.SelectTab("tbFM")
         End If
     End Sub
 

@@ -141,8 +141,7 @@ Partial Public Class ElbeNo
       If APConv.StrToB(rcvstr) And
        Not (conflictsList.Contains("PM INT") Or conflictsList.Contains("PM EXT")) Then
         setBtnOn(btnPmStat)
-        ' The SLM source comes from rbFmpmSourExt, not from rbPmExt.
-        If rbFmpmSourExt.Checked Then setSLM(SLMEnum.PM_EXT) Else setSLM(SLMEnum.PM_INT)
+        If rbPmExt.Checked Then setSLM(SLMEnum.PM_EXT) Else setSLM(SLMEnum.PM_INT)
       Else
         setBtnOff(btnPmStat)
       End If

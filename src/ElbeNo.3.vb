@@ -589,7 +589,7 @@ Partial Public Class ElbeNo
     ''' <summary>
     ''' The register value passed in is not used. Event polling stops first so the callback cannot
     ''' fire again. Then the device returns to fixed frequency with the trigger mode taken from the
-    ''' radio button, and CW ALC settings are reapplied.
+    ''' radio button, and CW ALC settings are reapplied. It also ends a finite chirp.
     ''' </summary>
     Private Sub SweFreqStopCb(ByVal StatOperEven As OPER_reg)
         apsinpoll.StopPollStatOperEven()
@@ -598,6 +598,8 @@ Partial Public Class ElbeNo
         CwAlcSettings()
         clearSLM(SLMEnum.SWE_FREQ)
         setBtnOff(btnsweep)
+        clearSLM(SLMEnum.CHIRP)
+        setBtnOff(btnChirpStart)
         ListEdit.Enabled = True
 
     End Sub

@@ -508,7 +508,7 @@ Partial Public Class ElbeNo
                 apc.AJob(New APQUERY("FREQ:SPAN?", AddressOf chirFreqSpanCb))
                 apc.AJob(New APQUERY("FREQ:CENT?", AddressOf chirFreqCentCb))
                 apc.AJob(New APQUERY("CHIR:TIME?", AddressOf chirFreqTimeCb))
-                apc.AJob(New APQUERY("CHIR:REP?", AddressOf chirpRepetitionPeriodCb))
+                apc.AJob(New APQUERY("CHIR:PER?", AddressOf chirpRepetitionPeriodCb))
                 apc.AJob(New APQUERY("CHIR:COUNT?", AddressOf chirCountCb))
                 apc.AJob(New APQUERY("CHIR:COUNT? MIN", AddressOf chirCountMinCb))
                 apc.AJob(New APQUERY("CHIR:COUNT? MAX", AddressOf chirCountMaxCb))
