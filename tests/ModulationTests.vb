@@ -336,4 +336,42 @@ Public Class ModulationTests
         Click(Form.rb_dme_filter_gauss)
         Assert.True(WaitFor(Function() Setting("DME:FILTer") = "GAUSS"))
     End Sub
+
+    ' ------------------------------------------------------------------ rules the jobs rest on
+
+    <Fact>
+    Public Sub PmStateAtConnectFollowsThePmSourceNotTheFmSource()
+        ' PM on from its internal source while FM takes the external one: switching PM off and
+        ' then choosing the PM external source must not switch PM on again.
+        Disconnect()
+        Instr.SetSetting("PM:STAT", "1")
+        Instr.SetSetting("PM:SOUR", "INT")
+        Instr.SetSetting("FM:SOUR", "EXT")
+        ShowTab(Form.tbPM)
+        Assert.True(WaitFor(Function() IsOn(Form.btnPmStat) AndAlso Form.rbFmpmSourExt.Checked AndAlso Form.rbPmInt.Checked))
+        Click(Form.btnPmStat)
+        Assert.True(WaitFor(Function() Setting("PM:STAT") = "0"))
+        Click(Form.rbPmExt)
+        Assert.True(WaitFor(Function() Setting("PM:SOUR") = "EXT"))
+        Assert.Equal("0", Setting("PM:STAT"))
+        Assert.False(IsOn(Form.btnPmStat))
+        Click(Form.rbPmInt)
+        Click(Form.rbFmpmSourInt)
+        Assert.True(WaitFor(Function() Setting("PM:SOUR") = "INT" AndAlso Setting("FM:SOUR") = "INT"))
+    End Sub
+
+    <Fact>
+    Public Sub FiniteChirpEndsAndCanBeStartedAgain()
+        ShowTab(Form.tbCHIRP)
+        Assert.True(Ui(Function() Form.rbTrigContOn.Checked AndAlso Form.rbTrigSourImm.Checked AndAlso Not Form.chirpCountInf.Checked))
+        For pass = 1 To 2
+            Instr.ClearLog()
+            Click(Form.btnChirpStart)
+            Assert.True(Received("FREQ:MODE CHIR"), "chirp not started, pass " & pass)
+            ' The stand-in ends the single chirp; the program returns to a fixed frequency.
+            Assert.True(Received("FREQ:MODE FIX"))
+            Assert.True(WaitFor(Function() Not IsOn(Form.btnChirpStart)))
+        Next
+        Assert.Equal("FIX", Setting("FREQ:MODE"))
+    End Sub
 End Class
