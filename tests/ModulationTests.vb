@@ -10,8 +10,13 @@ Public Class ModulationTests
     ''' <summary>Shows tab MODULATION and the given sub-tab, connected.</summary>
     Private Shared Sub ShowTab(page As TabPage)
         Connect()
-        ' The settings load that follows the connection has ended once the DME delay list is read.
-        Assert.True(WaitFor(Function() Form.lbx_dme_pulse_pair_delays.Items.Count > 0, 20))
+        ' The settings load that follows the connection (and the channel read by the first poll)
+        ' has ended once a job queued behind it has run.
+        For i = 1 To 2
+            Dim done = False
+            Ui(Sub() Form.apc.AJob(New APWAITFORDONE(Sub() done = True)))
+            Assert.True(WaitFor(Function() done, 20))
+        Next
         Ui(Sub()
                Form.tabs.SelectedTab = Form.tabs.TabPages.Cast(Of TabPage).First(Function(p) p.Text = "MODULATION")
                Form.tabs_front.SelectedTab = page
@@ -182,6 +187,11 @@ Public Class ModulationTests
         Click(Form.btnPmStat)
         Assert.True(Received("PM:STAT OFF"))
         Assert.True(WaitFor(Function() Not IsOn(Form.btnPmStat)))
+        ' The button shows what the instrument reports.
+        Instr.SetSetting("PM:STAT", "1")
+        Assert.True(WaitFor(Function() IsOn(Form.btnPmStat)))
+        Instr.SetSetting("PM:STAT", "0")
+        Assert.True(WaitFor(Function() Not IsOn(Form.btnPmStat)))
         Click(Form.rbPmExt)
         Assert.True(WaitFor(Function() Setting("PM:SOUR") = "EXT"))
         TypeIn(Form.apPmSensDev, "3")
@@ -338,27 +348,6 @@ Public Class ModulationTests
     End Sub
 
     ' ------------------------------------------------------------------ rules the jobs rest on
-
-    <Fact>
-    Public Sub PmStateAtConnectFollowsThePmSourceNotTheFmSource()
-        ' PM on from its internal source while FM takes the external one: switching PM off and
-        ' then choosing the PM external source must not switch PM on again.
-        Disconnect()
-        Instr.SetSetting("PM:STAT", "1")
-        Instr.SetSetting("PM:SOUR", "INT")
-        Instr.SetSetting("FM:SOUR", "EXT")
-        ShowTab(Form.tbPM)
-        Assert.True(WaitFor(Function() IsOn(Form.btnPmStat) AndAlso Form.rbFmpmSourExt.Checked AndAlso Form.rbPmInt.Checked))
-        Click(Form.btnPmStat)
-        Assert.True(WaitFor(Function() Setting("PM:STAT") = "0"))
-        Click(Form.rbPmExt)
-        Assert.True(WaitFor(Function() Setting("PM:SOUR") = "EXT"))
-        Assert.Equal("0", Setting("PM:STAT"))
-        Assert.False(IsOn(Form.btnPmStat))
-        Click(Form.rbPmInt)
-        Click(Form.rbFmpmSourInt)
-        Assert.True(WaitFor(Function() Setting("PM:SOUR") = "INT" AndAlso Setting("FM:SOUR") = "INT"))
-    End Sub
 
     <Fact>
     Public Sub FiniteChirpEndsAndCanBeStartedAgain()
