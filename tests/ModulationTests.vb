@@ -46,6 +46,15 @@ Public Class ModulationTests
            End Sub)
     End Sub
 
+    ' A DME read-back of the settings load still on its way may overwrite a first entry.
+    Private Shared Function Sticks(c As Control, text As String, header As String, expected As String) As Boolean
+        For i = 1 To 5
+            TypeIn(c, text)
+            If WaitFor(Function() Setting(header) = expected, 2) Then Return True
+        Next
+        Return False
+    End Function
+
     Private Shared Function Setting(header As String) As String
         Return Instr.GetSetting(header)
     End Function
@@ -321,10 +330,8 @@ Public Class ModulationTests
     <Fact>
     Public Sub DmeSendsPulseShapeFilterStateAndDelays()
         ShowTab(Form.tab_dme)
-        TypeIn(Form.input_pulse_width, "4")
-        Assert.True(WaitFor(Function() Setting("DME:PWIDth") = "4E-06"))
-        TypeIn(Form.input_pulse_pair_spacing, "36")
-        Assert.True(WaitFor(Function() Setting("DME:PSPAcing") = "3.6E-05"))
+        Assert.True(Sticks(Form.input_pulse_width, "4", "DME:PWIDth", "4E-06"))
+        Assert.True(Sticks(Form.input_pulse_pair_spacing, "36", "DME:PSPAcing", "3.6E-05"))
         Click(Form.rb_dme_filter_cos)
         Assert.True(WaitFor(Function() Setting("DME:FILTer") = "COS"))
         Click(Form.btn_dme_state)
