@@ -18,7 +18,7 @@ Partial Public Class ElbeNo
     ''' </summary>
     Private Sub SetLanguage(language As String)
         ' Проверяем язык и устанавливаем текст в соответствии с выбранным языком:
-        If language Is "English" Then 'если выбраный язык Английский  то:
+        If language = "English" Then 'если выбраный язык Английский  то:
 
             ' Установка текста для элементов интерфейса на английском языке
             Me.ToolStripMenuItem_Language.Text = "Language"
@@ -692,10 +692,10 @@ Partial Public Class ElbeNo
             Me.InteractiveIO_ToolStripItem.Text = "Interactive IO          Ctrl+I"
 
         End If
-        ' This is a separate If, not ElseIf, and it uses the same reference comparison as the
-        ' English check. One argument can match at most one of the two literals, so at most one
+        ' This is a separate If, not ElseIf, and it uses the same comparison as the English
+        ' check. One argument can match at most one of the two literals, so at most one
         ' branch runs per call.
-        If language Is "русский" Then 'если выбраный язык Русский  то:
+        If language = "русский" Then 'если выбраный язык Русский  то:
 
             'MultiLanguage
             ' Установка текста для элементов интерфейса на Рускком языке

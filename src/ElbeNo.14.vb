@@ -805,9 +805,6 @@ Partial Public Class ElbeNo
         SerializationHelper.writeToFile(serialSettings, "tool", "tab2", sweepTabGroup.SelectedIndex.ToString)
 
         'Reference
-        SerializationHelper.writeToFile(serialSettings, "tool", "tab", tbTrigDel.Text)
-        SerializationHelper.writeToFile(serialSettings, "tool", "tab", tbTrigDel.Text)
-        SerializationHelper.writeToFile(serialSettings, "tool", "tab", tbTrigDel.Text)
 
         ' Only the checked reference option is written. If none is checked, the previously stored
         ' "ref" value remains.

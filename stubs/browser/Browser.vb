@@ -1,0 +1,15 @@
+' Stand-in for the system's web browser. Called as "xdg-open <address> [arguments]" (the name Mono
+' looks for on PATH when a program opens an address), it opens nothing: it appends one line, the
+' address and any arguments, to the file named by BROWSER_STANDIN_LOG (default: opened.txt beside it).
+Imports System.IO
+
+Module Program
+    Function Main(ByVal args As String()) As Integer
+        Dim logFile = Environment.GetEnvironmentVariable("BROWSER_STANDIN_LOG")
+        If String.IsNullOrEmpty(logFile) Then
+            logFile = Path.Combine(Path.GetDirectoryName(GetType(Program).Assembly.Location), "opened.txt")
+        End If
+        File.AppendAllText(logFile, String.Join(" ", args) & Environment.NewLine)
+        Return 0
+    End Function
+End Module
