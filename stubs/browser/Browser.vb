@@ -1,6 +1,7 @@
-' Stand-in for the system's web browser. Called as "xdg-open <address> [arguments]" (the name Mono
-' looks for on PATH when a program opens an address), it opens nothing: it appends one line, the
-' address and any arguments, to the file named by BROWSER_STANDIN_LOG (default: opened.txt beside it).
+' Stand-in for the system's web browser. Mono's Help.ShowHelp runs the program named by
+' MONO_HELP_VIEWER with the address; Process.Start of an address runs the first xdg-open on PATH
+' (a copy of this program, see browser.vbproj). It opens nothing: it appends one line, the address
+' and any arguments, to the file named by BROWSER_STANDIN_LOG (default: opened.txt beside it).
 Imports System.IO
 
 Module Program
