@@ -132,7 +132,7 @@ Partial Public Class ElbeNo
         Dim currId As Integer = System.Diagnostics.Process.GetCurrentProcess.Id
         Dim mythreads As ProcessThreadCollection = System.Diagnostics.Process.GetCurrentProcess.Threads
         For Each x As ProcessThread In mythreads
-            x.Dispose()
+            x?.Dispose()
         Next
         If Not killAll Then
             System.Diagnostics.Process.GetCurrentProcess().Kill()
