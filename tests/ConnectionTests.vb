@@ -11,6 +11,33 @@ Public Class ConnectionTests
         Assert.StartsWith("Scan", Ui(Function() Form.btnfind.Text.Replace("&", "")))
     End Sub
 
+    ''' <summary>The program started as a user starts it; File > Exit clicked with xdotool.</summary>
+    <Fact>
+    Public Sub FileExitEndsTheProgram()
+        Dim psi As New Diagnostics.ProcessStartInfo("mono", """" & IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "ElbeNo.exe") & """") With {.UseShellExecute = False}
+        psi.EnvironmentVariables("AP_COMM_FIND_TARGETS") = "127.0.0.1:1"
+        Dim before = Xdo("search --name SIGNAL")
+        Using p = Diagnostics.Process.Start(psi)
+            Dim win As String = Nothing
+            Assert.True(WaitFor(Function()
+                                    win = Xdo("search --onlyvisible --name SIGNAL").FirstOrDefault(Function(w) Not before.Contains(w))
+                                    Return win IsNot Nothing
+                                End Function, 30), "the program's window did not show")
+            Xdo("mousemove --window " & win & " 30 12 click 1")
+            Threading.Thread.Sleep(500)
+            Xdo("mousemove --window " & win & " 61 138 click 1")
+            Assert.True(p.WaitForExit(20000), "the program is still running")
+        End Using
+    End Sub
+
+    Private Shared Function Xdo(ByVal args As String) As String()
+        Using x = Diagnostics.Process.Start(New Diagnostics.ProcessStartInfo("xdotool", args) With {.UseShellExecute = False, .RedirectStandardOutput = True})
+            Dim output = x.StandardOutput.ReadToEnd()
+            x.WaitForExit()
+            Return output.Split({ControlChars.Lf}, StringSplitOptions.RemoveEmptyEntries)
+        End Using
+    End Function
+
     <Fact>
     Public Sub ScanListsTheStandInAndConnectByAddressPolls()
         Disconnect()
