@@ -1241,6 +1241,7 @@ Partial Public Class ElbeNo
         '
         'GroupBox8
         '
+        Me.GroupBox8.Controls.Add(Me.debugAPSINComm)
         Me.GroupBox8.Controls.Add(Me.Button8)
         Me.GroupBox8.Controls.Add(Me.Label129)
         Me.GroupBox8.Controls.Add(Me.Button9)

@@ -121,7 +121,7 @@ Partial Public Class ElbeNo
         apsinpoll.PollSystErr = cbPollSystErr.Checked
     End Sub
 
-    Private Sub debugAPSINComm_Click(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub debugAPSINComm_Click(ByVal sender As Object, ByVal e As EventArgs) Handles debugAPSINComm.Click
         apc.DebugOpen()
     End Sub
 
@@ -217,7 +217,11 @@ Partial Public Class ElbeNo
     End Sub
 
     Sub sendFileCb(ByVal result As ViStatus)
-
+        If result = VI_SUCCESS Then
+            MsgBox(LanguageHelper.getStringInCurrentLanguage("File sent"))
+        Else
+            MsgBox(LanguageHelper.getStringInCurrentLanguage("Error sending file - ") + APConv.ToStr(CInt(result)), MsgBoxStyle.Critical, LanguageHelper.getStringInCurrentLanguage("SIGNAL GENERATOR error"))
+        End If
     End Sub
 
     Private Sub btnReceiveFile_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnReceiveFile.Click
@@ -231,7 +235,11 @@ Partial Public Class ElbeNo
     End Sub
 
     Sub receiveFileCb(ByVal result As ViStatus)
-
+        If result = VI_SUCCESS Then
+            MsgBox(LanguageHelper.getStringInCurrentLanguage("File received"))
+        Else
+            MsgBox(LanguageHelper.getStringInCurrentLanguage("Error receiving file - ") + APConv.ToStr(CInt(result)), MsgBoxStyle.Critical, LanguageHelper.getStringInCurrentLanguage("SIGNAL GENERATOR error"))
+        End If
     End Sub
 
 
