@@ -223,8 +223,6 @@ Partial Public Class ElbeNo
     End Sub
 
     Private Sub btnCalUpload_Click(sender As Object, e As EventArgs) Handles btnCalUpload.Click
-        ' Polling stays suspended for the whole upload and is resumed in sendCalCallback.
-        apsinpoll.susp()
         Dim pth As String
         ProgressObj = New Progress()
 
@@ -257,6 +255,8 @@ Partial Public Class ElbeNo
                                 End If
                             End Try
                         End While
+                        ' Polling stays suspended for the whole upload and is resumed in sendCalCallback.
+                        apsinpoll.susp()
                         sweepwin.Show(ProgressObj, FILEDIR.SEND)
                         ' Socket timeout for the transfer. sendCalCallback sets it back to 12000
                         ' ms when the write ends, whatever the outcome.
@@ -333,7 +333,6 @@ Partial Public Class ElbeNo
     Private Sub btnSynthlutUpload_Click(sender As Object, e As EventArgs) Handles btnSynthlutUpload.Click
         ProgressObj = New Progress()
 
-        apsinpoll.susp()
         If apc.connected Then
             If Not GuiVersion = GUIVERSIONS.DEBUG And compareFirmwareVersion(device_list.Device(device_list.getConDev()).FirmwareVersion, "0.4.33") Then
                 MsgBox(LanguageHelper.getStringInCurrentLanguage("Please update firmware first!"))
@@ -360,6 +359,7 @@ Partial Public Class ElbeNo
                             End Try
                         End While
 
+                        apsinpoll.susp()
                         ' Reads the device error queue before the table write is queued. The reply
                         ' only goes to the console.
                         apc.AJob(New APQUERY("SYST:ERR:ALL?", New APQUERY.CallbackDel(AddressOf queryErrorQueueCallback)))
@@ -427,7 +427,6 @@ Partial Public Class ElbeNo
     End Sub
 
     Private Sub btnAttCal_Click(sender As Object, e As EventArgs) Handles btnAttCalUpload.Click
-        apsinpoll.susp()
         Dim pth As String
         ProgressObj = New Progress()
 
@@ -450,6 +449,7 @@ Partial Public Class ElbeNo
                             End If
                         End Try
                     End While
+                    apsinpoll.susp()
                     sweepwin.Show(ProgressObj, FILEDIR.SEND)
                     ' The timeout is set as a queued job ahead of the write rather than directly
                     ' on the socket. The callback queues the same 12000 ms again.

@@ -13,7 +13,20 @@ Public Class DebugVersionFixture
         ElbeNo.ElbeNo.GuiVersion = ElbeNo.ElbeNo.GUIVERSIONS.DEBUG
         Run("recolerGui")
         Run("loadAndDisTabs")
+        Ui(Sub() ShowPage(Form.btnConnectTo))
+        Instr.ClearLog()
         Connect()
+        Settle()
+    End Sub
+
+    ''' <summary>Waits until the device set-up (run twice by the connection chain, and again when
+    ''' the model goes back to Auto) has settled into plain polling.</summary>
+    Public Shared Sub Settle()
+        Assert.True(WaitFor(Function()
+                                Dim l = Instr.Log
+                                Dim setup = Array.FindLastIndex(l, Function(x) x.StartsWith("DIAG:CONF?") OrElse x.StartsWith("SYST:COMM:"))
+                                Return l.Skip(setup + 1).Count(Function(x) x.StartsWith("STAT:QUES:COND?")) >= 3
+                            End Function, 30), "device set-up not settled")
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
@@ -21,6 +34,16 @@ Public Class DebugVersionFixture
         ElbeNo.ElbeNo.GuiVersion = ElbeNo.ElbeNo.GUIVERSIONS.STANDARD
         Run("recolerGui")
         Run("loadAndDisTabs")
+        Ui(Sub() ShowPage(Form.btnConnectTo))
+    End Sub
+
+    ''' <summary>Selects the tab pages that hold control, as a user does before using it.</summary>
+    Public Shared Sub ShowPage(ByVal control As Control)
+        Dim c = control
+        While c IsNot Nothing
+            If TypeOf c Is TabPage Then CType(c.Parent, TabControl).SelectedTab = CType(c, TabPage)
+            c = c.Parent
+        End While
     End Sub
 End Class
 
@@ -37,35 +60,31 @@ Public Class ServiceTests
         Instr.ClearLog()
     End Sub
 
-    ''' <summary>Selects the tab pages that hold control, as a user does before using it.</summary>
-    Private Shared Sub ShowPage(ByVal control As Control)
-        Dim c = control
-        While c IsNot Nothing
-            If TypeOf c Is TabPage Then CType(c.Parent, TabControl).SelectedTab = CType(c, TabPage)
-            c = c.Parent
-        End While
-    End Sub
-
     Private Shared Sub Click(ByVal button As Button)
         Ui(Sub()
-               ShowPage(button)
+               DebugVersionFixture.ShowPage(button)
                button.PerformClick()
            End Sub)
     End Sub
 
-    ''' <summary>Starts a job that opens a file dialog (without waiting for it) and picks file there.</summary>
+    ''' <summary>Starts a job that opens a file dialog (without waiting for it) and picks file there
+    ''' (cancels the dialog when file is Nothing).</summary>
     Private Shared Sub StartAndPick(ByVal job As Action, ByVal dialog As FileDialog, ByVal file As String)
         Ui(Sub() Form.BeginInvoke(job))
         Dim dlgForm = GetType(CommonDialog).GetField("form", Flags)
         Assert.True(WaitFor(Function() CType(dlgForm.GetValue(dialog), Form).Visible), "no file dialog " & LastMessage())
         Ui(Sub()
+               If file Is Nothing Then
+                   CType(GetType(FileDialog).GetField("cancelButton", Flags).GetValue(dialog), Button).PerformClick()
+                   Return
+               End If
                CType(GetType(FileDialog).GetField("fileNameComboBox", Flags).GetValue(dialog), ComboBox).Text = file
                CType(GetType(FileDialog).GetField("openSaveButton", Flags).GetValue(dialog), Button).PerformClick()
            End Sub)
     End Sub
 
     Private Shared Sub ClickAndPick(ByVal button As Button, ByVal dialog As FileDialog, ByVal file As String)
-        Ui(Sub() ShowPage(button))
+        Ui(Sub() DebugVersionFixture.ShowPage(button))
         StartAndPick(AddressOf button.PerformClick, dialog, file)
     End Sub
 
@@ -95,6 +114,12 @@ Public Class ServiceTests
         Assert.False(Ui(Function() Form.sweepwin.Visible))
     End Sub
 
+    ''' <summary>The stand-in keeps the block that followed command, and it is the file.</summary>
+    Private Shared Function SameBlock(ByVal file As String, ByVal command As String) As Boolean
+        Dim b = Instr.GetBlock(command)
+        Return b IsNot Nothing AndAlso IO.File.ReadAllBytes(file).SequenceEqual(b)
+    End Function
+
     Private Shared Function SameFile(ByVal a As String, ByVal b As String) As Boolean
         Return IO.File.Exists(b) AndAlso IO.File.ReadAllBytes(a).SequenceEqual(IO.File.ReadAllBytes(b))
     End Function
@@ -103,9 +128,8 @@ Public Class ServiceTests
     Public Sub CalibrationTableUploadAndDownload()
         Dim file = NewFile("cal.csv")
         ClickAndPick(Form.btnCalUpload, Form.opf1, file)
+        Assert.True(WaitFor(Function() SameBlock(file, "DIAG:CAL:WRITE"), 20))
         ProgressDone()
-        Assert.True(Received("diag:cal:write"))
-        Assert.Equal(IO.File.ReadAllBytes(file), Instr.GetBlock("DIAG:CAL:WRITE"))
 
         Dim back = Fresh("cal-back.csv")
         ClickAndPick(Form.btnCalDownload, Form.sfd1, back)
@@ -117,9 +141,8 @@ Public Class ServiceTests
     Public Sub SynthesizerLutUploadAndDownload()
         Dim file = NewFile("lut.csv")
         ClickAndPick(Form.btnSynthlutUpload, Form.opf1, file)
+        Assert.True(WaitFor(Function() SameBlock(file, "DIAG:LUT:WRITE"), 20))
         ProgressDone()
-        Assert.True(Received("diag:lut:write"))
-        Assert.Equal(IO.File.ReadAllBytes(file), Instr.GetBlock("DIAG:LUT:WRITE"))
 
         ' The designer builds "Synth LUT download" disabled.
         Dim back = Fresh("lut-back.csv")
@@ -134,11 +157,19 @@ Public Class ServiceTests
         ' The window's constructor hides "Upload Attenuation Table".
         Dim file = NewFile("att.csv")
         RunAndPick("btnAttCal_Click", Form.opf1, file)
+        Assert.True(WaitFor(Function() SameBlock(file, "tcas/"), 20))
         ProgressDone()
-        Assert.True(Received("tcas/"))
-        Assert.Equal(IO.File.ReadAllBytes(file), Instr.GetBlock("tcas/"))
         Instr.ClearLog()
         Assert.True(Received("STAT:QUES:COND?"), "polling not resumed")
+    End Sub
+
+    <Fact>
+    Public Sub CancelledUploadsKeepPolling()
+        ClickAndPick(Form.btnCalUpload, Form.opf1, Nothing)
+        ClickAndPick(Form.btnSynthlutUpload, Form.opf1, Nothing)
+        RunAndPick("btnAttCal_Click", Form.opf1, Nothing)
+        Instr.ClearLog()
+        Assert.True(Received("STAT:QUES:COND?"), "polling stopped after a cancelled upload")
     End Sub
 
     <Fact>
@@ -276,6 +307,8 @@ Public Class ServiceTests
            End Sub)
         Assert.True(Received("SYST:ERR:ALL?"))
         Assert.True(WaitFor(Function() Not Form.cb20g.Checked AndAlso Not Form.cbModelPE.Checked AndAlso Not Form.cb20g.Enabled))
+        Assert.True(Received("DIAG:CONF?"))
+        DebugVersionFixture.Settle()
     End Sub
 
     <Fact>
@@ -306,7 +339,7 @@ Public Class ServiceTests
 
     <Fact>
     Public Sub CommunicationMonitorShowsTheJobQueue()
-        Ui(Sub() ShowPage(Form.debugAPSINComm))
+        Ui(Sub() DebugVersionFixture.ShowPage(Form.debugAPSINComm))
         Assert.Same(Form.debugAPSINComm, Ui(Function() Form.GroupBox8.GetChildAtPoint(New Drawing.Point(110, 25))))
         Click(Form.debugAPSINComm)
         Assert.True(WaitFor(Function() Application.OpenForms.OfType(Of commdebug)().Any(Function(f) f.Visible)), "no monitor")
