@@ -191,7 +191,7 @@ Public Class allCom
     Public Function apsin_sock_putfile(ByVal sock_id As Integer, ByVal path As Byte(), ByRef progress As Double) As ViStatus Implements comInterface.apsin_sock_putfile
         progress = 0.5
         Dim stat As ViStatus
-        stat = stat = ap_comm_writeBlockFile_apHeader(sock_id, path)
+        stat = ap_comm_writeBlockFile_apHeader(sock_id, path)
         progress = 1
         Return stat
     End Function

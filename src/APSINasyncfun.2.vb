@@ -162,7 +162,7 @@ Public Class WRITEFILETOFILE
 
     Sub New(ByVal sndStr As String, ByVal Path As String, ByVal p_obj As Progress, ByVal Callback As CallbackDel)
         sndBuf = System.Text.Encoding.Default.GetBytes(sndStr + System.Environment.NewLine)
-        Me.Path = System.Text.Encoding.Default.GetBytes(Path)
+        Me.Path = System.Text.Encoding.Default.GetBytes(Path & vbNullChar)
         Me.p_obj = p_obj
         Me.Callback = Callback
         Me.Result = ViStatus.VI_ERROR_SYSTEM_ERROR
@@ -225,7 +225,7 @@ Public Class READFILETOFILE
 
     Sub New(ByVal sndStr As String, ByVal Path As String, ByVal p_obj As Progress, ByVal Callback As CallbackDel)
         sndBuf = System.Text.Encoding.Default.GetBytes(sndStr + System.Environment.NewLine)
-        Me.Path = System.Text.Encoding.Default.GetBytes(Path)
+        Me.Path = System.Text.Encoding.Default.GetBytes(Path & vbNullChar)
         Me.p_obj = p_obj
         Me.Callback = Callback
         Me.Result = ViStatus.VI_ERROR_SYSTEM_ERROR
