@@ -124,10 +124,10 @@ Public Class allCom
             ap_comm_loadVisa()
         End If
 
-        Dim str As Byte() = System.Text.Encoding.Default.GetBytes(address)
+        Dim str As Byte() = System.Text.Encoding.Default.GetBytes(address & vbNullChar)
 
         If Not address.Contains("USB") And Not address.Contains("GPIB") Then
-            str = System.Text.Encoding.Default.GetBytes(address + ":" + port.ToString())
+            str = System.Text.Encoding.Default.GetBytes(address + ":" + port.ToString() & vbNullChar)
         End If
 
         Dim ret As Integer = ap_comm_open(str, 2000, sock_id)
@@ -284,11 +284,11 @@ Public Class allCom
 
     Public Function send_binary(ByVal sock_id As Integer, ByVal filename As String) As Integer Implements comInterface.send_binary
         Dim buffer() As Byte = System.Text.Encoding.Default.GetBytes(filename)
-        Return ap_comm_writeBlockFile_apHeader(sock_id, System.Text.Encoding.Default.GetBytes(filename))
+        Return ap_comm_writeBlockFile_apHeader(sock_id, System.Text.Encoding.Default.GetBytes(filename & vbNullChar))
     End Function
 
     Public Function get_binary(ByVal sock_id As Integer, ByVal filename As String) As Integer Implements comInterface.get_binary
-        Dim buffer() As Byte = System.Text.Encoding.Default.GetBytes(filename)
+        Dim buffer() As Byte = System.Text.Encoding.Default.GetBytes(filename & vbNullChar)
 
         Return ap_comm_readBlockFile(sock_id, Nothing, buffer)
     End Function
