@@ -4,9 +4,9 @@ Partial Public Class ElbeNo
     Private Sub setChannelSettings()
         ' Any value other than "1", including an empty one, shows RF off.
         If uFunc.attrVal(SettingsCategory.channel_settings, "rf_enabled") = "1" Then
-            setBtnStatus(True, btnrfonoff) 'True means it is turned on
+            setRFBtnOn(btnrfonoff)
         Else
-            setBtnStatus(False, btnrfonoff) 'False means it is turned off
+            setRFBtnOff(btnrfonoff)
         End If
         If uFunc.attrVal(SettingsCategory.channel_settings, "vref_supported") = "1" Then
             Me.rbRefSlave.Visible = True
@@ -283,7 +283,7 @@ Partial Public Class ElbeNo
         tbTrigECO.Text = uFunc.attrVal(SettingsCategory.trigger_settings, "event_count")
         Dim delay_use As Double
         Try
-            delay_use = CType(uFunc.attrVal(SettingsCategory.trigger_settings, "trigger_delay") = "1", Integer)
+            delay_use = CType(uFunc.attrVal(SettingsCategory.trigger_settings, "trigger_delay"), Double)
         Catch ex As System.Exception
             delay_use = 0.0
         End Try

@@ -166,7 +166,7 @@ Partial Public Class ElbeNo
     ''' Opening the reference tab queues reference queries; the second source is queried only on
     ''' dual devices.
     ''' </summary>
-    Private Sub tabs_Selected(ByVal sender As Object, ByVal e As TabControlEventArgs)
+    Private Sub tabs_Selected(ByVal sender As Object, ByVal e As TabControlEventArgs) Handles tabs.Selected
         If tabs.SelectedTab.Name = "tbReference" Then
             apc.AJob(New APQUERY("ROSC:EXT:FREQ?", AddressOf QueryRefFreqCallback))
             apc.AJob(New APQUERY("ROSC:SOUR?", AddressOf QueryRefSourCallback))

@@ -258,8 +258,8 @@ Partial Public Class ElbeNo
         End If
     End Sub
     Private Sub rbLfoSourLfg_update(state As Boolean) Handles apsinpoll.source_lfg_changed
-        ' The LFG settings group is disabled while the state reported by the poll is true.
-        gbLfoLfg.Enabled = Not state
+        ' The LFG settings group is enabled only while the polled source is the LF generator.
+        gbLfoLfg.Enabled = state
     End Sub
 
     Private Sub apLfoFreq_ValueChanged() Handles apLfoFreq.ValueChanged
