@@ -6,8 +6,8 @@ Imports System.Reflection
 Public Module CwInput
     ''' <summary>Types text into an apcontrol entry field and presses Enter.</summary>
     Public Sub TypeInto(ByVal entry As Control, ByVal text As String)
+        Settle(Ui(Function() Reveal(entry)))
         Ui(Sub()
-               Reveal(entry)
                Assert.True(entry.Visible AndAlso entry.Enabled, entry.Name & " cannot be typed into")
                Dim box = entry.Controls("txtValue")
                box.Text = text
@@ -16,17 +16,37 @@ Public Module CwInput
     End Sub
 
     ''' <summary>Brings the tab pages that hold a control to the front (on the UI thread).</summary>
-    Private Sub Reveal(ByVal c As Control)
+    Private Function Reveal(ByVal c As Control) As Boolean
+        Dim changed = False
         While c IsNot Nothing
-            If TypeOf c Is TabPage Then CType(c.Parent, TabControl).SelectedTab = CType(c, TabPage)
+            If TypeOf c Is TabPage AndAlso CType(c.Parent, TabControl).SelectedTab IsNot c Then
+                CType(c.Parent, TabControl).SelectedTab = CType(c, TabPage)
+                changed = True
+            End If
             c = c.Parent
         End While
+        Return changed
+    End Function
+
+    Private current As Instrument.InstrumentServer
+
+    ''' <summary>After a tab was brought to the front, waits until what it reads back has been
+    ''' answered and shown (two poll rounds), as a user looks at the tab before using it.</summary>
+    Private Sub Settle(ByVal tabChanged As Boolean)
+        If tabChanged Then PollRounds()
+    End Sub
+
+    ''' <summary>Waits for two poll rounds, so what was sent has been read back and shown.</summary>
+    Public Sub PollRounds()
+        If current Is Nothing OrElse Not Ui(Function() Form.apc.connected()) Then Return
+        Dim n = current.Log.Count(Function(l) l = "SYST:ERR:ALL?")
+        WaitFor(Function() current.Log.Count(Function(l) l = "SYST:ERR:ALL?") >= n + 2, 5)
     End Sub
 
     ''' <summary>Clicks a button, check box or radio button as the mouse does: its tab shown, the focus on it.</summary>
     Public Sub Press(ByVal b As ButtonBase)
+        Settle(Ui(Function() Reveal(b)))
         Ui(Sub()
-               Reveal(b)
                Assert.True(b.Visible AndAlso b.Enabled, b.Name & " cannot be clicked")
                b.Focus()
                If TypeOf b Is CheckBox Then
@@ -64,25 +84,25 @@ Public Module CwInput
     ''' <summary>Connects (to Instr, or to another stand-in) and waits until the settings the program
     ''' reads at connect are shown, as a user waits before using the window.</summary>
     Public Sub Ready(Optional ByVal server As Instrument.InstrumentServer = Nothing)
-        If server Is Nothing Then
-            Connect()
-            server = Instr
-        Else
-            ConnectTo(server)
-        End If
-        Dim sw = Diagnostics.Stopwatch.StartNew()
-        While sw.Elapsed.TotalSeconds < 15
-            Dim lines = server.Log.ToList()
-            Dim conf = lines.LastIndexOf("DIAG:CONF?")
-            If Not lines.Contains("*IDN?") OrElse (lines.Where(Function(l) l = "DIAG:CONF?").Count() >= 2 AndAlso lines.Skip(conf).Count(Function(l) l = "STAT:QUES:COND?") >= 2) Then Exit While
-            Threading.Thread.Sleep(50)
-        End While
+        Dim stand = If(server, Instr)
+        Dim before = stand.Log.Length
+        If Not Ui(Function() Form.apc.connected()) Then ShowTab(Form.tbctrl)
+        If server Is Nothing Then Connect() Else ConnectTo(server)
+        current = stand
+        WaitFor(Function()
+                    Dim lines = stand.Log.Skip(before).ToList()
+                    If Not lines.Contains("*IDN?") Then Return True
+                    Dim conf = lines.LastIndexOf("DIAG:CONF?")
+                    Return lines.Where(Function(l) l = "DIAG:CONF?").Count() >= 2 AndAlso lines.Skip(conf).Count(Function(l) l = "STAT:QUES:COND?") >= 2
+                End Function, 15)
     End Sub
 
     ''' <summary>Disconnects once the poll has stopped and the queued jobs are done: closing while the
-    ''' comm thread waits in a callback hangs under Mono (the thread is not aborted).</summary>
+    ''' comm thread waits in a callback hangs under Mono (the thread is not aborted), and the
+    ''' REFERENCE tab, when it is selected while the tabs are removed at close, queues queries.</summary>
     Public Sub Quiet()
         If Not Ui(Function() Form.apc.connected()) Then Return
+        ShowTab(Form.tbctrl)
         Ui(Sub() Form.apsinpoll.Halt())
         WaitFor(Function() Not Form.apc.Busy)
         Disconnect()
@@ -91,6 +111,7 @@ Public Module CwInput
     ''' <summary>Connects by typed address and port to another stand-in than Instr.</summary>
     Public Sub ConnectTo(ByVal server As Instrument.InstrumentServer)
         Quiet()
+        ShowTab(Form.tbctrl)
         Ui(Sub()
                Form.tbIPAddr.Text = "127.0.0.1"
                Form.tbPort.Text = server.Port.ToString()
@@ -107,6 +128,13 @@ End Module
 
 ''' <summary>The CW and CW DUAL jobs through the real main window against the stand-in.</summary>
 Public Class CwTests
+    Implements IDisposable
+
+    ''' <summary>Each test leaves the CONTROL tab shown, where the tests of other classes connect.</summary>
+    Public Sub Dispose() Implements IDisposable.Dispose
+        ShowTab(Form.tbctrl)
+    End Sub
+
     Private Shared Function Near(ByVal a As Double, ByVal b As Double) As Boolean
         Return Math.Abs(a - b) < 0.001
     End Function
@@ -240,8 +268,12 @@ Public Class CwTests
         Dim clicked = 0
         Dim clickAtFirstPoll As Instrument.InstrumentServer.LineReceivedEventHandler =
             Sub(line)
-                If line = "OUTP:STAT?" AndAlso Threading.Interlocked.Exchange(clicked, 1) = 0 Then Press(Form.btnrfonoff)
+                If line = "OUTP:STAT?" AndAlso Threading.Interlocked.Exchange(clicked, 1) = 0 Then Form.BeginInvoke(New Action(Sub()
+                                                                                                                          Form.tabs.SelectedTab = Form.tbCW
+                                                                                                                          Form.btnrfonoff.PerformClick()
+                                                                                                                      End Sub))
             End Sub
+        ShowTab(Form.tbctrl)
         AddHandler Instr.LineReceived, clickAtFirstPoll
         Try
             Connect()

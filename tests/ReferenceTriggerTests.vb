@@ -1,58 +1,63 @@
 ''' <summary>The REFERENCE, TRIGGER and LF OUT jobs through the real main window against the stand-in.</summary>
 Public Class ReferenceTriggerTests
-    Private Shared Function D() As String
-        Return String.Join(" | ", Instr.Log.Where(Function(x) Not x.Contains("?")).Reverse().Take(12)) & " polq=" & Instr.Log.Count(Function(x) x = "TRIG:OUTP:POL?") & " n=" & Form.trigger_outp_polarity_normal.Checked & " i=" & Form.trigger_outp_polarity_inverted.Checked & " pol=" & Instr.GetSetting("TRIG:OUTP:POL") & " cd=" & Form.rb_clock_out_disable.Checked & " ce=" & Form.rb_clock_out_enable.Checked
-    End Function
+    Implements IDisposable
+
+    ''' <summary>Each test leaves the CONTROL tab shown, where the tests of other classes connect.</summary>
+    Public Sub Dispose() Implements IDisposable.Dispose
+    End Sub
+
     <Fact>
     Public Sub ReferenceSourceAndExternalFrequency()
         Ready()
         Press(Form.rbRefExt)
-        Assert.True(WaitFor(Function() Instr.GetSetting("ROSC:SOUR") = "EXT"), "L7 " & D())
+        Assert.True(WaitFor(Function() Instr.GetSetting("ROSC:SOUR") = "EXT" AndAlso Form.apfref1.Enabled))
         TypeInto(Form.apfref1, "100")
-        Assert.True(Received("ROSC:EXT:FREQ:JUMP 100000000"), "L9 " & D())
-        Assert.True(WaitFor(Function() Instr.GetSetting("ROSC:EXT:FREQ") = "100000000"), "L10 " & D())
+        Assert.True(Received("ROSC:EXT:FREQ:JUMP 100000000"))
+        Assert.True(WaitFor(Function() Instr.GetSetting("ROSC:EXT:FREQ") = "100000000"))
         Instr.SetSetting("ROSC:EXT:FREQ", "20000000")
-        Assert.True(WaitFor(Function() Form.apfref1.GetVal() = 20), "L12 " & D())
+        Assert.True(WaitFor(Function() Form.apfref1.GetVal() = 20))
 
         Press(Form.rbRefSlave)
-        Assert.True(WaitFor(Function() Instr.GetSetting("ROSC:SOUR") = "SLAV"), "L15 " & D())
+        Assert.True(WaitFor(Function() Instr.GetSetting("ROSC:SOUR") = "SLAV"))
+        PollRounds()
         Instr.SetSetting("ROSC:SOUR", "INT")
-        Assert.True(WaitFor(Function() Form.rbRefInt.Checked), "L17 " & D())
+        Assert.True(WaitFor(Function() Form.rbRefInt.Checked))
         Assert.Equal("INT", Instr.GetSetting("ROSC:SOUR"))
-        TypeInto(Form.apfref1, "10")
+        Instr.SetSetting("ROSC:EXT:FREQ", "10MHZ")
     End Sub
 
     <Fact>
     Public Sub ReferenceOutput()
         Ready()
         Press(Form.rbRefOutp100)
-        Assert.True(WaitFor(Function() Instr.GetSetting("ROSC:OUTP:FREQ") = "100000000" AndAlso Instr.GetSetting("ROSC:OUTP") = "1"), "L26 " & D())
+        Assert.True(WaitFor(Function() Instr.GetSetting("ROSC:OUTP:FREQ") = "100000000" AndAlso Instr.GetSetting("ROSC:OUTP") = "1"))
         Instr.SetSetting("ROSC:OUTP:FREQ", "1GHZ")
-        Assert.True(WaitFor(Function() Form.rbRefOutp1GHz.Checked), "L28 " & D())
+        Assert.True(WaitFor(Function() Form.rbRefOutp1GHz.Checked))
         Press(Form.rbRefOutp10)
-        Assert.True(WaitFor(Function() Instr.GetSetting("ROSC:OUTP:FREQ") = "10000000"), "L30 " & D())
+        Assert.True(WaitFor(Function() Instr.GetSetting("ROSC:OUTP:FREQ") = "10000000"))
         Press(Form.rbRefOutpDis)
-        Assert.True(WaitFor(Function() Instr.GetSetting("ROSC:OUTP") = "0"), "L32 " & D())
-        Assert.True(WaitFor(Function() Form.rbRefOutpDis.Checked), "L33 " & D())
+        Assert.True(WaitFor(Function() Instr.GetSetting("ROSC:OUTP") = "0"))
+        Assert.True(WaitFor(Function() Form.rbRefOutpDis.Checked))
     End Sub
 
     <Fact>
     Public Sub ReferenceLockCheck()
         Ready()
         Press(Form.rbRefExt)
-        Assert.True(WaitFor(Function() Form.btnRefLockCheck.Visible), "L40 " & D())
+        Assert.True(WaitFor(Function() Form.btnRefLockCheck.Visible))
         Instr.ClearLog()
         Press(Form.btnRefLockCheck)
-        Assert.True(Received("SOUR:ROSC:LOCK:TEST"), "L43 " & D())
-        Assert.True(Received("*OPC?"), "L44 " & D())
-        Assert.True(WaitFor(Function() Not Form.busyWin.isShowing()), "L45 " & D())
-        Assert.True(WaitFor(Function() Form.ext_ref_locked_status_text.Text = "Locked"), "L46 " & D())
+        Assert.True(Received("SOUR:ROSC:LOCK:TEST"))
+        Assert.True(Received("*OPC?"))
+        Assert.True(WaitFor(Function() Not Form.busyWin.isShowing()))
+        Assert.True(WaitFor(Function() Form.ext_ref_locked_status_text.Text = "Locked"))
+        PollRounds()
         Instr.SetSetting("STAT:QUES:COND", "32")
-        Assert.True(WaitFor(Function() Form.ext_ref_locked_status_text.Text = "Not Locked"), "L48 " & D())
+        Assert.True(WaitFor(Function() Form.ext_ref_locked_status_text.Text = "Not Locked"))
         Instr.SetSetting("STAT:QUES:COND", "0")
-        Assert.True(WaitFor(Function() Form.ext_ref_locked_status_text.Text = "Locked"), "L50 " & D())
+        Assert.True(WaitFor(Function() Form.ext_ref_locked_status_text.Text = "Locked"))
         Press(Form.rbRefInt)
-        Assert.True(WaitFor(Function() Instr.GetSetting("ROSC:SOUR") = "INT"), "L52 " & D())
+        Assert.True(WaitFor(Function() Instr.GetSetting("ROSC:SOUR") = "INT"))
     End Sub
 
     ''' <summary>On a dual unit, opening the reference tab reads back the second source's
@@ -63,20 +68,21 @@ Public Class ReferenceTriggerTests
         Try
             Ready(dual)
             Press(Form.rbRefExt2)
-            Assert.True(WaitFor(Function() dual.GetSetting("SOUR2:ROSC:SOUR") = "EXT"), "L63 " & D())
+            Assert.True(WaitFor(Function() dual.GetSetting("SOUR2:ROSC:SOUR") = "EXT"))
             Press(Form.rbRefOutp1002)
-            Assert.True(WaitFor(Function() dual.GetSetting("SOUR2:ROSC:OUTP:FREQ") = "100000000" AndAlso dual.GetSetting("SOUR2:ROSC:OUTP") = "1"), "L65 " & D())
+            Assert.True(WaitFor(Function() dual.GetSetting("SOUR2:ROSC:OUTP:FREQ") = "100000000" AndAlso dual.GetSetting("SOUR2:ROSC:OUTP") = "1"))
+            PollRounds()
             dual.SetSetting("SOUR2:ROSC:SOUR", "INT")
-            Assert.True(WaitFor(Function() Form.rbRefInt2.Checked), "L67 " & D())
+            Assert.True(WaitFor(Function() Form.rbRefInt2.Checked))
 
             ShowTab(Form.tbCW)
             dual.SetSetting("SOUR2:ROSC:OUTP", "OFF")
             ShowTab(Form.tbReference)
-            Assert.True(WaitFor(Function() Form.rbRefOutpDis2.Checked), "L72 " & D())
+            Assert.True(WaitFor(Function() Form.rbRefOutpDis2.Checked))
             ShowTab(Form.tbCW)
             dual.SetSetting("SOUR2:ROSC:OUTP", "ON")
             ShowTab(Form.tbReference)
-            Assert.True(WaitFor(Function() Form.rbRefOutp1002.Checked), "L76 " & D())
+            Assert.True(WaitFor(Function() Form.rbRefOutp1002.Checked))
             Assert.Equal("100000000", dual.GetSetting("SOUR2:ROSC:OUTP:FREQ"))
         Finally
             Quiet()
@@ -90,12 +96,13 @@ Public Class ReferenceTriggerTests
         Try
             Ready(dual)
             Press(Form.rb_clock_out_enable)
-            Assert.True(WaitFor(Function() dual.GetSetting("SOUR1:ROSC:COUT") = "1"), "L90 " & D())
+            Assert.True(WaitFor(Function() dual.GetSetting("SOUR1:ROSC:COUT") = "1"))
+            PollRounds()
             dual.SetSetting("SOUR1:ROSC:COUT", "OFF")
-            Assert.True(WaitFor(Function() Form.rb_clock_out_disable.Checked), "L92 " & D())
+            Assert.True(WaitFor(Function() Form.rb_clock_out_disable.Checked))
             Press(Form.cb_clock_in)
-            Assert.True(WaitFor(Function() dual.GetSetting("SOUR1:ROSC:SOUR") = "CIN"), "L94 " & D())
-            Assert.True(WaitFor(Function() Not Form.gpRefOutp.Enabled), "L95 " & D())
+            Assert.True(WaitFor(Function() dual.GetSetting("SOUR1:ROSC:SOUR") = "CIN"))
+            Assert.True(WaitFor(Function() Not Form.gpRefOutp.Enabled))
         Finally
             Quiet()
             dual.Stop()
@@ -109,24 +116,24 @@ Public Class ReferenceTriggerTests
             Press(Form.rbTrigContOff)
             Press(Form.rbTrigSourBus)
             Press(Form.rbTrigSlopNeg)
-            Assert.True(WaitFor(Function() Instr.GetSetting("INIT:CONT") = "0" AndAlso Instr.GetSetting("TRIG:SOUR") = "BUS" AndAlso Instr.GetSetting("TRIG:SLOP") = "NEG"), "L109 " & D())
+            Assert.True(WaitFor(Function() Instr.GetSetting("INIT:CONT") = "0" AndAlso Instr.GetSetting("TRIG:SOUR") = "BUS" AndAlso Instr.GetSetting("TRIG:SLOP") = "NEG"))
             Instr.ClearLog()
             Press(Form.btnInitImm)
             Press(Form.btnTrig)
-            Assert.True(WaitFor(Function() Instr.Log.Contains("INIT") AndAlso Instr.Log.Contains("TRIG")), "L113 " & D())
+            Assert.True(WaitFor(Function() Instr.Log.Contains("INIT") AndAlso Instr.Log.Contains("TRIG")))
 
             ' What the instrument reports is shown when the settings are read at connect.
             Instr.SetSetting("TRIG:SOUR", "EXT")
             Instr.SetSetting("TRIG:SLOP", "PN")
             Quiet()
             Ready()
-            Assert.True(WaitFor(Function() Form.rbTrigSourExt1.Checked AndAlso Form.rbTrigSlopPn.Checked AndAlso Form.rbTrigContOff.Checked), "L120 " & D())
+            Assert.True(WaitFor(Function() Form.rbTrigSourExt1.Checked AndAlso Form.rbTrigSlopPn.Checked AndAlso Form.rbTrigContOff.Checked))
         Finally
             Press(Form.rbTrigContOn)
             Press(Form.rbTrigSourImm)
             Press(Form.rbTrigSlopPos)
         End Try
-        Assert.True(WaitFor(Function() Instr.GetSetting("INIT:CONT") = "1" AndAlso Instr.GetSetting("TRIG:SOUR") = "IMM" AndAlso Instr.GetSetting("TRIG:SLOP") = "POS"), "L126 " & D())
+        Assert.True(WaitFor(Function() Instr.GetSetting("INIT:CONT") = "1" AndAlso Instr.GetSetting("TRIG:SOUR") = "IMM" AndAlso Instr.GetSetting("TRIG:SLOP") = "POS"))
     End Sub
 
     <Fact>
@@ -138,7 +145,7 @@ Public Class ReferenceTriggerTests
                Form.tbTrigDel.Text = "2.5"
            End Sub)
         Press(Form.btnTrigApply)
-        Assert.True(Received("TRIG:DEL 2500 NS"), "L138 " & D())
+        Assert.True(Received("TRIG:DEL 2500 NS"))
         Assert.Equal("GATE", Instr.GetSetting("TRIG:TYPE"))
         Assert.Equal("256", Instr.GetSetting("TRIG:ECO"))
         Assert.Equal("256", Ui(Function() Form.tbTrigECO.Text))
@@ -148,7 +155,7 @@ Public Class ReferenceTriggerTests
         Instr.SetSetting("TRIG:DEL", "4 US")
         Quiet()
         Ready()
-        Assert.True(WaitFor(Function() Form.rbTrigTypePoin.Checked AndAlso Form.tbTrigECO.Text = "7" AndAlso Form.tbTrigDel.Text = "4"), "L148 " & D())
+        Assert.True(WaitFor(Function() Form.rbTrigTypePoin.Checked AndAlso Form.tbTrigECO.Text = "7" AndAlso Form.tbTrigDel.Text = "4"))
 
         Press(Form.rbTrigTypeNorm)
         Ui(Sub()
@@ -156,46 +163,47 @@ Public Class ReferenceTriggerTests
                Form.tbTrigDel.Text = "0"
            End Sub)
         Press(Form.btnTrigApply)
-        Assert.True(WaitFor(Function() Instr.GetSetting("TRIG:TYPE") = "NORM" AndAlso Instr.GetSetting("TRIG:DEL") = "0"), "L156 " & D())
+        Assert.True(WaitFor(Function() Instr.GetSetting("TRIG:TYPE") = "NORM" AndAlso Instr.GetSetting("TRIG:DEL") = "0"))
     End Sub
 
     <Fact>
     Public Sub TriggerOutputModeAndPolarity()
         Ready()
         Press(Form.rbTrigOutGate)
-        Assert.True(WaitFor(Function() Instr.GetSetting("TRIG:OUTP:MODE") = "GATE"), "L163 " & D())
-        Assert.True(WaitFor(Function() Form.rbTrigOutGate.Checked), "L164 " & D())
+        Assert.True(WaitFor(Function() Instr.GetSetting("TRIG:OUTP:MODE") = "GATE"))
+        Assert.True(WaitFor(Function() Form.rbTrigOutGate.Checked))
         Press(Form.trigger_outp_polarity_inverted)
-        Assert.True(WaitFor(Function() Instr.GetSetting("TRIG:OUTP:POL") = "INV"), "L166 " & D())
+        Assert.True(WaitFor(Function() Instr.GetSetting("TRIG:OUTP:POL") = "INV"))
+        PollRounds()
         Instr.SetSetting("TRIG:OUTP:POL", "NORM")
-        Assert.True(WaitFor(Function() Form.trigger_outp_polarity_normal.Checked), "L168 " & D())
+        Assert.True(WaitFor(Function() Form.trigger_outp_polarity_normal.Checked))
         Press(Form.rbTrigOutNorm)
-        Assert.True(WaitFor(Function() Instr.GetSetting("TRIG:OUTP:MODE") = "NORM"), "L170 " & D())
+        Assert.True(WaitFor(Function() Instr.GetSetting("TRIG:OUTP:MODE") = "NORM"))
     End Sub
 
     <Fact>
     Public Sub LfOutputOnSourceFrequencyAmplitudeAndShape()
         Ready()
         Press(Form.rbLfoSourTrig)
-        Assert.True(WaitFor(Function() Instr.GetSetting("LFO:SOUR") = "TRIG" AndAlso Not Form.gbLfoLfg.Enabled), "L177 " & D())
+        Assert.True(WaitFor(Function() Instr.GetSetting("LFO:SOUR") = "TRIG" AndAlso Not Form.gbLfoLfg.Enabled))
         Press(Form.rbLfoSourLfg)
-        Assert.True(WaitFor(Function() Instr.GetSetting("LFO:SOUR") = "LFG" AndAlso Form.gbLfoLfg.Enabled), "L179 " & D())
+        Assert.True(WaitFor(Function() Instr.GetSetting("LFO:SOUR") = "LFG" AndAlso Form.gbLfoLfg.Enabled))
 
         TypeInto(Form.apLfoFreq, "2000")
         TypeInto(Form.apLfoAmpl, "0.5")
         Press(Form.rbLfoShapSqu)
-        Assert.True(WaitFor(Function() Instr.GetSetting("LFO:FREQ") = "2000" AndAlso Instr.GetSetting("LFO:AMPL") = "0.5" AndAlso Instr.GetSetting("LFO:SHAP") = "SQU"), "L184 " & D())
+        Assert.True(WaitFor(Function() Instr.GetSetting("LFO:FREQ") = "2000" AndAlso Instr.GetSetting("LFO:AMPL") = "0.5" AndAlso Instr.GetSetting("LFO:SHAP") = "SQU"))
         Assert.False(Ui(Function() Form.apLfoAmpl.Enabled))
         Instr.SetSetting("LFO:FREQ", "5000")
-        Assert.True(WaitFor(Function() Form.apLfoFreq.GetVal() = 5000), "L187 " & D())
+        Assert.True(WaitFor(Function() Form.apLfoFreq.GetVal() = 5000))
 
         Press(Form.btnLfoStat)
-        Assert.True(WaitFor(Function() Instr.GetSetting("LFO:STAT") = "1" AndAlso Form.btnLfoStat.Text = "ON"), "L190 " & D())
+        Assert.True(WaitFor(Function() Instr.GetSetting("LFO:STAT") = "1" AndAlso Form.btnLfoStat.Text = "ON"))
         Press(Form.btnLfoStat)
-        Assert.True(WaitFor(Function() Instr.GetSetting("LFO:STAT") = "0" AndAlso Form.btnLfoStat.Text = "OFF"), "L192 " & D())
+        Assert.True(WaitFor(Function() Instr.GetSetting("LFO:STAT") = "0" AndAlso Form.btnLfoStat.Text = "OFF"))
         Press(Form.rbLfoShapSine)
         TypeInto(Form.apLfoFreq, "1000")
         TypeInto(Form.apLfoAmpl, "1")
-        Assert.True(WaitFor(Function() Instr.GetSetting("LFO:SHAP") = "SINE" AndAlso Instr.GetSetting("LFO:FREQ") = "1000"), "L196 " & D())
+        Assert.True(WaitFor(Function() Instr.GetSetting("LFO:SHAP") = "SINE" AndAlso Instr.GetSetting("LFO:FREQ") = "1000"))
     End Sub
 End Class
