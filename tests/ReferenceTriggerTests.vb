@@ -4,6 +4,7 @@ Public Class ReferenceTriggerTests
 
     ''' <summary>Each test leaves the CONTROL tab shown, where the tests of other classes connect.</summary>
     Public Sub Dispose() Implements IDisposable.Dispose
+        ShowTab(Form.tbctrl)
     End Sub
 
     <Fact>
