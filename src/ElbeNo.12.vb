@@ -274,8 +274,10 @@ Partial Public Class ElbeNo
 
 #Region "sweep freq"
   Private Sub fstartcb(result As ViStatus, rcvstr As String)
+    If result = ViStatus.VI_ERR_NONE Then apfstartfreq.SetVal(APConv.StrToD(rcvstr), True)
   End Sub
   Private Sub fstopcb(result As ViStatus, rcvstr As String)
+    If result = ViStatus.VI_ERR_NONE Then apfstopfreq.SetVal(APConv.StrToD(rcvstr), True)
   End Sub
 
 

@@ -206,7 +206,7 @@ Partial Public Class ElbeNo
 
 #Region "Sweep LIST Freq Pow"
 
-    Private Sub LSwRep_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub LSwRep_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tbLSweepRep.ValueChanged
         stopLSweep()
     End Sub
     Private Sub rbLSweepUp_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles rbLsweepUp.CheckedChanged
@@ -249,7 +249,7 @@ Partial Public Class ElbeNo
         If (apc.connected() And (isSLM(ElbeNo.SLMEnum.LIST_FREQ) Or isSLM(ElbeNo.SLMEnum.LIST_POW))) Then btnLsweep_Click(Nothing, Nothing)
 
     End Sub
-    Private Sub cbLsweepRepInf_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cbLsweepRepInf_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cbLSweepRepInf.CheckedChanged
 
         If (cbLSweepRepInf.Checked = True) Then
             tbLSweepRep.ReadOnly = True

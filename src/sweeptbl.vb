@@ -23,7 +23,7 @@ Public Class sweeptbl
         End If
 
         ' Stored before the timer starts, since each tick reads it.
-        progressobj = ProgressObj
+        Me.progressobj = ProgressObj
         'init progress bar
         ProgressBar.Value = 0
         tmrProgr.Interval = 300
