@@ -85,6 +85,31 @@ Public Class SweepTests
                             End Function), String.Join(", ", Ui(Function() Editor().lbMemList.Items.Cast(Of Object).Select(Function(o) o.ToString()).ToArray())))
     End Sub
 
+    ''' <summary>A two-channel stand-in of its own, connected by typed address and port.</summary>
+    Private Shared Function ConnectTwoChannels() As Instrument.InstrumentServer
+        Dim srv As New Instrument.InstrumentServer(0, 2) With {.SweepTimeScale = 0.01}
+        srv.Start()
+        Disconnect()
+        Ui(Sub()
+               Form.tbIPAddr.Text = "127.0.0.1"
+               Form.tbPort.Text = srv.Port.ToString()
+               Form.btnConnectTo.PerformClick()
+           End Sub)
+        Assert.True(WaitFor(Function() Form.apc.connected() AndAlso srv.Log.Contains("STAT:QUES:COND?"), 20))
+        ShowTab(Form.tbSyncSweep)
+        Return srv
+    End Function
+
+    Private Shared Function OpenSyncSweepSettings() As SyncSweep
+        Ui(Sub() Form.btnSyncSweepSettings.PerformClick())
+        Dim dlg As SyncSweep = Nothing
+        Assert.True(WaitFor(Function()
+                                dlg = Application.OpenForms.OfType(Of SyncSweep).FirstOrDefault(Function(f) f.Visible)
+                                Return dlg IsNot Nothing
+                            End Function))
+        Return dlg
+    End Function
+
     Private Shared Function Editor() As APSINListEditor
         Return CType(Field("ListEdit"), APSINListEditor)
     End Function
@@ -338,5 +363,98 @@ Public Class SweepTests
         Ui(Sub() Form.ListSweepBlanCb.Checked = False)
         Assert.True(WaitFor(Function() Instr.GetSetting("SWE:BLAN") = "0" AndAlso Not Form.FreqSweepBlanCb.Checked))
         Disconnect()
+    End Sub
+    <Fact>
+    Public Sub SyncSweepSettingsComeFromTheInstrumentAndEachChannelHasItsListEditor()
+        Dim srv = ConnectTwoChannels()
+        Try
+            srv.SetSetting("FREQ:STAR", "300000000", 2)
+            srv.SetSetting("SWE:POIN", "13", 1)
+            srv.SetSetting("SWE:BLAN:INV", "THIS", 1)
+            Dim dlg = OpenSyncSweepSettings()
+            Assert.True(srv.Log.Contains("SOUR2:FREQ:STAR?"))
+            Assert.Equal(300000000.0, Ui(Function() dlg.Apc_small3.GetVal()))
+            Assert.Equal("13", Ui(Function() dlg.TextBox1.Text))
+            Assert.True(Ui(Function() dlg.RadioButton2.Checked))
+
+            ' The list editor of channel 2 (on the dialog's list tab) writes that channel's RAM list.
+            Ui(Sub()
+                   dlg.TabControl1.SelectedIndex = 2
+                   Form.BeginInvoke(New Action(Sub() dlg.Button1.PerformClick()))
+               End Sub)
+            Dim ed = dlg.ApsinListEditor(1)
+            Assert.True(WaitFor(Function() ed.Visible))
+            Ui(Sub()
+                   ed.dgvListEdit.Rows.Add("1500000000", "-4", "0.01", "0.001")
+                   ed.btnListSend.PerformClick()
+               End Sub)
+            Assert.True(WaitFor(Function() ed.tbListRAM.Text = "1 points"))
+            Assert.True(srv.Log.Contains("MEM2:FILE:LIST:WRITE"))
+            Assert.Equal({"1500000000;-4;0.01;0.001"}, RamList(srv, 2))
+            Assert.Empty(RamList(srv, 1))
+            Ui(Sub() ed.btnOkClose.PerformClick())
+            Assert.True(WaitFor(Function() Not ed.Visible AndAlso Not ed.Modal))
+            ' Under Mono a modal dialog whose closing is cancelled and that hides itself (as this
+            ' editor does) leaves the other windows disabled; Windows ends the modal loop cleanly.
+            Ui(Sub()
+                   Form.Enabled = True
+                   dlg.Enabled = True
+               End Sub)
+
+            Ui(Sub()
+                   dlg.CheckBox2.Checked = True
+                   dlg.TextBox1.Text = "9"
+                   dlg.btnsweep.PerformClick()
+               End Sub)
+            Assert.False(Ui(Function() dlg.Visible))
+            Dim data = CType(Field("mySyncSweepData"), SyncSweepDataClass)
+            Assert.True(data.Channels(1).SWEEP_CHANNEL)
+            Assert.Equal(9, data.Points)
+            Assert.Equal(SWEEP_MODE.LIST, data.SweepMode)
+            Assert.Equal(RF_BLANKING.INDIVIDUAL, data.RfBlanking)
+        Finally
+            CloseSyncSweep(srv)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub SyncSweepStartsTheSelectedChannelsAndStopsThem()
+        Dim srv = ConnectTwoChannels()
+        Try
+            srv.SetSetting("POW:STAR", "-20", 2)
+            Dim dlg = OpenSyncSweepSettings()
+            Ui(Sub()
+                   dlg.CheckBox1.Checked = True
+                   dlg.CheckBox2.Checked = True
+                   dlg.TabControl1.SelectedIndex = 1
+                   dlg.btnsweep.PerformClick()
+               End Sub)
+            srv.ClearLog()
+            Ui(Sub() Form.btnStartSyncSweep.PerformClick())
+            Assert.True(WaitFor(Function() Form.btnStartSyncSweep.Text = "ON" AndAlso Form.btnStartSyncSweep.Enabled))
+            Dim log = srv.Log
+            Assert.Equal({"INIT:CONT?", "INIT:CONT OFF", "ABOR", "OUTP1 ON"}, log.Where(Function(l) Not l.EndsWith("?") OrElse l = "INIT:CONT?").Take(4))
+            Assert.Contains("SOUR2:POW:STAR -20", log)
+            Assert.Contains("INIT", log)
+            Assert.Equal({"SWE", "SWE"}, {srv.GetSetting("POW:MODE", 1), srv.GetSetting("POW:MODE", 2)})
+            Assert.Equal("1", srv.GetSetting("OUTP:STAT", 2))
+
+            Ui(Sub() Form.btnStartSyncSweep.PerformClick())
+            Assert.True(WaitFor(Function() Form.btnStartSyncSweep.Text = "OFF" AndAlso Form.btnStartSyncSweep.Enabled))
+            Assert.Equal({"FIX", "FIX"}, {srv.GetSetting("POW:MODE", 1), srv.GetSetting("POW:MODE", 2)})
+            Assert.Equal("1", srv.GetSetting("INIT:CONT"))
+        Finally
+            CloseSyncSweep(srv)
+        End Try
+    End Sub
+
+    Private Shared Sub CloseSyncSweep(srv As Instrument.InstrumentServer)
+        Ui(Sub()
+               For Each f In Application.OpenForms.Cast(Of Form).Where(Function(x) TypeOf x Is SyncSweep OrElse (TypeOf x Is APSINListEditor AndAlso x.Modal)).ToList()
+                   f.Close()
+               Next
+           End Sub)
+        Disconnect()
+        srv.Stop()
     End Sub
 End Class
