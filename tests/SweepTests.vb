@@ -11,6 +11,23 @@ Public Class SweepTests
 
     ' ------------------------------------------------------------------ what a user does
 
+    ''' <summary>Connects to the stand-in and waits until the settings read after connecting
+    ''' have been applied (a few poll rounds), so they do not undo what the test sets.</summary>
+    Private Shared Sub ConnectSettled()
+        Disconnect()
+        Instr.ClearLog()
+        Connect()
+        Assert.True(WaitFor(Function() Instr.Log.Count(Function(l) l = "STAT:QUES:COND?") >= 3, 20))
+    End Sub
+
+    ''' <summary>Closes the list editor if it is open and disconnects, also after a failure.</summary>
+    Private Shared Sub Finish()
+        Ui(Sub()
+               If Editor().Visible Then Editor().Close()
+           End Sub)
+        Disconnect()
+    End Sub
+
     Private Shared Sub ShowTab(page As TabPage)
         Ui(Sub()
                Form.tabs.SelectedTab = Form.tbsweep
@@ -95,7 +112,7 @@ Public Class SweepTests
                Form.tbPort.Text = srv.Port.ToString()
                Form.btnConnectTo.PerformClick()
            End Sub)
-        Assert.True(WaitFor(Function() Form.apc.connected() AndAlso srv.Log.Contains("STAT:QUES:COND?"), 20))
+        Assert.True(WaitFor(Function() Form.apc.connected() AndAlso srv.Log.Count(Function(l) l = "STAT:QUES:COND?") >= 3, 20))
         ShowTab(Form.tbSyncSweep)
         Return srv
     End Function
@@ -118,251 +135,271 @@ Public Class SweepTests
 
     <Fact>
     Public Sub FrequencySweepSendsItsSettingsRunsAndEndsWhenTheStandInReportsTheEnd()
-        Connect()
-        ShowTab(Form.tbfsweep)
-        Instr.ClearLog()
-        Ui(Sub()
-               TypeIn(Form.apfstartfreq, "150000000")
-               TypeIn(Form.apfstopfreq, "1500000000")
-               Enter(Form.FrSwPo, 21)
-               Enter(Form.FrSwDwTi, 3)
-               Enter(Form.FrSwOffT, 1)
-               Enter(Form.FrSwRep, 2)
-               Form.FrSwRand.Checked = True
-               Form.cbSweDelAuto_tbFreq.Checked = True
-               Form.rblog.Checked = True
-               Form.rbAlcOn_SweFreq.Checked = True
-           End Sub)
-        Assert.True(WaitFor(Function() Instr.GetSetting("POW:ALC:HOLD:AUTO") = "1"))
-        Ui(Sub() Form.rbAlcHold_SweFreq.Checked = True)
-        Assert.True(WaitFor(Function() Instr.GetSetting("POW:ALC:HOLD") = "1"))
-        Assert.Equal(150000000.0, CDbl(Instr.GetSetting("FREQ:STAR")))
-        Assert.Equal(1500000000.0, CDbl(Instr.GetSetting("FREQ:STOP")))
-        Assert.Equal({"21", "0.003", "0.001", "2", "RAND", "1", "LOG", "1"},
-                     {"SWE:POIN", "SWE:DWEL", "SWE:DEL", "SWE:COUN", "SWE:DIR", "SWE:DEL:AUTO", "SWE:SPAC", "POW:ALC:HOLD"}.Select(Function(h) Instr.GetSetting(h)))
-        Assert.True(Ui(Function() Form.FrSwOffT.ReadOnly))
-        Ui(Sub() Raise(Form.FrSwInf, "OnClick"))
-        Assert.True(WaitFor(Function() Instr.GetSetting("SWE:COUN") = "INF"))
-        Ui(Sub() Raise(Form.FrSwInf, "OnClick"))
-        Assert.True(WaitFor(Function() Instr.GetSetting("SWE:COUN") = "2"))
+        ConnectSettled()
+        Try
+            ShowTab(Form.tbfsweep)
+            Instr.ClearLog()
+            Ui(Sub()
+                   TypeIn(Form.apfstartfreq, "150000000")
+                   TypeIn(Form.apfstopfreq, "1500000000")
+                   Enter(Form.FrSwPo, 21)
+                   Enter(Form.FrSwDwTi, 3)
+                   Enter(Form.FrSwOffT, 1)
+                   Enter(Form.FrSwRep, 2)
+                   Form.FrSwRand.Checked = True
+                   Form.cbSweDelAuto_tbFreq.Checked = True
+                   Form.rblog.Checked = True
+                   Form.rbAlcOn_SweFreq.Checked = True
+               End Sub)
+            Assert.True(WaitFor(Function() Instr.GetSetting("POW:ALC:HOLD:AUTO") = "1"))
+            Ui(Sub() Form.rbAlcHold_SweFreq.Checked = True)
+            Assert.True(WaitFor(Function() Instr.GetSetting("POW:ALC:HOLD") = "1"))
+            Assert.Equal(150000000.0, CDbl(Instr.GetSetting("FREQ:STAR")))
+            Assert.Equal(1500000000.0, CDbl(Instr.GetSetting("FREQ:STOP")))
+            Assert.Equal({"21", "0.003", "0.001", "2", "RAND", "1", "LOG", "1"},
+                         {"SWE:POIN", "SWE:DWEL", "SWE:DEL", "SWE:COUN", "SWE:DIR", "SWE:DEL:AUTO", "SWE:SPAC", "POW:ALC:HOLD"}.Select(Function(h) Instr.GetSetting(h)))
+            Assert.True(Ui(Function() Form.FrSwOffT.ReadOnly))
+            Ui(Sub() Raise(Form.FrSwInf, "OnClick"))
+            Assert.True(WaitFor(Function() Instr.GetSetting("SWE:COUN") = "INF"))
+            Ui(Sub() Raise(Form.FrSwInf, "OnClick"))
+            Assert.True(WaitFor(Function() Instr.GetSetting("SWE:COUN") = "2"))
 
-        ' What the stand-in holds is shown; a finite run ends when STAT:OPER reports the end.
-        Instr.SetSetting("FREQ:STAR", "250000000")
-        Assert.True(WaitFor(Function() Form.apfstartfreq.GetVal() = 250000000.0))
-        Instr.ClearLog()
-        Ui(Sub() Form.btnsweep.PerformClick())
-        Assert.True(Received("INIT"))
-        Assert.Equal({"STAT:OPER:PTR 0", "STAT:OPER:NTR 8", "STAT:OPER:EVEN?", "INIT:CONT OFF", "ABOR", "FREQ:MODE SWE", "INIT"},
-                     Instr.Log.Where(Function(l) Not l.EndsWith("?") OrElse l.StartsWith("STAT:OPER:")).Take(7))
-        Assert.True(Received("FREQ:MODE FIX"))
-        Assert.True(WaitFor(Function() Form.btnsweep.Text = "OFF"))
-        Assert.Equal("FIX", Instr.GetSetting("FREQ:MODE"))
-        Assert.True(Received("INIT:CONT ON"))
+            ' What the stand-in holds is shown; a finite run ends when STAT:OPER reports the end.
+            Instr.SetSetting("FREQ:STAR", "250000000")
+            Assert.True(WaitFor(Function() Form.apfstartfreq.GetVal() = 250000000.0))
+            Instr.ClearLog()
+            Ui(Sub() Form.btnsweep.PerformClick())
+            Assert.True(Received("INIT"))
+            Assert.Equal({"STAT:OPER:PTR 0", "STAT:OPER:NTR 8", "STAT:OPER:EVEN?", "INIT:CONT OFF", "ABOR", "FREQ:MODE SWE", "INIT"},
+                         Instr.Log.Where(Function(l) Not l.EndsWith("?") OrElse l.StartsWith("STAT:OPER:")).Take(7))
+            Assert.True(Received("FREQ:MODE FIX"))
+            Assert.True(WaitFor(Function() Form.btnsweep.Text = "OFF"))
+            Assert.Equal("FIX", Instr.GetSetting("FREQ:MODE"))
+            Assert.True(Received("INIT:CONT ON"))
 
-        Ui(Sub()
-               Form.FrSwRand.Checked = False
-               Form.cbSweDelAuto_tbFreq.Checked = False
-               Form.rblinear.Checked = True
-               Enter(Form.FrSwRep, 1)
-           End Sub)
-        Disconnect()
+            Ui(Sub()
+                   Form.FrSwRand.Checked = False
+                   Form.cbSweDelAuto_tbFreq.Checked = False
+                   Form.rblinear.Checked = True
+                   Enter(Form.FrSwRep, 1)
+               End Sub)
+        Finally
+            Finish()
+        End Try
     End Sub
 
     <Fact>
     Public Sub PowerSweepSendsItsSettingsRunsAndEndsWithoutAnError()
-        Connect()
-        ShowTab(Form.tbpsweep)
-        Ui(Sub()
-               TypeIn(Form.apPowStar, "-12")
-               TypeIn(Form.apPowStop, "-2")
-           End Sub)
-        Assert.True(WaitFor(Function() Instr.GetSetting("POW:STOP") = "-2"))
-        Dim before = Messages.Count
-        Instr.ClearLog()
-        Ui(Sub()
-               Form.PwSwPo.Value = 5
-               Form.btnpsweep.PerformClick()
-           End Sub)
-        Assert.True(Received("POW:MODE SWE"))
-        Assert.Contains("SWE:POIN 5", Instr.Log)
-        Assert.Contains("POW:STAR -12", Instr.Log)
-        Assert.Contains("POW:STOP -2", Instr.Log)
-        Assert.True(Received("*OPC?"))                      ' the busy window waits for the instrument
-        Assert.True(Received("POW:MODE FIX"))
-        Assert.True(WaitFor(Function() Form.btnpsweep.Text = "OFF"))
-        Assert.Equal(before, Messages.Count)
-        Disconnect()
+        ConnectSettled()
+        Try
+            ShowTab(Form.tbpsweep)
+            Ui(Sub()
+                   TypeIn(Form.apPowStar, "-12")
+                   TypeIn(Form.apPowStop, "-2")
+               End Sub)
+            Assert.True(WaitFor(Function() Instr.GetSetting("POW:STOP") = "-2"))
+            Dim before = Messages.Count
+            Instr.ClearLog()
+            Ui(Sub()
+                   Form.PwSwPo.Value = 5
+                   Form.btnpsweep.PerformClick()
+               End Sub)
+            Assert.True(Received("POW:MODE SWE"))
+            Assert.Contains("SWE:POIN 5", Instr.Log)
+            Assert.Contains("POW:STAR -12", Instr.Log)
+            Assert.Contains("POW:STOP -2", Instr.Log)
+            Assert.True(Received("*OPC?"))                      ' the busy window waits for the instrument
+            Assert.True(Received("POW:MODE FIX"))
+            Assert.True(WaitFor(Function() Form.btnpsweep.Text = "OFF"))
+            Assert.Equal(before, Messages.Count)
+        Finally
+            Finish()
+        End Try
     End Sub
 
     <Fact>
     Public Sub ListSweepRunsTheRamListAndStopsOnTheButtonOrWhenItsRepeatsChange()
-        Connect()
-        PutRamList(Instr, "1000000000;-5;10;0" & vbLf & "2000000000;-6;10;0" & vbLf)
-        ShowTab(Form.tblsweep)
-        Instr.ClearLog()
-        Ui(Sub()
-               Enter(Form.tbLSweepRep, 3)
-               Form.rbLsweepDown.Checked = True
-           End Sub)
-        Assert.True(WaitFor(Function() Instr.GetSetting("LIST:COUN") = "3"))
-        Ui(Sub() Form.btnLsweep.PerformClick())
-        Assert.True(Received("INIT"))
-        Assert.Equal({"LIST:DIR DOWN", "LIST:COUN 3", "INIT:CONT OFF", "ABOR", "FREQ:MODE LIST;:POW:MODE LIST"},
-                     Instr.Log.SkipWhile(Function(l) Not l.StartsWith("LIST:DIR")).Take(5))
-        Assert.True(WaitFor(Function() Form.btnLsweep.Text = "ON"))
-        ' A running list stops when the user presses the button, changes the repeats or ticks Infinite.
-        Instr.ClearLog()
-        Ui(Sub() Form.btnLsweep.PerformClick())
-        Assert.True(Received("FREQ:MODE FIX;:POW:MODE FIX"))
-        Assert.Equal("OFF", Ui(Function() Form.btnLsweep.Text))
-        Ui(Sub() Form.btnLsweep.PerformClick())
-        Assert.True(WaitFor(Function() Form.btnLsweep.Text = "ON"))
-        Instr.ClearLog()
-        Ui(Sub() Form.tbLSweepRep.Value = 4)
-        Assert.True(Received("FREQ:MODE FIX;:POW:MODE FIX"))
-        Assert.Equal("OFF", Ui(Function() Form.btnLsweep.Text))
-        Ui(Sub() Form.btnLsweep.PerformClick())
-        Assert.True(WaitFor(Function() Form.btnLsweep.Text = "ON"))
-        Instr.ClearLog()
-        Ui(Sub() Raise(Form.cbLSweepRepInf, "OnClick"))
-        Assert.True(Received("FREQ:MODE FIX;:POW:MODE FIX"))
-        Assert.True(Received("LIST:COUN INF"))
-        Assert.True(Ui(Function() Form.tbLSweepRep.ReadOnly))
-        Ui(Sub()
-               Raise(Form.cbLSweepRepInf, "OnClick")
-               Form.rbLsweepUp.Checked = True
-               Enter(Form.tbLSweepRep, 1)
-           End Sub)
-        Assert.True(WaitFor(Function() Instr.GetSetting("LIST:COUN") = "1" AndAlso Not Form.tbLSweepRep.ReadOnly))
-        Disconnect()
+        ConnectSettled()
+        Try
+            PutRamList(Instr, "1000000000;-5;10;0" & vbLf & "2000000000;-6;10;0" & vbLf)
+            ShowTab(Form.tblsweep)
+            Instr.ClearLog()
+            Ui(Sub()
+                   Enter(Form.tbLSweepRep, 3)
+                   Form.rbLsweepDown.Checked = True
+               End Sub)
+            Assert.True(WaitFor(Function() Instr.GetSetting("LIST:COUN") = "3"))
+            Ui(Sub() Form.btnLsweep.PerformClick())
+            Assert.True(Received("INIT"))
+            Assert.Equal({"LIST:DIR DOWN", "LIST:COUN 3", "INIT:CONT OFF", "ABOR", "FREQ:MODE LIST;:POW:MODE LIST"},
+                         Instr.Log.SkipWhile(Function(l) Not l.StartsWith("LIST:DIR")).Take(5))
+            Assert.True(WaitFor(Function() Form.btnLsweep.Text = "ON"))
+            ' A running list stops when the user presses the button, changes the repeats or ticks Infinite.
+            Instr.ClearLog()
+            Ui(Sub() Form.btnLsweep.PerformClick())
+            Assert.True(Received("FREQ:MODE FIX;:POW:MODE FIX"))
+            Assert.Equal("OFF", Ui(Function() Form.btnLsweep.Text))
+            Ui(Sub() Form.btnLsweep.PerformClick())
+            Assert.True(WaitFor(Function() Form.btnLsweep.Text = "ON"))
+            Instr.ClearLog()
+            Ui(Sub() Form.tbLSweepRep.Value = 4)
+            Assert.True(Received("FREQ:MODE FIX;:POW:MODE FIX"))
+            Assert.Equal("OFF", Ui(Function() Form.btnLsweep.Text))
+            Ui(Sub() Form.btnLsweep.PerformClick())
+            Assert.True(WaitFor(Function() Form.btnLsweep.Text = "ON"))
+            Instr.ClearLog()
+            Ui(Sub() Raise(Form.cbLSweepRepInf, "OnClick"))
+            Assert.True(Received("FREQ:MODE FIX;:POW:MODE FIX"))
+            Assert.True(Received("LIST:COUN INF"))
+            Assert.True(Ui(Function() Form.tbLSweepRep.ReadOnly))
+            Ui(Sub()
+                   Raise(Form.cbLSweepRepInf, "OnClick")
+                   Form.rbLsweepUp.Checked = True
+                   Enter(Form.tbLSweepRep, 1)
+               End Sub)
+            Assert.True(WaitFor(Function() Instr.GetSetting("LIST:COUN") = "1" AndAlso Not Form.tbLSweepRep.ReadOnly))
+        Finally
+            Finish()
+        End Try
     End Sub
 
     <Fact>
     Public Sub ListEditorSendsTheGridToRamAndGetsTheSameListBackAndSavesAndOpensCsv()
-        Connect()
-        ShowTab(Form.tblsweep)
-        Dim ed = Editor()
-        Ui(Sub() Form.btnListEditor.PerformClick())
-        Assert.True(WaitFor(Function() ed.Visible))
-        Dim rows = "1000000000;-5;0.01;0.002|2500000000;-3.5;0.02;0.001|3000000;0;0.005;0.005"
-        Instr.ClearLog()
-        Ui(Sub()
-               For Each r In rows.Split("|"c)
-                   ed.dgvListEdit.Rows.Add(r.Split(";"c))
-               Next
-               ed.btnListSend.PerformClick()
-           End Sub)
-        Assert.True(WaitFor(Function() ed.tbListRAM.Text = "3 points"))
-        Assert.Contains("#block", String.Join(vbLf, Instr.Log))
-        Assert.Equal(rows.Split("|"c), RamList(Instr))
-        Assert.False(Ui(Function() Form.sweepwin.Visible))
+        ConnectSettled()
+        Try
+            ShowTab(Form.tblsweep)
+            Dim ed = Editor()
+            Ui(Sub() Form.btnListEditor.PerformClick())
+            Assert.True(WaitFor(Function() ed.Visible))
+            Dim rows = "1000000000;-5;0.01;0.002|2500000000;-3.5;0.02;0.001|3000000;0;0.005;0.005"
+            Instr.ClearLog()
+            Ui(Sub()
+                   For Each r In rows.Split("|"c)
+                       ed.dgvListEdit.Rows.Add(r.Split(";"c))
+                   Next
+                   ed.btnListSend.PerformClick()
+               End Sub)
+            Assert.True(WaitFor(Function() ed.tbListRAM.Text = "3 points"))
+            Assert.Contains("#block", String.Join(vbLf, Instr.Log))
+            Assert.Equal(rows.Split("|"c), RamList(Instr))
+            Assert.False(Ui(Function() Form.sweepwin.Visible))
 
-        Ui(Sub()
-               ed.dgvListEdit.Rows.Clear()
-               ed.btnListRecv.PerformClick()
-           End Sub)
-        Assert.True(WaitFor(Function() Grid(ed) = rows))
-        Assert.True(Received("MEM:FILE:LIST:READ?"))
+            Ui(Sub()
+                   ed.dgvListEdit.Rows.Clear()
+                   ed.btnListRecv.PerformClick()
+               End Sub)
+            Assert.True(WaitFor(Function() Grid(ed) = rows))
+            Assert.True(Received("MEM:FILE:LIST:READ?"))
 
-        Directory.CreateDirectory(Folder)
-        Dim csv = Path.Combine(Folder, Guid.NewGuid().ToString() & ".csv")
-        Ui(Sub() ed.rbColon.Checked = True)
-        PickFile(Form.sfd1, csv, Sub() ed.btnListSave.PerformClick())
-        Assert.Equal(rows.Replace(";", ":").Split("|"c), File.ReadAllLines(csv))
-        Ui(Sub()
-               ed.rbSemicolon.Checked = True
-               ed.dgvListEdit.Rows.Clear()
-           End Sub)
-        PickFile(Form.opftable, csv, Sub() ed.btnListOpen.PerformClick())
-        Assert.True(WaitFor(Function() Grid(ed) = rows))
-        Ui(Sub() ed.btnOkClose.PerformClick())
-        Assert.False(Ui(Function() ed.Visible))
-        Disconnect()
+            Directory.CreateDirectory(Folder)
+            Dim csv = Path.Combine(Folder, Guid.NewGuid().ToString() & ".csv")
+            Ui(Sub() ed.rbColon.Checked = True)
+            PickFile(Form.sfd1, csv, Sub() ed.btnListSave.PerformClick())
+            Assert.Equal(rows.Replace(";", ":").Split("|"c), File.ReadAllLines(csv))
+            Ui(Sub()
+                   ed.rbSemicolon.Checked = True
+                   ed.dgvListEdit.Rows.Clear()
+               End Sub)
+            PickFile(Form.opftable, csv, Sub() ed.btnListOpen.PerformClick())
+            Assert.True(WaitFor(Function() Grid(ed) = rows))
+            Ui(Sub() ed.btnOkClose.PerformClick())
+            Assert.False(Ui(Function() ed.Visible))
+        Finally
+            Finish()
+        End Try
     End Sub
 
     <Fact>
     Public Sub ListMemoryStoresLoadsGetsAndDeletesNamedLists()
-        Connect()
-        Instr.Execute("MEM:FILE:LIST:DEL ALL")
-        PutRamList(Instr, "1000000000;-5;0.01;0.002" & vbLf)
-        ShowTab(Form.tblsweep)
-        Dim ed = Editor()
-        Ui(Sub() Form.btnListEditor.PerformClick())
-        Assert.True(WaitFor(Function() ed.Visible AndAlso ed.lbMemList.Items.Count = 1 AndAlso ed.tbListRAM.Text = "1 points"))
-        Assert.Equal("empty", Ui(Function() ed.lbMemList.Items(0).ToString()))
+        ConnectSettled()
+        Try
+            Instr.Execute("MEM:FILE:LIST:DEL ALL")
+            PutRamList(Instr, "1000000000;-5;0.01;0.002" & vbLf)
+            ShowTab(Form.tblsweep)
+            Dim ed = Editor()
+            Ui(Sub() Form.btnListEditor.PerformClick())
+            Assert.True(WaitFor(Function() ed.Visible AndAlso ed.lbMemList.Items.Count = 1 AndAlso ed.tbListRAM.Text = "1 points"))
+            Assert.Equal("empty", Ui(Function() ed.lbMemList.Items(0).ToString()))
 
-        ' RAM to a new stored list, and the editor's grid to a second one.
-        Ui(Sub()
-               ed.lbMemList.SelectedIndex = -1
-               ed.txtFileName.Text = "alpha"
-               ed.btnListStor.PerformClick()
-           End Sub)
-        Assert.True(Received("MEM:FILE:LIST:STOR ""alpha"""))
-        CatalogueRead("List 1 - ""alpha""")
-        Ui(Sub()
-               ed.dgvListEdit.Rows.Add("2000000000", "-7", "0.02", "0.003")
-               ed.dgvListEdit.Rows.Add("2100000000", "-8", "0.02", "0.003")
-               ed.lbMemList.SelectedIndex = -1
-               ed.txtFileName.Text = "beta"
-               ed.btnListStorFile.PerformClick()
-           End Sub)
-        CatalogueRead("List 1 - ""alpha""", "List 2 - ""beta""")
+            ' RAM to a new stored list, and the editor's grid to a second one.
+            Ui(Sub()
+                   ed.lbMemList.SelectedIndex = -1
+                   ed.txtFileName.Text = "alpha"
+                   ed.btnListStor.PerformClick()
+               End Sub)
+            Assert.True(Received("MEM:FILE:LIST:STOR ""alpha"""))
+            CatalogueRead("List 1 - ""alpha""")
+            Ui(Sub()
+                   ed.dgvListEdit.Rows.Add("2000000000", "-7", "0.02", "0.003")
+                   ed.dgvListEdit.Rows.Add("2100000000", "-8", "0.02", "0.003")
+                   ed.lbMemList.SelectedIndex = -1
+                   ed.txtFileName.Text = "beta"
+                   ed.btnListStorFile.PerformClick()
+               End Sub)
+            CatalogueRead("List 1 - ""alpha""", "List 2 - ""beta""")
 
-        ' A stored list back into the grid, and into RAM.
-        Ui(Sub()
-               ed.dgvListEdit.Rows.Clear()
-               ed.lbMemList.SelectedIndex = 0
-               ed.btnListLoadFile.PerformClick()
-           End Sub)
-        Assert.True(WaitFor(Function() Grid(ed) = "1000000000;-5;0.01;0.002"))
-        Ui(Sub()
-               ed.lbMemList.SelectedIndex = 1
-               ed.btnListLoad.PerformClick()
-           End Sub)
-        Assert.True(WaitFor(Function() ed.tbListRAM.Text = "2 points"))
-        Assert.Equal({"2000000000;-7;0.02;0.003", "2100000000;-8;0.02;0.003"}, RamList(Instr))
+            ' A stored list back into the grid, and into RAM.
+            Ui(Sub()
+                   ed.dgvListEdit.Rows.Clear()
+                   ed.lbMemList.SelectedIndex = 0
+                   ed.btnListLoadFile.PerformClick()
+               End Sub)
+            Assert.True(WaitFor(Function() Grid(ed) = "1000000000;-5;0.01;0.002"))
+            Ui(Sub()
+                   ed.lbMemList.SelectedIndex = 1
+                   ed.btnListLoad.PerformClick()
+               End Sub)
+            Assert.True(WaitFor(Function() ed.tbListRAM.Text = "2 points"))
+            Assert.Equal({"2000000000;-7;0.02;0.003", "2100000000;-8;0.02;0.003"}, RamList(Instr))
 
-        Ui(Sub()
-               ed.lbMemList.SelectedIndex = 0
-               ed.btnListDel.PerformClick()
-           End Sub)
-        Assert.True(Received("MEM:FILE:LIST:DEL ""alpha"""))
-        Assert.Equal("""beta""", Instr.Execute("MEM:FILE:LIST? FIRST"))
-        Ui(Sub() ed.BtnListDelAll.PerformClick())
-        Assert.True(WaitFor(Function() ed.lbMemList.Items.Count = 1 AndAlso ed.lbMemList.Items(0).ToString() = "empty"))
-        Ui(Sub() ed.Close())
-        Disconnect()
+            Ui(Sub()
+                   ed.lbMemList.SelectedIndex = 0
+                   ed.btnListDel.PerformClick()
+               End Sub)
+            Assert.True(Received("MEM:FILE:LIST:DEL ""alpha"""))
+            Assert.Equal("""beta""", Instr.Execute("MEM:FILE:LIST? FIRST"))
+            Ui(Sub() ed.BtnListDelAll.PerformClick())
+            Assert.True(WaitFor(Function() ed.lbMemList.Items.Count = 1 AndAlso ed.lbMemList.Items(0).ToString() = "empty"))
+        Finally
+            Finish()
+        End Try
     End Sub
 
     <Fact>
     Public Sub SendListFileToRamConvertsTheFileAndSendsIt()
-        Connect()
-        ShowTab(Form.tblsweep)
-        Directory.CreateDirectory(Folder)
-        Dim csv = Path.Combine(Folder, Guid.NewGuid().ToString() & ".csv")
-        File.WriteAllLines(csv, {"1e9,-5,0.01,0.002", "2e9,-6,0.01,0.002"})
-        Instr.ClearLog()
-        PickFile(Form.opftable, csv, Sub() Form.btnLsweepSend.PerformClick())
-        Assert.True(Received("SOUR:LIST:CURR:POIN?"))
-        Assert.Equal({"1000000000;-5;0.01;0.002", "2000000000;-6;0.01;0.002"}, RamList(Instr))
-        Disconnect()
+        ConnectSettled()
+        Try
+            ShowTab(Form.tblsweep)
+            Directory.CreateDirectory(Folder)
+            Dim csv = Path.Combine(Folder, Guid.NewGuid().ToString() & ".csv")
+            File.WriteAllLines(csv, {"1e9,-5,0.01,0.002", "2e9,-6,0.01,0.002"})
+            Instr.ClearLog()
+            PickFile(Form.opftable, csv, Sub() Form.btnLsweepSend.PerformClick())
+            Assert.True(Received("SOUR:LIST:CURR:POIN?"))
+            Assert.Equal({"1000000000;-5;0.01;0.002", "2000000000;-6;0.01;0.002"}, RamList(Instr))
+        Finally
+            Finish()
+        End Try
     End Sub
 
     <Fact>
     Public Sub SweepBlankingBoxesSendAndFollowTheStandIn()
-        Connect()
-        ShowTab(Form.tbfsweep)
-        Ui(Sub() Form.FreqSweepBlanCb.Checked = True)
-        Assert.True(WaitFor(Function() Instr.GetSetting("SWE:BLAN") = "1"))
-        Assert.True(WaitFor(Function() Form.PowSweepBlanCb.Checked AndAlso Form.ListSweepBlanCb.Checked))
-        Instr.SetSetting("SWE:BLAN", "0")
-        Assert.True(WaitFor(Function() Not Form.FreqSweepBlanCb.Checked AndAlso Not Form.PowSweepBlanCb.Checked AndAlso Not Form.ListSweepBlanCb.Checked))
-        ShowTab(Form.tblsweep)
-        Ui(Sub() Form.ListSweepBlanCb.Checked = True)
-        Assert.True(WaitFor(Function() Instr.GetSetting("SWE:BLAN") = "1"))
-        Ui(Sub() Form.ListSweepBlanCb.Checked = False)
-        Assert.True(WaitFor(Function() Instr.GetSetting("SWE:BLAN") = "0" AndAlso Not Form.FreqSweepBlanCb.Checked))
-        Disconnect()
+        ConnectSettled()
+        Try
+            ShowTab(Form.tbfsweep)
+            Ui(Sub() Form.FreqSweepBlanCb.Checked = True)
+            Assert.True(WaitFor(Function() Instr.GetSetting("SWE:BLAN") = "1"))
+            Assert.True(WaitFor(Function() Form.PowSweepBlanCb.Checked AndAlso Form.ListSweepBlanCb.Checked))
+            Instr.SetSetting("SWE:BLAN", "0")
+            Assert.True(WaitFor(Function() Not Form.FreqSweepBlanCb.Checked AndAlso Not Form.PowSweepBlanCb.Checked AndAlso Not Form.ListSweepBlanCb.Checked))
+            ShowTab(Form.tblsweep)
+            Ui(Sub() Form.ListSweepBlanCb.Checked = True)
+            Assert.True(WaitFor(Function() Instr.GetSetting("SWE:BLAN") = "1" AndAlso Form.FreqSweepBlanCb.Checked AndAlso Form.PowSweepBlanCb.Checked))
+            Ui(Sub() Form.ListSweepBlanCb.Checked = False)
+            Assert.True(WaitFor(Function() Instr.GetSetting("SWE:BLAN") = "0" AndAlso Not Form.FreqSweepBlanCb.Checked))
+        Finally
+            Finish()
+        End Try
     End Sub
     <Fact>
     Public Sub SyncSweepSettingsComeFromTheInstrumentAndEachChannelHasItsListEditor()
@@ -433,7 +470,7 @@ Public Class SweepTests
             Ui(Sub() Form.btnStartSyncSweep.PerformClick())
             Assert.True(WaitFor(Function() Form.btnStartSyncSweep.Text = "ON" AndAlso Form.btnStartSyncSweep.Enabled))
             Dim log = srv.Log
-            Assert.Equal({"INIT:CONT?", "INIT:CONT OFF", "ABOR", "OUTP1 ON"}, log.Where(Function(l) Not l.EndsWith("?") OrElse l = "INIT:CONT?").Take(4))
+            Assert.Equal({"INIT:CONT?", "INIT:CONT OFF", "ABOR", "OUTP1 ON"}, log.Where(Function(l) Not l.Contains("?") OrElse l = "INIT:CONT?").Take(4))
             Assert.Contains("SOUR2:POW:STAR -20", log)
             Assert.Contains("INIT", log)
             Assert.Equal({"SWE", "SWE"}, {srv.GetSetting("POW:MODE", 1), srv.GetSetting("POW:MODE", 2)})
