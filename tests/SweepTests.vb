@@ -82,7 +82,7 @@ Public Class SweepTests
 
     ''' <summary>The lines of the stand-in's RAM list of a channel.</summary>
     Private Shared Function RamList(srv As Instrument.InstrumentServer, Optional channel As Integer = 0) As String()
-        Dim r = srv.Execute(If(channel = 0, "", "MEM" & channel & ":") & "MEM:FILE:LIST:READ?".Substring(If(channel = 0, 0, 4)))
+        Dim r = srv.Execute("MEM" & If(channel = 0, "", channel.ToString()) & ":FILE:LIST:READ?")
         Return r.Substring(2 + CInt(r(1).ToString())).Split({vbCr, vbLf}, StringSplitOptions.RemoveEmptyEntries)
     End Function
 
@@ -221,7 +221,7 @@ Public Class SweepTests
     Public Sub ListSweepRunsTheRamListAndStopsOnTheButtonOrWhenItsRepeatsChange()
         ConnectSettled()
         Try
-            PutRamList(Instr, "1000000000;-5;10;0" & vbLf & "2000000000;-6;10;0" & vbLf)
+            PutRamList(Instr, "1000000000;-5;100;0" & vbLf & "2000000000;-6;100;0" & vbLf)
             ShowTab(Form.tblsweep)
             Instr.ClearLog()
             Ui(Sub()
