@@ -387,9 +387,11 @@ Public Class SweepTests
         ConnectSettled()
         Try
             ShowTab(Form.tbfsweep)
+            Instr.ClearLog()
             Ui(Sub() Form.FreqSweepBlanCb.Checked = True)
-            Assert.True(WaitFor(Function() Instr.GetSetting("SWE:BLAN") = "1"))
-            Assert.True(WaitFor(Function() Form.PowSweepBlanCb.Checked AndAlso Form.ListSweepBlanCb.Checked))
+            ' The polled flag ticks the other two boxes, and each of them sends it again.
+            Assert.True(WaitFor(Function() Form.PowSweepBlanCb.Checked AndAlso Form.ListSweepBlanCb.Checked AndAlso
+                                           Instr.Log.Count(Function(l) l = "SWE:BLAN 1") >= 3 AndAlso Instr.GetSetting("SWE:BLAN") = "1"))
             Instr.SetSetting("SWE:BLAN", "0")
             Assert.True(WaitFor(Function() Not Form.FreqSweepBlanCb.Checked AndAlso Not Form.PowSweepBlanCb.Checked AndAlso Not Form.ListSweepBlanCb.Checked))
             ShowTab(Form.tblsweep)
@@ -401,6 +403,7 @@ Public Class SweepTests
             Finish()
         End Try
     End Sub
+
     <Fact>
     Public Sub SyncSweepSettingsComeFromTheInstrumentAndEachChannelHasItsListEditor()
         Dim srv = ConnectTwoChannels()
