@@ -7,6 +7,15 @@ Imports ElbeNo
 ''' <summary>Frequency, power and list sweeps, the list editor and list memory, sweep RF blanking
 ''' and the synchronised sweep, through the real main window against the instrument stand-in.</summary>
 Public Class SweepTests
+    Implements IClassFixture(Of SweepTests.DisconnectAtEnd)
+
+    Public Class DisconnectAtEnd
+        Implements IDisposable
+        Public Sub Dispose() Implements IDisposable.Dispose
+            Disconnect()
+        End Sub
+    End Class
+
     Private Shared ReadOnly Folder As String = Path.Combine(Path.GetTempPath(), "SweepTests")
 
     ' ------------------------------------------------------------------ what a user does
@@ -14,18 +23,19 @@ Public Class SweepTests
     ''' <summary>Connects to the stand-in and waits until the settings read after connecting
     ''' have been applied (a few poll rounds), so they do not undo what the test sets.</summary>
     Private Shared Sub ConnectSettled()
+        If Ui(Function() Form.apc.connected() AndAlso Form.tbPort.Text = Instr.Port.ToString()) Then Return
         Disconnect()
         Instr.ClearLog()
         Connect()
         Assert.True(WaitFor(Function() Instr.Log.Count(Function(l) l = "STAT:QUES:COND?") >= 3, 20))
     End Sub
 
-    ''' <summary>Closes the list editor if it is open and disconnects, also after a failure.</summary>
+    ''' <summary>Closes the list editor if it is open, also after a failure. The tests share one
+    ''' connection (connecting again and again only slows them); the last one disconnects.</summary>
     Private Shared Sub Finish()
         Ui(Sub()
                If Editor().Visible Then Editor().Close()
            End Sub)
-        Disconnect()
     End Sub
 
     Private Shared Sub ShowTab(page As TabPage)
