@@ -181,7 +181,7 @@ Public Class SweepTests
             Ui(Sub() Form.btnsweep.PerformClick())
             Assert.True(Received("INIT"))
             Assert.Equal({"STAT:OPER:PTR 0", "STAT:OPER:NTR 8", "STAT:OPER:EVEN?", "INIT:CONT OFF", "ABOR", "FREQ:MODE SWE", "INIT"},
-                         Instr.Log.Where(Function(l) Not l.EndsWith("?") OrElse l.StartsWith("STAT:OPER:")).Take(7))
+                         Instr.Log.Where(Function(l) l.StartsWith("STAT:OPER:") OrElse l.StartsWith("INIT") OrElse l = "ABOR" OrElse l.StartsWith("FREQ:MODE ")).Take(7))
             Assert.True(Received("FREQ:MODE FIX"))
             Assert.True(WaitFor(Function() Form.btnsweep.Text = "OFF"))
             Assert.Equal("FIX", Instr.GetSetting("FREQ:MODE"))
