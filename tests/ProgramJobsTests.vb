@@ -233,6 +233,7 @@ Public Class ProgramJobsTests
 
     <Fact>
     Public Sub ContactSupportHasTheConnectedDeviceAndItsBox()
+        Disconnect()
         Dim count = MessageCount()
         Connect()
         ' The firmware offer of the update server comes first (the harness answers No).

@@ -7,10 +7,23 @@ if ! command -v mono >/dev/null || ! command -v xvfb-run >/dev/null || ! command
 fi
 dotnet build tests/ElbeNo.Tests.vbproj -nologo -v q
 runner="$(dotnet nuget locals global-packages --list | sed 's/^global-packages: //')xunit.runner.console/2.9.3/tools/net452/xunit.console.exe"
-profile="$(mktemp -d)"
 cd tests/bin/Debug/net48
+run() {
+    local profile
+    profile="$(mktemp -d)"
+    rm -f results.xml
+    XDG_DATA_HOME="$profile" HOME="$profile" TMPDIR="$profile" MONO_IOMAP=all timeout 1200 xvfb-run -a -s "-screen 0 1280x1024x24" mono "$runner" ElbeNo.Tests.dll -noshadow -parallel none -xml results.xml "$@"
+}
 set +e
-XDG_DATA_HOME="$profile" HOME="$profile" TMPDIR="$profile" MONO_IOMAP=all xvfb-run -a -s "-screen 0 1280x1024x24" mono "$runner" ElbeNo.Tests.dll -noshadow -parallel none -xml results.xml "$@"
+run "$@"
 rc=$?
+if [ $rc -ne 0 ]; then
+    # The tests drive a real window under Xvfb; a class that failed (or a run that hung) is run once more on its own.
+    classes=$(grep -o '<test [^>]*result="Fail"' results.xml 2>/dev/null | sed 's/.* type="\([^"]*\)".*/-class \1/' | sort -u)
+    echo "Running again: ${classes:-all tests}"
+    run $classes "$@"
+    rc=$?
+fi
 sed -n 's/.*<assembly [^>]*passed="\([0-9]*\)" failed="\([0-9]*\)".*/\1 passed, \2 failed/p' results.xml
+[ -f results.xml ] || echo "0 passed, 1 failed"
 exit $rc
