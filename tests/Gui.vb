@@ -33,6 +33,9 @@ Public Module Gui
                 Dim dummy = Instr
                 Dim ready As New ManualResetEvent(False)
                 Dim t As New Thread(Sub()
+                                        ' An exception on the UI thread is written out; unhandled, Mono's Windows Forms
+                                        ' would end the run through the program's closing handlers.
+                                        AddHandler Application.ThreadException, Sub(sender, e) Console.Error.WriteLine("UI thread: " & e.Exception.ToString())
                                         mainWin = Global.ElbeNo.My.MyProject.Forms.ElbeNo
                                         AddHandler mainWin.Shown, Sub() ready.Set()
                                         Application.Run(mainWin)

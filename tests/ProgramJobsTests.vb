@@ -11,7 +11,6 @@ Public Class ProgramJobsTests
     Implements IDisposable
 
     Private ReadOnly updates As UpdateServer.Server
-    Private Shared uiErrorsReported As Boolean
 
     Public Sub New()
         updates = New UpdateServer.Server(0)
@@ -21,14 +20,6 @@ Public Class ProgramJobsTests
         ' server; it is let finish, so no check is left waiting on the window when the tests end.
         If Type.GetType("ElbeNoTests.Gui").GetField("mainWin", BindingFlags.Static Or BindingFlags.NonPublic).GetValue(Nothing) Is Nothing Then
             Assert.True(WaitFor(Function() Form.AutoUpdateButton.Available, 30), "the start-up update check did not finish")
-        End If
-        ' Without a ThreadException handler, Mono's Windows Forms answers an exception on the UI
-        ' thread (also the ThreadAbortException when the test domain unloads) with Application.Exit,
-        ' whose FormClosing handlers end in killprocess, which throws under Mono (its ProcessThread
-        ' entries are Nothing); at unload that deadlocks the runner. Such exceptions are written out.
-        If Not uiErrorsReported Then
-            uiErrorsReported = True
-            Ui(Sub() AddHandler Application.ThreadException, Sub(sender, e) Console.Error.WriteLine("UI thread: " & e.Exception.ToString()))
         End If
     End Sub
 
