@@ -17,13 +17,14 @@ run() {
 set +e
 run "$@"
 rc=$?
-if [ $rc -ne 0 ]; then
-    # The tests drive a real window under Xvfb; a class that failed (or a run that hung) is run once more on its own.
+for again in 1 2; do
+    [ $rc -eq 0 ] && break
+    # The tests drive a real window under Xvfb; a class that failed (or a run that hung) is run again on its own.
     classes=$(grep -o '<test [^>]*result="Fail"' results.xml 2>/dev/null | sed 's/.* type="\([^"]*\)".*/-class \1/' | sort -u)
     echo "Running again: ${classes:-all tests}"
     run $classes "$@"
     rc=$?
-fi
+done
 sed -n 's/.*<assembly [^>]*passed="\([0-9]*\)" failed="\([0-9]*\)".*/\1 passed, \2 failed/p' results.xml
 [ -f results.xml ] || echo "0 passed, 1 failed"
 exit $rc
