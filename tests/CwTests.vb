@@ -7,12 +7,8 @@ Public Module CwInput
     ''' <summary>Types text into an apcontrol entry field and presses Enter.</summary>
     Public Sub TypeInto(ByVal entry As Control, ByVal text As String)
         Settle(Ui(Function() Reveal(entry)))
-        Ui(Sub()
-               Assert.True(entry.Visible AndAlso entry.Enabled, entry.Name & " cannot be typed into")
-               Dim box = entry.Controls("txtValue")
-               box.Text = text
-               GetType(Control).GetMethod("OnKeyDown", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(box, {New KeyEventArgs(Keys.Enter)})
-           End Sub)
+        Assert.True(Ui(Function() entry.Visible AndAlso entry.Enabled), entry.Name & " cannot be typed into")
+        TypeIn(entry, text)
     End Sub
 
     ''' <summary>Brings the tab pages that hold a control to the front (on the UI thread).</summary>

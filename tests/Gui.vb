@@ -58,6 +58,15 @@ Public Module Gui
         Return CType(Form.Invoke(f), T)
     End Function
 
+    ''' <summary>Types into a numeric-entry control and presses Enter, as a user does.</summary>
+    Public Sub TypeIn(ByVal c As Control, ByVal text As String)
+        Ui(Sub()
+               Dim box = c.Controls("txtValue")
+               box.Text = text
+               GetType(Control).GetMethod("OnKeyDown", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(box, {New KeyEventArgs(Keys.Enter)})
+           End Sub)
+    End Sub
+
     ''' <summary>Calls a method of the main window that is not public, on the UI thread.</summary>
     Public Function Run(ByVal name As String, ParamArray args() As Object) As Object
         Dim m = GetType(MainForm).GetMethod(name, BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public)

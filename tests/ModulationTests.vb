@@ -24,15 +24,6 @@ Public Class ModulationTests
         Instr.ClearLog()
     End Sub
 
-    ''' <summary>Types into a numeric-entry control and presses Enter.</summary>
-    Private Shared Sub TypeIn(c As Control, text As String)
-        Ui(Sub()
-               Dim box = c.Controls("txtValue")
-               box.Text = text
-               GetType(Control).GetMethod("OnKeyDown", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(box, {New KeyEventArgs(Keys.Enter)})
-           End Sub)
-    End Sub
-
     ''' <summary>Clicks a button or radio button, or ticks/unticks a check box.</summary>
     Private Shared Sub Click(c As Control)
         Ui(Sub()

@@ -45,13 +45,6 @@ Public Class SweepTests
            End Sub)
     End Sub
 
-    ''' <summary>Types into a numeric-entry control and presses Enter (on the UI thread).</summary>
-    Private Shared Sub TypeIn(c As Control, text As String)
-        Dim box = c.Controls("txtValue")
-        box.Text = text
-        Raise(box, "OnKeyDown", New KeyEventArgs(Keys.Enter))
-    End Sub
-
     ''' <summary>Calls a control's protected On... method, as the framework does for a user action.</summary>
     Private Shared Sub Raise(c As Control, onMethod As String, Optional e As EventArgs = Nothing)
         c.GetType().GetMethod(onMethod, BindingFlags.Instance Or BindingFlags.NonPublic, Nothing, {If(e, EventArgs.Empty).GetType()}, Nothing).
