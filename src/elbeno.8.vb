@@ -262,6 +262,8 @@ Partial Public Class ElbeNo
             apsinpoll.PollRefFreq2 = True
             apsinpoll.PollDualFreq = True
         Else
+            apsinpoll.PollQuesCond2 = False
+            apsinpoll.PollRefFreq2 = False
             apsinpoll.PollDualFreq = False
         End If
         ' PollRefFreq is only ever set here, never cleared. For APGEN units it keeps its previous

@@ -326,5 +326,13 @@ Public Class CwTests
             Quiet()
             dual.Stop()
         End Try
+        ' A single-source instrument connected next is not polled for a second source.
+        Connect()
+        Instr.ClearLog()
+        Assert.True(Received("STAT:QUES:COND?"))
+        Instr.ClearLog()
+        Assert.True(Received("STAT:QUES:COND?"))
+        Assert.DoesNotContain(Instr.Log, Function(l) l.StartsWith("SOUR2:"))
+        Quiet()
     End Sub
 End Class
