@@ -141,11 +141,7 @@ Public Class ConnectionJobsTests
                    Form.btnConnectTo.PerformClick()
                End Sub)
             Assert.Equal("IP Address is not valid", LastMessage())
-            Ui(Sub()
-                   Form.tbIPAddr.Text = "127.0.0.1"
-                   Form.tbPort.Text = "70000"
-                   Form.btnConnectTo.PerformClick()
-               End Sub)
+            ConnectByAddress("70000")
             Assert.Equal("Specified Port invalid", LastMessage())
 
             ' Nothing answers at the address of a stopped stand-in: the link's message, then the
@@ -249,11 +245,7 @@ Public Class ConnectionJobsTests
             Assert.Equal(lo, CInt(Field("default_network_interface")))
 
             ' An address typed without a port connects on the default port.
-            Ui(Sub()
-                   Form.tbIPAddr.Text = "127.0.0.1"
-                   Form.tbPort.Text = ""
-                   Form.btnConnectTo.PerformClick()
-               End Sub)
+            ConnectByAddress("")
             AssertPolls()
         Finally
             If win IsNot Nothing AndAlso Not win.IsDisposed Then Ui(Sub() win.Close())
@@ -275,11 +267,7 @@ Public Class ConnectionJobsTests
         Dim two As New Instrument.InstrumentServer(0, 2)
         two.Start()
         Try
-            Ui(Sub()
-                   Form.tbIPAddr.Text = "127.0.0.1"
-                   Form.tbPort.Text = two.Port.ToString()
-                   Form.btnConnectTo.PerformClick()
-               End Sub)
+            ConnectByAddress(two.Port.ToString())
             ' The options file names two channels: the selector offers both, on the instrument's.
             Assert.True(WaitFor(Function() Form.combobox_SelectedChannel.Items.Count = 2 AndAlso Form.combobox_SelectedChannel.SelectedIndex = 0))
             Assert.True(WaitFor(Function() Form.ToolStrip1.Visible))

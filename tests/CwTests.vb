@@ -45,14 +45,8 @@ Public Module CwInput
         Ui(Sub()
                Assert.True(b.Visible AndAlso b.Enabled, b.Name & " cannot be clicked")
                b.Focus()
-               If TypeOf b Is CheckBox Then
-                   CType(b, CheckBox).Checked = Not CType(b, CheckBox).Checked
-               ElseIf TypeOf b Is RadioButton Then
-                   CType(b, RadioButton).PerformClick()
-               Else
-                   CType(b, Button).PerformClick()
-               End If
            End Sub)
+        Click(b)
     End Sub
 
     Public Sub ShowTab(ByVal page As TabPage)
@@ -108,17 +102,9 @@ Public Module CwInput
     Public Sub ConnectTo(ByVal server As Instrument.InstrumentServer)
         Quiet()
         ShowTab(Form.tbctrl)
-        Ui(Sub()
-               Form.tbIPAddr.Text = "127.0.0.1"
-               Form.tbPort.Text = server.Port.ToString()
-               Form.btnConnectTo.PerformClick()
-           End Sub)
+        ConnectByAddress(server.Port.ToString())
         Assert.True(WaitFor(Function() Form.apc.connected()), "no connection")
-        Dim sw = Diagnostics.Stopwatch.StartNew()
-        While Not server.Log.Contains("STAT:QUES:COND?") AndAlso sw.Elapsed.TotalSeconds < 20
-            Threading.Thread.Sleep(50)
-        End While
-        Assert.True(server.Log.Contains("STAT:QUES:COND?"), "no polling")
+        Assert.True(Received("STAT:QUES:COND?", 20, server), "no polling")
     End Sub
 End Module
 

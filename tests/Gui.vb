@@ -86,11 +86,12 @@ Public Module Gui
         Return False
     End Function
 
-    ''' <summary>Waits until the stand-in has received a line that starts with text (case-insensitive).</summary>
-    Public Function Received(ByVal text As String, Optional ByVal seconds As Double = 10) As Boolean
+    ''' <summary>Waits until the stand-in (Instr unless another is named) has received a line that
+    ''' starts with text (case-insensitive).</summary>
+    Public Function Received(ByVal text As String, Optional ByVal seconds As Double = 10, Optional ByVal server As Instrument.InstrumentServer = Nothing) As Boolean
         Dim sw = Diagnostics.Stopwatch.StartNew()
         Do
-            If Instr.Log.Any(Function(l) l.StartsWith(text, StringComparison.OrdinalIgnoreCase)) Then Return True
+            If If(server, Instr).Log.Any(Function(l) l.StartsWith(text, StringComparison.OrdinalIgnoreCase)) Then Return True
             Thread.Sleep(50)
         Loop While sw.Elapsed.TotalSeconds < seconds
         Return False
@@ -99,13 +100,31 @@ Public Module Gui
     ''' <summary>Connects by typed address and port, as a user does, and waits until polling runs.</summary>
     Public Sub Connect()
         If Ui(Function() Form.apc.connected()) Then Return
-        Ui(Sub()
-               Form.tbIPAddr.Text = "127.0.0.1"
-               Form.tbPort.Text = Instr.Port.ToString()
-               Form.btnConnectTo.PerformClick()
-           End Sub)
+        ConnectByAddress(Instr.Port.ToString())
         Assert.True(WaitFor(Function() Form.apc.connected()), "no connection")
         Assert.True(Received("STAT:QUES:COND?", 20), "no polling")
+    End Sub
+
+    ''' <summary>Types 127.0.0.1 and the port (empty: the default port) and clicks Connect to...</summary>
+    Public Sub ConnectByAddress(ByVal port As String)
+        Ui(Sub()
+               Form.tbIPAddr.Text = "127.0.0.1"
+               Form.tbPort.Text = port
+               Form.btnConnectTo.PerformClick()
+           End Sub)
+    End Sub
+
+    ''' <summary>Clicks a button or radio button, or ticks/unticks a check box.</summary>
+    Public Sub Click(ByVal c As Control)
+        Ui(Sub()
+               If TypeOf c Is CheckBox Then
+                   CType(c, CheckBox).Checked = Not CType(c, CheckBox).Checked
+               ElseIf TypeOf c Is RadioButton Then
+                   CType(c, RadioButton).PerformClick()
+               Else
+                   CType(c, Button).PerformClick()
+               End If
+           End Sub)
     End Sub
 
     ''' <summary>Disconnects while the comm thread is idle: under Mono, closing while a callback

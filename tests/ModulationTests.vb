@@ -24,19 +24,6 @@ Public Class ModulationTests
         Instr.ClearLog()
     End Sub
 
-    ''' <summary>Clicks a button or radio button, or ticks/unticks a check box.</summary>
-    Private Shared Sub Click(c As Control)
-        Ui(Sub()
-               If TypeOf c Is CheckBox Then
-                   CType(c, CheckBox).Checked = Not CType(c, CheckBox).Checked
-               ElseIf TypeOf c Is RadioButton Then
-                   CType(c, RadioButton).PerformClick()
-               Else
-                   CType(c, Button).PerformClick()
-               End If
-           End Sub)
-    End Sub
-
     ' A DME read-back of the settings load still on its way may overwrite a first entry.
     Private Shared Function Sticks(c As Control, text As String, header As String, expected As String) As Boolean
         For i = 1 To 5

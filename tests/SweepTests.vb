@@ -110,11 +110,7 @@ Public Class SweepTests
         Dim srv As New Instrument.InstrumentServer(0, 2) With {.SweepTimeScale = 0.01}
         srv.Start()
         Disconnect()
-        Ui(Sub()
-               Form.tbIPAddr.Text = "127.0.0.1"
-               Form.tbPort.Text = srv.Port.ToString()
-               Form.btnConnectTo.PerformClick()
-           End Sub)
+        ConnectByAddress(srv.Port.ToString())
         Assert.True(WaitFor(Function() Form.apc.connected() AndAlso srv.Log.Count(Function(l) l = "STAT:QUES:COND?") >= 3, 20))
         ShowTab(Form.tbSyncSweep)
         Return srv
