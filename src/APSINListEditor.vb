@@ -62,8 +62,8 @@ Public Class APSINListEditor
     Private Sub APSINListEditor_FormClosing(sender As Object, e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         apg.busyWin.setDisableObject(apg)
         ' Closing only hides the form, so the same instance and its fields survive. VisibleChanged
-        ' refreshes everything on the next show.
-        e.Cancel = True
+        ' refreshes everything on the next show. A modal editor is closed, so ShowDialog returns.
+        e.Cancel = Not Me.Modal
         Me.Hide()
     End Sub
 

@@ -138,7 +138,13 @@ Public Class APSINcomm
 
         Me.CleaningUp = True
         thComm.Abort()
-        thComm.Join()
+        ' The comm thread may wait in Invoke for this thread to run a callback, so the window's
+        ' messages are handled until it has ended; under Mono a sleeping thread takes the abort
+        ' only once it is woken.
+        Do Until thComm.Join(10)
+            Application.DoEvents()
+            thComm.Interrupt()
+        Loop
         'Alle Jobs canceln
         If Not JobCur Is Nothing Then
             JobCur.Result = ViStatus.VI_ERROR_CONN_LOST

@@ -395,13 +395,17 @@ Partial Public Class ElbeNo
                 crtl.Invoke(cbList, New Object() {dev_list})
             End If
 
-            btnfind.ForeColor = Color.Black
-            btnfind.BackColor = Color.Transparent
+            crtl.Invoke(New MethodInvoker(Sub()
+                                              btnfind.ForeColor = Color.Black
+                                              btnfind.BackColor = Color.Transparent
+                                          End Sub))
             Thread.Sleep(500)
-            btnfind.ForeColor = Color.Blue
-            btnfind.BackColor = Color.Yellow
+            crtl.Invoke(New MethodInvoker(Sub()
+                                              btnfind.ForeColor = Color.Blue
+                                              btnfind.BackColor = Color.Yellow
+                                          End Sub))
 
-            If lv1.Items.Count > 0 Then
+            If CInt(crtl.Invoke(New Func(Of Integer)(Function() lv1.Items.Count))) > 0 Then
                 lv1.Invoke(New resizeColumns(AddressOf lv1.AutoResizeColumns), New Object() {ColumnHeaderAutoResizeStyle.ColumnContent})
             End If
 

@@ -124,16 +124,13 @@ Partial Public Class ElbeNo
             Dim th1 As New System.Threading.Thread(AddressOf startUpdateSearch)
             th1.Start()
         End If
-
-        ' To avoid that GUI_Shown() is executed twice
-        GUI_Shown(Nothing, Nothing)
     End Sub
 
     ''' <summary>
     ''' Runs only once: WasValidatedOnce is set at the end whether or not the search ran, so later
     ''' calls return without searching again.
     ''' </summary>
-    Private Sub GUI_Shown(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub GUI_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
         If WasValidatedOnce = False Then
             search_devices()
             ' The search thread Invokes on the form, so it starts once the handle exists and the

@@ -864,6 +864,7 @@ Partial Public Class ElbeNo
 
                 If reEnable Then
                     gbPulmAlcHold.Enabled = False
+                    apsin_puts("PULM:STAT ON")
                     If rbPulmExt.Checked Then
                         setSLM(SLMEnum.PULSE_EXT)
                     Else

@@ -42,7 +42,8 @@ Public Class PulmBitEditor
     End Sub
 
     Private Sub btnOK_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnOK.Click
-        callback(tbBits.Text, CInt(nudStartBit.Value))
+        ' The typed text: Mono's NumericUpDown takes it into Value only at an arrow click.
+        callback(tbBits.Text, CInt(Val(nudStartBit.Text)))
         Close()
     End Sub
 

@@ -36,14 +36,6 @@ Public Class ConnectionTests
         End Using
     End Sub
 
-    Private Shared Function Xdo(ByVal args As String) As String()
-        Using x = Diagnostics.Process.Start(New Diagnostics.ProcessStartInfo("xdotool", args) With {.UseShellExecute = False, .RedirectStandardOutput = True})
-            Dim output = x.StandardOutput.ReadToEnd()
-            x.WaitForExit()
-            Return output.Split({ControlChars.Lf}, StringSplitOptions.RemoveEmptyEntries)
-        End Using
-    End Function
-
     <Fact>
     Public Sub ScanListsTheStandInAndConnectByAddressPolls()
         Disconnect()

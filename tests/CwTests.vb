@@ -1,4 +1,3 @@
-Imports System.IO
 Imports System.Reflection
 
 ''' <summary>What a user does with the controls of the main window, used by the CW, reference,
@@ -59,14 +58,9 @@ Public Module CwInput
     End Function
 
     ''' <summary>A second stand-in, a dual-source unit (serial 320-045000014-0002, 2 channels)
-    ''' with clock in/out, from data files of its own.</summary>
+    ''' with clock in/out, from the data it ships (as instrument.exe &lt;port&gt; dual starts it).</summary>
     Public Function StartDualStandIn() As Instrument.InstrumentServer
-        Dim here = Path.GetDirectoryName(GetType(Instrument.InstrumentServer).Assembly.Location)
-        Dim folder = Path.Combine(Path.GetTempPath(), "dual-" & Guid.NewGuid().ToString("N"))
-        Directory.CreateDirectory(folder)
-        File.WriteAllText(Path.Combine(folder, "defaults.txt"), File.ReadAllText(Path.Combine(here, "defaults.txt")).Replace("110-045000011-0001", "320-045000014-0002"))
-        File.WriteAllText(Path.Combine(folder, "HW_options_configuration.xml"), File.ReadAllText(Path.Combine(here, "HW_options_configuration.xml")).Replace("clk_in_out_supported=""0""", "clk_in_out_supported=""1"""))
-        Dim s As New Instrument.InstrumentServer(0, 2, folder)
+        Dim s As New Instrument.InstrumentServer(0, 2, Instrument.InstrumentServer.DualDataFolder)
         s.Start()
         Return s
     End Function

@@ -127,16 +127,21 @@ Public Module Gui
            End Sub)
     End Sub
 
-    ''' <summary>Disconnects while the comm thread is idle: under Mono, closing while a callback
-    ''' waits for the UI thread can hang the join of the comm thread.</summary>
+    ''' <summary>Clicks File > Disconnect as a user does, while the comm thread may be busy polling.</summary>
     Public Sub Disconnect()
-        Assert.True(WaitFor(Function()
-                                If Not Form.apc.connected() Then Return True
-                                If Form.apc.Busy Then Return False
-                                Run("CloseConnection", False)
-                                Return True
-                            End Function), "the comm thread was never idle")
+        If Not Ui(Function() Form.apc.connected()) Then Return
+        Ui(Sub() Form.ConnectToolStripMenuItem.PerformClick())
+        Assert.False(Ui(Function() Form.apc.connected()))
     End Sub
+
+    ''' <summary>Runs xdotool (real input to a program started as a user starts it); its output lines.</summary>
+    Public Function Xdo(ByVal args As String) As String()
+        Using x = Diagnostics.Process.Start(New Diagnostics.ProcessStartInfo("xdotool", args) With {.UseShellExecute = False, .RedirectStandardOutput = True})
+            Dim output = x.StandardOutput.ReadToEnd()
+            x.WaitForExit()
+            Return output.Split({ControlChars.Lf}, StringSplitOptions.RemoveEmptyEntries)
+        End Using
+    End Function
 
     Private Sub CloseMessageBoxes(ByVal state As Object)
         Try

@@ -56,13 +56,15 @@ Public Class ModulationTests
         Assert.True(Received("PULM:STAT ON"))
         Assert.Equal("1", Setting("PULM:STAT"))
         Assert.True(IsOn(Form.btnmod))
+        ' A source change while ON switches pulse off around it and on again.
+        Click(Form.rbPulmExt)
+        Assert.True(WaitFor(Function() Setting("PULM:SOUR") = "EXT" AndAlso Setting("PULM:STAT") = "1"))
+        Click(Form.rbPulmInt)
+        Assert.True(WaitFor(Function() Setting("PULM:SOUR") = "INT" AndAlso Setting("PULM:STAT") = "1"))
+        Assert.True(IsOn(Form.btnmod))
         Click(Form.btnmod)
         Assert.True(Received("PULM:STAT OFF"))
         Assert.True(WaitFor(Function() Not IsOn(Form.btnmod)))
-        Click(Form.rbPulmExt)
-        Assert.True(Received("PULM:SOUR EXT"))
-        Click(Form.rbPulmInt)
-        Assert.True(WaitFor(Function() Setting("PULM:SOUR") = "INT"))
         Click(Form.cbPulmPolExt)
         Assert.True(WaitFor(Function() Setting("PULM:POL") = "NORM"))
         Assert.Equal("0.0005", Setting("PULM:INT:WIDT"))
@@ -91,7 +93,7 @@ Public Class ModulationTests
                             End Function))
         Ui(Sub()
                ed.tbBits.Text = "1011001"
-               ed.nudStartBit.Value = 3
+               ed.nudStartBit.Text = "3"
                ed.btnOK.PerformClick()
            End Sub)
         Assert.True(Received("PULM:BITS 1011001"))
@@ -118,6 +120,16 @@ Public Class ModulationTests
         Click(Form.btnAMStat)
         Assert.True(Received("AM:STAT OFF"))
         Assert.True(WaitFor(Function() Not IsOn(Form.btnAMStat)))
+        ' In Russian the button's caption is the Russian one.
+        Ui(Sub() Form.ToolStripComboBox_Language.SelectedIndex = 1)
+        Try
+            Click(Form.btnAMStat)
+            Assert.True(WaitFor(Function() Setting("AM:STAT") = "1"))
+            Click(Form.btnAMStat)
+            Assert.True(WaitFor(Function() Setting("AM:STAT") = "0"))
+        Finally
+            Ui(Sub() Form.ToolStripComboBox_Language.SelectedIndex = 0)
+        End Try
         Click(Form.rbAmSourExt)
         Assert.True(WaitFor(Function() Setting("AM:SOUR") = "EXT"))
         TypeIn(Form.apAmSens, "70")

@@ -143,41 +143,62 @@ Public Class ProgramJobsTests
         Run("saveform")
     End Sub
 
+    ''' <summary>The program started as a user starts it, the installer stand-in on its PATH; the
+    ''' update button and the question answered with xdotool.</summary>
     <Fact>
-    Public Sub NewerGuiOnTheUpdateServerIsOfferedAndDownloaded()
-        Dim installer = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.LocalApplicationData), "Alrolor", "SignalGeneratorGui", "SignalGeneratorGui-1.1.msi")
-        If File.Exists(installer) Then File.Delete(installer)
-
-        ' The start-up check (startUpdateSearch, run by Load on its own thread) shows the button.
-        Run("startUpdateSearch")
-        Assert.Contains("/latest_updates/updates.auff", updates.Requests)
-        Assert.True(Ui(Function() Form.AutoUpdateButton.Available))
-
-        Dim count = MessageCount()
-        PauseWatcher()
-        Later(Sub() Form.AutoUpdateButton.PerformClick())
-        Answer("is available, update now?", "Yes")
-        ResumeWatcher()
-        ' msiexec (the Windows installer) is not to be had here, so launching it fails after the download.
-        Assert.True(MessageSince(count, "Failed to launch installer!"))
+    Public Sub NewerGuiIsOfferedDownloadedAndInstalledAndTheWindowCloses()
+        Dim here = AppDomain.CurrentDomain.BaseDirectory
+        Dim record = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N") & ".txt")
+        Dim psi As New Diagnostics.ProcessStartInfo("mono", """" & Path.Combine(here, "ElbeNo.exe") & """") With {.UseShellExecute = False}
+        psi.EnvironmentVariables("AP_COMM_FIND_TARGETS") = "127.0.0.1:1"
+        psi.EnvironmentVariables("PATH") = Path.GetFullPath(Path.Combine(here, "..", "..", "..", "..", "stubs", "installer", "bin", "Debug", "net48", "path")) & ":" & Environment.GetEnvironmentVariable("PATH")
+        psi.EnvironmentVariables("INSTALLER_STANDIN_LOG") = record
+        ' This test's own window may show the same button.
+        Dim before = Xdo("search --name ""Update available""")
+        Using p = Diagnostics.Process.Start(psi)
+            Try
+                Dim button As String = Nothing
+                Assert.True(WaitFor(Function()
+                                        button = Xdo("search --onlyvisible --name ""Update available""").FirstOrDefault(Function(w) Not before.Contains(w))
+                                        Return button IsNot Nothing
+                                    End Function, 40), "the update was not offered")
+                Xdo("mousemove --window " & button & " 5 5 click 1")
+                Dim question As String = Nothing
+                Assert.True(WaitFor(Function()
+                                        question = Xdo("search --onlyvisible --name ""Auto Update""").FirstOrDefault()
+                                        Return question IsNot Nothing
+                                    End Function), "no question")
+                Xdo("key --window " & question & " Return")
+                Assert.True(p.WaitForExit(30000), "the window did not close")
+            Finally
+                If Not p.HasExited Then p.Kill()
+            End Try
+        End Using
         Assert.Contains("/files/SignalGeneratorGui-1.1.msi", updates.Requests)
-        Assert.StartsWith("Stand-in GUI installer package 1.1", File.ReadAllText(installer))
-        Assert.True(WaitFor(Function() Not Form.AutoUpdateButton.Available))
+        Assert.Matches("^/i .*SignalGeneratorGui-1\.1\.msi\s*$", File.ReadAllText(record))
     End Sub
 
     <Fact>
     Public Sub NewerFirmwareIsOfferedAfterConnectingUnlessCheckingIsDisabled()
         Disconnect()
         Assert.False(Ui(Function() Form.DisableUpdateCheckingToolStripMenuItem.Checked))
-        Dim count = MessageCount()
+        ' Yes: the package is downloaded and sent to the instrument, which then updates.
+        PauseWatcher()
         Connect()
-        Assert.True(MessageSince(count, "A new FW Version 2.11.0 for SGSIM device is available, install?"))
-        Disconnect()
+        Answer("A new FW Version 2.11.0 for SGSIM device is available, install?", "Yes")
+        ResumeWatcher()
+        Assert.True(Received("DIAG:FW:UPD", 20))
+        Dim package = Path.Combine(Path.GetDirectoryName(GetType(UpdateServer.Server).Assembly.Location), "files", "SGSIM_2.11.0.tar")
+        Assert.Equal(File.ReadAllBytes(package), Instr.GetBlock("DIAG:FW:DATA"))
+        Assert.True(WaitFor(Function() Not Form.apc.connected()))
+        ' Lets the busy window's wait run out at its next tick.
+        Ui(Sub() GetType(MainForm).GetField("FwUpdateTimePassedS", BindingFlags.Instance Or BindingFlags.NonPublic).SetValue(Form, 1000000.0))
+        Assert.True(WaitFor(Function() Form.Enabled AndAlso Field("myFwBusyWin") Is Nothing))
 
         Ui(Sub() Form.DisableUpdateCheckingToolStripMenuItem.PerformClick())
         Assert.Equal("True", Stored("tool", "disable_firmware_update_checking"))
         Dim lists = updates.Requests.Count
-        count = MessageCount()
+        Dim count = MessageCount()
         Connect()
         Assert.True(WaitFor(Function() updates.Requests.Count > lists), "the update list was not asked for")
         Assert.False(MessageSince(count, "A new FW Version", 2))

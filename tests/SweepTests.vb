@@ -433,12 +433,8 @@ Public Class SweepTests
             Assert.Empty(RamList(srv, 1))
             Ui(Sub() ed.btnOkClose.PerformClick())
             Assert.True(WaitFor(Function() Not ed.Visible AndAlso Not ed.Modal))
-            ' Under Mono a modal dialog whose closing is cancelled and that hides itself (as this
-            ' editor does) leaves the other windows disabled; Windows ends the modal loop cleanly.
-            Ui(Sub()
-                   Form.Enabled = True
-                   dlg.Enabled = True
-               End Sub)
+            ' The modal loop has ended: the dialog and the main window take input again.
+            Assert.True(WaitFor(Function() Form.Enabled AndAlso dlg.Enabled))
 
             Ui(Sub()
                    dlg.CheckBox2.Checked = True

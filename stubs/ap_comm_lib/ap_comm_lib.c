@@ -73,6 +73,13 @@ static void scan_str(const uint8_t *p, size_t bound, char *out)
     out[n] = 0;
 }
 
+/* A file path as the program gives it, Windows style: a backslash is a separator. */
+static void scan_path(const uint8_t *p, char *out)
+{
+    scan_str(p, 4096, out);
+    for (; *out; out++) if (*out == '\\') *out = '/';
+}
+
 static long long now_ms(void)
 {
     struct timespec ts;
@@ -443,7 +450,7 @@ int32_t ap_comm_writeBlockFile_apHeader(int32_t link, const uint8_t *path)
     FILE *f;
     link_t *l;
 
-    scan_str(path, 4096, p);
+    scan_path(path, p);
     f = fopen(p, "rb");
     if (!f) return VI_ERROR_FILE_ACCESS;
     if (fstat(fileno(f), &sb) < 0 || sb.st_size >= 1000000000) { fclose(f); return VI_ERROR_FILE_IO; }
@@ -468,7 +475,7 @@ int32_t ap_comm_readBlockFile(int32_t link, const uint8_t *cmd, const uint8_t *p
     FILE *f;
     link_t *l;
 
-    scan_str(path, 4096, p);
+    scan_path(path, p);
     f = fopen(p, "wb");                      /* created before waiting for data */
     if (!f) return VI_ERROR_FILE_ACCESS;
     l = get_link(link);

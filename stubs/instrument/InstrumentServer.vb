@@ -89,6 +89,13 @@ Public Class InstrumentServer
 
     ' ------------------------------------------------------------------ public API for tests
 
+    ''' <summary>The data files of a dual-source unit (its serial number and clock in/out), shipped in dual/.</summary>
+    Public Shared ReadOnly Property DualDataFolder As String
+        Get
+            Return Path.Combine(Path.GetDirectoryName(Assembly.GetExecutingAssembly().Location), "dual")
+        End Get
+    End Property
+
     Public ReadOnly Property Channels As Integer
         Get
             Return _channels
