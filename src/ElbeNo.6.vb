@@ -137,7 +137,7 @@ Partial Public Class ElbeNo
                 apsin_puts("AM:SENS " & APConv.ToStr(apAmSens.GetVal / 100), ReplaceID.AM_SENS)
 
                 ' The button text, not the flags, decides which state is sent.
-                If (btnAMStat.Text = LanguageHelper.getStringInCurrentLanguage("OFF")) Then
+                If (Not isBtnOn(btnAMStat)) Then
                     apsin_puts("AM:STAT ON")
                 Else
                     apsin_puts("AM:STAT OFF")

@@ -144,7 +144,7 @@ Public Class ProgramJobsTests
     End Sub
 
     ''' <summary>The program started as a user starts it, the installer stand-in on its PATH; the
-    ''' update button and the question answered with xdotool.</summary>
+    ''' update button clicked and the question answered with xdotool.</summary>
     <Fact>
     Public Sub NewerGuiIsOfferedDownloadedAndInstalledAndTheWindowCloses()
         Dim here = AppDomain.CurrentDomain.BaseDirectory
@@ -153,16 +153,19 @@ Public Class ProgramJobsTests
         psi.EnvironmentVariables("AP_COMM_FIND_TARGETS") = "127.0.0.1:1"
         psi.EnvironmentVariables("PATH") = Path.GetFullPath(Path.Combine(here, "..", "..", "..", "..", "stubs", "installer", "bin", "Debug", "net48", "path")) & ":" & Environment.GetEnvironmentVariable("PATH")
         psi.EnvironmentVariables("INSTALLER_STANDIN_LOG") = record
-        ' This test's own window may show the same button.
-        Dim before = Xdo("search --name ""Update available""")
+        Dim lists = updates.Requests.Count
+        Dim before = Xdo("search --name SIGNAL")
         Using p = Diagnostics.Process.Start(psi)
             Try
-                Dim button As String = Nothing
+                Dim win As String = Nothing
                 Assert.True(WaitFor(Function()
-                                        button = Xdo("search --onlyvisible --name ""Update available""").FirstOrDefault(Function(w) Not before.Contains(w))
-                                        Return button IsNot Nothing
-                                    End Function, 40), "the update was not offered")
-                Xdo("mousemove --window " & button & " 5 5 click 1")
+                                        win = Xdo("search --onlyvisible --name SIGNAL").FirstOrDefault(Function(w) Not before.Contains(w))
+                                        Return win IsNot Nothing AndAlso updates.Requests.Count > lists
+                                    End Function, 40), "the update list was not asked for")
+                Thread.Sleep(1000)
+                ' "Update available - click here!" in the tool strip.
+                Xdo("windowraise " & win)
+                Xdo("mousemove --window " & win & " 184 52 click 1")
                 Dim question As String = Nothing
                 Assert.True(WaitFor(Function()
                                         question = Xdo("search --onlyvisible --name ""Auto Update""").FirstOrDefault()
