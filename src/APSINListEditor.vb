@@ -64,7 +64,7 @@ Public Class APSINListEditor
         ' Closing only hides the form, so the same instance and its fields survive. VisibleChanged
         ' refreshes everything on the next show. A modal editor is closed, so ShowDialog returns.
         e.Cancel = Not Me.Modal
-        Me.Hide()
+        If e.Cancel Then Me.Hide()
     End Sub
 
     Private Sub handle_show(sender As Object, e As EventArgs) Handles Me.VisibleChanged
