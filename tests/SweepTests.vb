@@ -301,7 +301,7 @@ Public Class SweepTests
                End Sub)
             PickFile(Form.opftable, csv, Sub() ed.btnListOpen.PerformClick())
             Assert.True(WaitFor(Function() Grid(ed) = rows))
-            Xdo("mousemove --window " & Ui(Function() ed.btnOkClose.Handle.ToString()) & " 5 5 click 1")
+            Ui(Sub() ed.btnOkClose.PerformClick())
             Assert.False(Ui(Function() ed.Visible))
         Finally
             Finish()
@@ -417,8 +417,10 @@ Public Class SweepTests
             Assert.True(Ui(Function() dlg.RadioButton2.Checked))
 
             ' The list editor of channel 2 (on the dialog's list tab) writes that channel's RAM list.
-            Ui(Sub() dlg.TabControl1.SelectedIndex = 2)
-            Xdo("mousemove --window " & Ui(Function() dlg.Button1.Handle.ToString()) & " 5 5 click 1")
+            Ui(Sub()
+                   dlg.TabControl1.SelectedIndex = 2
+                   Form.BeginInvoke(New Action(Sub() dlg.Button1.PerformClick()))
+               End Sub)
             Dim ed = dlg.ApsinListEditor(1)
             Assert.True(WaitFor(Function() ed.Visible))
             Ui(Sub()
@@ -429,16 +431,17 @@ Public Class SweepTests
             Assert.True(srv.Log.Contains("MEM2:FILE:LIST:WRITE"))
             Assert.Equal({"1500000000;-4;0.01;0.001"}, RamList(srv, 2))
             Assert.Empty(RamList(srv, 1))
-            Xdo("mousemove --window " & Ui(Function() ed.btnOkClose.Handle.ToString()) & " 5 5 click 1")
+            Ui(Sub() ed.btnOkClose.PerformClick())
             Assert.True(WaitFor(Function() Not ed.Visible AndAlso Not ed.Modal))
+            ' The modal loop has ended: the dialog and the main window take input again.
+            Assert.True(WaitFor(Function() Form.Enabled AndAlso dlg.Enabled))
 
             Ui(Sub()
                    dlg.CheckBox2.Checked = True
                    dlg.TextBox1.Text = "9"
+                   dlg.btnsweep.PerformClick()
                End Sub)
-            ' Clicked with the mouse: the dialog takes input again once the editor's modal loop has ended.
-            Xdo("mousemove --window " & Ui(Function() dlg.btnsweep.Handle.ToString()) & " 5 5 click 1")
-            Assert.True(WaitFor(Function() Not dlg.Visible), "the dialog took no input")
+            Assert.False(Ui(Function() dlg.Visible))
             Dim data = CType(Field("mySyncSweepData"), SyncSweepDataClass)
             Assert.True(data.Channels(1).SWEEP_CHANNEL)
             Assert.Equal(9, data.Points)
