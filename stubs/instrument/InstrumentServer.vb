@@ -1,7 +1,8 @@
 ' Plain stand-in for the signal generator, for trying and testing the GUI (not a rebuilt
 ' instrument).  It listens on 127.0.0.1, keeps every setting it is sent (SCPI headers in short or
 ' long form, per channel) and answers each query from what it keeps; starting values, identity and
-' limits come from defaults.txt beside it, DIAG:CONF? sends HW_options_configuration.xml beside
+' limits come from defaults.txt beside it (and from the defaults.txt of a data folder given to it,
+' which holds only the values that differ), DIAG:CONF? sends HW_options_configuration.xml beside
 ' it, and blocks sent to it are kept and sent back when asked.  Protocol: shared/notes/protocol.md.
 Imports System.Globalization
 Imports System.IO
@@ -32,7 +33,7 @@ Public Class InstrumentServer
 
     Private ReadOnly _port As Integer
     Private ReadOnly _channels As Integer
-    Private ReadOnly _dataFolder As String
+    Private Shared ReadOnly Here As String = Path.GetDirectoryName(Assembly.GetExecutingAssembly().Location)
     Private ReadOnly _sync As New Object
     Private ReadOnly _log As New List(Of String)
     Private ReadOnly _clients As New List(Of TcpClient)
@@ -76,9 +77,10 @@ Public Class InstrumentServer
     Public Sub New(port As Integer, Optional channels As Integer = 1, Optional dataFolder As String = Nothing)
         _port = port
         _channels = Math.Max(1, channels)
-        _dataFolder = If(dataFolder, Path.GetDirectoryName(Assembly.GetExecutingAssembly().Location))
         ReDim _sweepEnd(_channels)
-        For Each raw In File.ReadAllLines(Path.Combine(_dataFolder, "defaults.txt"))
+        Dim lines = File.ReadAllLines(Path.Combine(Here, "defaults.txt"))
+        If dataFolder IsNot Nothing Then lines = lines.Concat(File.ReadAllLines(Path.Combine(dataFolder, "defaults.txt"))).ToArray()
+        For Each raw In lines
             Dim line = raw.Trim()
             Dim eq = line.IndexOf("="c)
             If line = "" OrElse line.StartsWith("#") OrElse eq <= 0 Then Continue For
@@ -89,10 +91,10 @@ Public Class InstrumentServer
 
     ' ------------------------------------------------------------------ public API for tests
 
-    ''' <summary>The data files of a dual-source unit (its serial number and clock in/out), shipped in dual/.</summary>
+    ''' <summary>The data folder of a dual-source unit (its serial number and clock in/out), shipped as dual/.</summary>
     Public Shared ReadOnly Property DualDataFolder As String
         Get
-            Return Path.Combine(Path.GetDirectoryName(Assembly.GetExecutingAssembly().Location), "dual")
+            Return Path.Combine(Here, "dual")
         End Get
     End Property
 
@@ -542,7 +544,7 @@ Public Class InstrumentServer
 
     ''' <summary>The options file with {QUERY} replaced by the reply and {QUERY=VALUE} by 1 or 0.</summary>
     Private Function OptionsFile() As String
-        Dim xml = File.ReadAllText(Path.Combine(_dataFolder, "HW_options_configuration.xml"))
+        Dim xml = File.ReadAllText(Path.Combine(Here, "HW_options_configuration.xml"))
         Dim probe As New Session
         Return Regex.Replace(xml, "\{([^{}=]+)(?:=([^{}]*))?\}",
             Function(m)

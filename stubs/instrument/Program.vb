@@ -1,6 +1,6 @@
 ' Console entry of the plain stand-in for the signal generator (for trying and testing the GUI):
 '   mono instrument.exe <port> [channels|dual] [sweep-time-scale]
-' ("dual": a dual-source unit with two channels and clock in/out, from the data files in dual/)
+' ("dual": a dual-source unit with two channels and clock in/out, its differing values in dual/defaults.txt)
 ' listens on 127.0.0.1:<port>, prints each line it receives, and runs until killed or Enter.
 Module Program
     Function Main(args As String()) As Integer
