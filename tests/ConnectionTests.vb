@@ -14,18 +14,11 @@ Public Class ConnectionTests
     ''' <summary>The program started as a user starts it; File > Exit clicked with xdotool.</summary>
     <Fact>
     Public Sub FileExitEndsTheProgram()
-        Dim psi As New Diagnostics.ProcessStartInfo("mono", """" & IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "ElbeNo.exe") & """") With {.UseShellExecute = False, .RedirectStandardOutput = True, .RedirectStandardError = True}
-        psi.EnvironmentVariables("AP_COMM_FIND_TARGETS") = "127.0.0.1:1"
-        Dim before = Xdo("search --name SIGNAL")
-        Using p = Diagnostics.Process.Start(psi)
-            Dim win As String = Nothing
-            Dim sw = Diagnostics.Stopwatch.StartNew()
-            Do While win Is Nothing AndAlso sw.Elapsed.TotalSeconds < 30
-                Threading.Thread.Sleep(200)
-                win = Xdo("search --onlyvisible --name SIGNAL").FirstOrDefault(Function(w) Not before.Contains(w))
-            Loop
-            Assert.True(win IsNot Nothing, "the program's window did not show")
-            Xdo("windowraise " & win)
+        Dim psi = ProgramStartInfo()
+        psi.RedirectStandardOutput = True
+        psi.RedirectStandardError = True
+        Dim win As String = Nothing
+        Using p = StartProgram(psi, win)
             Xdo("mousemove --window " & win & " 30 12 click 1")
             Threading.Thread.Sleep(500)
             Xdo("mousemove --window " & win & " 61 138 click 1")

@@ -143,6 +143,30 @@ Public Module Gui
         End Using
     End Function
 
+    ''' <summary>How a user starts the program: its own process, with no instrument to be found.</summary>
+    Public Function ProgramStartInfo() As Diagnostics.ProcessStartInfo
+        Dim psi As New Diagnostics.ProcessStartInfo("mono", """" & IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "ElbeNo.exe") & """") With {.UseShellExecute = False}
+        psi.EnvironmentVariables("AP_COMM_FIND_TARGETS") = "127.0.0.1:1"
+        Return psi
+    End Function
+
+    ''' <summary>Starts the program and waits until its window shows; window is that window, raised
+    ''' above this test's own.</summary>
+    Public Function StartProgram(ByVal psi As Diagnostics.ProcessStartInfo, ByRef window As String) As Diagnostics.Process
+        Dim before = Xdo("search --name SIGNAL")
+        Dim p = Diagnostics.Process.Start(psi)
+        Dim sw = Diagnostics.Stopwatch.StartNew()
+        window = Nothing
+        Do While window Is Nothing AndAlso sw.Elapsed.TotalSeconds < 30
+            Thread.Sleep(200)
+            window = Xdo("search --onlyvisible --name SIGNAL").FirstOrDefault(Function(w) Not before.Contains(w))
+        Loop
+        If window Is Nothing Then p.Kill()
+        Assert.True(window IsNot Nothing, "the program's window did not show")
+        Xdo("windowraise " & window)
+        Return p
+    End Function
+
     Private Sub CloseMessageBoxes(ByVal state As Object)
         Try
             mainWin.BeginInvoke(Sub()

@@ -149,22 +149,16 @@ Public Class ProgramJobsTests
     Public Sub NewerGuiIsOfferedDownloadedAndInstalledAndTheWindowCloses()
         Dim here = AppDomain.CurrentDomain.BaseDirectory
         Dim record = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N") & ".txt")
-        Dim psi As New Diagnostics.ProcessStartInfo("mono", """" & Path.Combine(here, "ElbeNo.exe") & """") With {.UseShellExecute = False}
-        psi.EnvironmentVariables("AP_COMM_FIND_TARGETS") = "127.0.0.1:1"
+        Dim psi = ProgramStartInfo()
         psi.EnvironmentVariables("PATH") = Path.GetFullPath(Path.Combine(here, "..", "..", "..", "..", "stubs", "installer", "bin", "Debug", "net48", "path")) & ":" & Environment.GetEnvironmentVariable("PATH")
         psi.EnvironmentVariables("INSTALLER_STANDIN_LOG") = record
         Dim lists = updates.Requests.Count
-        Dim before = Xdo("search --name SIGNAL")
-        Using p = Diagnostics.Process.Start(psi)
+        Dim win As String = Nothing
+        Using p = StartProgram(psi, win)
             Try
-                Dim win As String = Nothing
-                Assert.True(WaitFor(Function()
-                                        win = Xdo("search --onlyvisible --name SIGNAL").FirstOrDefault(Function(w) Not before.Contains(w))
-                                        Return win IsNot Nothing AndAlso updates.Requests.Count > lists
-                                    End Function, 40), "the update list was not asked for")
+                Assert.True(WaitFor(Function() updates.Requests.Count > lists, 40), "the update list was not asked for")
                 Thread.Sleep(1000)
                 ' "Update available - click here!" in the tool strip.
-                Xdo("windowraise " & win)
                 Xdo("mousemove --window " & win & " 184 52 click 1")
                 Dim question As String = Nothing
                 Assert.True(WaitFor(Function()
