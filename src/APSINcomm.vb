@@ -61,8 +61,18 @@ Public Class APSINcomm
     End Sub
 
     Public Sub Dispose()
+        EndCommThread()
+    End Sub
+
+    Private Sub EndCommThread()
         thComm.Abort()
-        thComm.Join()
+        ' The comm thread may wait in Invoke for this thread to run a callback, so the window's
+        ' messages are handled until it has ended; under Mono a sleeping thread takes the abort
+        ' only once it is woken.
+        Do Until thComm.Join(10)
+            Application.DoEvents()
+            thComm.Interrupt()
+        Loop
     End Sub
 
     Public Delegate Function DelLANcmd( _
@@ -137,14 +147,7 @@ Public Class APSINcomm
         Me.ConnectedIP = ""
 
         Me.CleaningUp = True
-        thComm.Abort()
-        ' The comm thread may wait in Invoke for this thread to run a callback, so the window's
-        ' messages are handled until it has ended; under Mono a sleeping thread takes the abort
-        ' only once it is woken.
-        Do Until thComm.Join(10)
-            Application.DoEvents()
-            thComm.Interrupt()
-        Loop
+        EndCommThread()
         'Alle Jobs canceln
         If Not JobCur Is Nothing Then
             JobCur.Result = ViStatus.VI_ERROR_CONN_LOST
