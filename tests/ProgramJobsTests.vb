@@ -172,8 +172,8 @@ Public Class ProgramJobsTests
             End Try
         End Using
         Assert.Contains("/files/SignalGeneratorGui-1.1.msi", updates.Requests)
-        ' The installer stand-in may still be starting when the window has closed.
-        Assert.True(WaitFor(Function() File.Exists(record), 20), "the installer was not started")
+        ' The installer stand-in may still be starting, or writing, when the window has closed.
+        Assert.True(WaitFor(Function() File.Exists(record) AndAlso File.ReadAllText(record).EndsWith(vbLf), 20), "the installer was not started")
         Assert.Matches("^/i .*SignalGeneratorGui-1\.1\.msi\s*$", File.ReadAllText(record))
     End Sub
 
