@@ -17,6 +17,7 @@ Public Class APSINBusyWin
         ' tick is what the progress steps below are scaled to.
         tmrProgress = New System.Windows.Forms.Timer
         tmrProgress.Interval = 100
+        dPeriod = 3000
         W = Me.DesktopBounds.Width
         H = Me.DesktopBounds.Height
     End Sub
@@ -78,7 +79,7 @@ Public Class APSINBusyWin
     Overloads Sub SetDesktopLocation(ByVal X As Integer, ByVal Y As Integer)
         MyBase.SetDesktopLocation(X, Y)
         ' Reapplies the width and height captured in the constructor after moving the window.
-        MyBase.ClientSize = New Drawing.Size(W, H)
+        MyBase.Size = New Drawing.Size(W, H)
     End Sub
 
 
