@@ -49,6 +49,7 @@ Public Class APSINConflictManager
         Next
         If localModeRemoved Then
             updateConflicts()
+            updateEnabledModes()
         End If
     End Sub
 
