@@ -62,7 +62,7 @@ Public Class APSINModeReader
             xml_doc.LoadXml(xmlData)
             ' Expected shape: a root element holding <mode ID="..."> elements, each holding
             ' <conflict_mode ID="..."/> children. Other names are ignored.
-            xml_ele_list = xml_doc.DocumentElement.ChildNodes
+            xml_ele_list = xml_doc.DocumentElement.SelectNodes("*")
 
             'create entries in the conflicts list
             For Each xml_element As System.Xml.XmlElement In xml_ele_list
