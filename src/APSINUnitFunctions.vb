@@ -146,6 +146,7 @@ Public Class APSINUnitFunctions
         End If
         ' Requires at least one Register call beforehand, since initDel starts as Nothing.
         initDel.Invoke()
+        Return isValidXML
     End Function
 
     ''' <summary>
@@ -163,7 +164,7 @@ Public Class APSINUnitFunctions
         clearAttributeList()
         Try
             xmlDoc.LoadXml(xmlData)
-            Dim childNodes As XmlNodeList = xmlDoc.DocumentElement.ChildNodes
+            Dim childNodes As XmlNodeList = xmlDoc.DocumentElement.SelectNodes("*")
             For Each xnode As XmlNode In childNodes
                 ' Each attribute of a child element named after a category becomes one entry, e.g.
                 ' DSG with OPT1="1" gives (DSG, OPT1, "1"); elements with other names are skipped.
