@@ -44,6 +44,7 @@ Public Class APQUERY  ' define all the functions as Classes that are derived fro
         Result = APSINcomm.COMobj.apsin_sock_gets(Caller.sock_id, rcvBuf, rcvBuf.Length, retCount)
         If Result = ViStatus.VI_ERROR_TMO Or Result = ViStatus.VI_ERROR_CONN_LOST Then
             queryStr += " "
+            Array.Resize(rcvBuf, 0)
             Caller.Parent.Invoke(Caller.RaiseTimeoutSync)
             Exit Sub
         End If
@@ -179,6 +180,7 @@ Public Class WRITEFILETOFILE
             Caller.Parent.Invoke(Caller.RaiseTimeoutSync)
             Exit Sub
         End If
+        If Result <> ViStatus.VI_SUCCESS Then Exit Sub
 
         ' After the file is sent, the instrument's whole error queue is read back. The
         ' callback's string then reports any errors raised by the transfer.
@@ -335,6 +337,7 @@ Public Class APRESTOREDEFAULTS
             Caller.Parent.Invoke(Caller.RaiseTimeoutSync)
             Exit Sub
         End If
+        If Result <> ViStatus.VI_SUCCESS Then Exit Sub
         cmdStr = "MEM:FILE:LIST:DEL ALL"
         command = System.Text.Encoding.Default.GetBytes(cmdStr + System.Environment.NewLine)
         Result = APSINcomm.COMobj.apsin_sock_puts(Caller.sock_id, command, command.Length, retCount)
@@ -343,11 +346,11 @@ Public Class APRESTOREDEFAULTS
             Caller.Parent.Invoke(Caller.RaiseTimeoutSync)
             Exit Sub
         End If
+        If Result <> ViStatus.VI_SUCCESS Then Exit Sub
         cmdStr = "MEM:FILE:CORR:FLAT:DEL ALL"
         command = System.Text.Encoding.Default.GetBytes(cmdStr + System.Environment.NewLine)
-        ' Only a timeout stops this sequence. Any other failure falls through to the next
-        ' command and its Result is overwritten, so the callback sees only the status of the
-        ' last command sent.
+        ' Any failed command stops this sequence, and its status stays in Result, so the
+        ' callback sees the status of the first failure or of the last command sent.
         Result = APSINcomm.COMobj.apsin_sock_puts(Caller.sock_id, command, command.Length, retCount)
         If Result = ViStatus.VI_ERROR_TMO Then
             MsgBox("Failed to delete all flatness correction files" + System.Text.Encoding.Default.GetString(command))
