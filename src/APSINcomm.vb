@@ -109,7 +109,7 @@ Public Class APSINcomm
 
         End If
 
-        queryAnswer = Text.Encoding.Default.GetString(recv_b).Trim()
+        queryAnswer = Text.Encoding.Default.GetString(recv_b).TrimEnd(Chr(0)).Trim()
         Return CStr(ret)
     End Function
 
@@ -120,15 +120,20 @@ Public Class APSINcomm
         sock_id = COMobj.open_connection(IP, IP.Length, port, 1, mode)
 
         If sock_id = ERROR_CONNECTION_CLOSED Then
+            sock_id = -1
             MsgBox("USB connection ERROR!")
             Return ViStatus.VI_ERROR_TMO
 
         ElseIf sock_id = ERROR_INVALID_PARENT_HANDLE Then
+            sock_id = -1
             MsgBox("GPIB connection ERROR!")
             Return ViStatus.VI_ERROR_TMO
 
         ElseIf sock_id = ERROR_THREAD_NOT_STARTED Then
             MsgBox("Device already connected to an other" + Environment.NewLine + "instance or Device cannot be reached!")
+            Return ViStatus.VI_ERROR_TMO
+        ElseIf sock_id < 0 Then
+            sock_id = -1
             Return ViStatus.VI_ERROR_TMO
         End If
 
@@ -150,8 +155,14 @@ Public Class APSINcomm
         EndCommThread()
         'Alle Jobs canceln
         If Not JobCur Is Nothing Then
-            JobCur.Result = ViStatus.VI_ERROR_CONN_LOST
-            JobCur.CallbSub()
+            Try
+                JobCur.Result = ViStatus.VI_ERROR_CONN_LOST
+                JobCur.CallbSub()
+            Catch ex As Exception
+                If ElbeNo.DebugVersion Then
+                    MsgBox("Warning in Thread 1 at 4: " + ex.Message)
+                End If
+            End Try
         End If
         While JobQueue.Count > 0
             Dim Job As APSINAsyncFun
@@ -360,17 +371,21 @@ Public Class APSINcomm
             Busy = False
             Monitor.Exit(Me)
 
+            Dim cbInterrupted As Boolean = False
             Try
                 If Not JobQueueCompletedCb Is Nothing Then
                     Parent.Invoke(JobQueueCompletedCb)
                     JobQueueCompletedCb = Nothing
                 End If
+            Catch ex As Threading.ThreadInterruptedException
+                cbInterrupted = True
+                JobQueueCompletedCb = Nothing
             Catch ex As Exception
                 MsgBox("Error executing JobQueueCompleted() callback" + ex.Message)
             End Try
 
             Try
-                Threading.Thread.Sleep(Threading.Timeout.Infinite)
+                If Not cbInterrupted Then Threading.Thread.Sleep(Threading.Timeout.Infinite)
             Catch ex As Threading.ThreadInterruptedException
             Catch ex As Threading.ThreadAbortException
                 terminate = True
