@@ -1026,6 +1026,7 @@ Public Class APSINpoll
             Console.WriteLine("TryParse Failed")
         End If
         If Val <> Me.ref_outp_mhz_max Or Not firstReadCompleted Then
+            Me.ref_outp_mhz_max = Val
             RaiseEvent ref_out_max_changed(Val)
         End If
     End Sub
@@ -1037,6 +1038,7 @@ Public Class APSINpoll
             Console.WriteLine("TryParse Failed")
         End If
         If Val <> Me.ref_outp_mhz_min Or Not firstReadCompleted Then
+            Me.ref_outp_mhz_min = Val
             RaiseEvent ref_out_min_changed(Val)
         End If
     End Sub
@@ -1049,6 +1051,7 @@ Public Class APSINpoll
         End If
 
         If Val <> Me.ref_outp_mhz Or Not firstReadCompleted Then
+            Me.ref_outp_mhz = Val
             RaiseEvent ref_out_changed(Val)
         End If
 
@@ -1114,11 +1117,7 @@ Public Class APSINpoll
     Private Sub PollRFOnOffCallback(ByVal status As ViStatus, ByVal rcvStr As String)
         Dim RFOnOff_new As Boolean = RFState
         Dim i As Integer
-        Try
-            i = APConv.StrToI32(rcvStr)
-        Catch ex As Exception
-
-        End Try
+        If Not Integer.TryParse(rcvStr, i) Then Exit Sub
         ' An integer other than 0 or 1 keeps the current state. InitRFState forces one event after
         ' ForceInit even if the state is unchanged.
         If i = 1 Then
@@ -1366,7 +1365,7 @@ Public Class APSINpoll
                 RefOutFreq = RefOutFreqNew
                 RefOut = newSour
                 RaiseEvent evRefOutConfCh(RefOutFreq, RefOut)
-                InitRefOutFreq = True
+                InitRefOutFreq = False
             End If
         Catch ex As Exception
         End Try
