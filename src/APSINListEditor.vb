@@ -63,7 +63,7 @@ Public Class APSINListEditor
         apg.busyWin.setDisableObject(apg)
         ' Closing only hides the form, so the same instance and its fields survive. VisibleChanged
         ' refreshes everything on the next show. A modal editor is closed, so ShowDialog returns.
-        e.Cancel = Not Me.Modal
+        e.Cancel = Not Me.Modal AndAlso e.CloseReason = CloseReason.UserClosing
         If e.Cancel Then Me.Hide()
     End Sub
 

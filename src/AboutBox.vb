@@ -60,7 +60,9 @@ Public NotInheritable Class AboutBox
     ''' again.
     ''' </summary>
     Private Sub AboutBox_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
-        Me.Hide()
-        e.Cancel = True
+        If e.CloseReason = CloseReason.UserClosing Then
+            Me.Hide()
+            e.Cancel = True
+        End If
     End Sub
 End Class
