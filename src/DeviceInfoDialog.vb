@@ -7,6 +7,7 @@ Public Class DeviceInfoDialog
     Public GuiVersionSuffix As String = ""
     Public GuiSupplier As String = ""
     Public GuiTitle As String = ""
+    Private guiVersionBase As String = Nothing
 
     ''' <summary>
     ''' Diesen Dialog anzeigen
@@ -23,7 +24,7 @@ Public Class DeviceInfoDialog
 
         Me.lblSN.Text = SN
         Me.lblfv.Text = version
-        Me.lblGuiVersion.Text &= " " & GuiVersionSuffix
+        Me.lblGuiVersion.Text = GuiVersionText()
         Me.lblDriverVersion.Text = ""
 
         Me.Text = LanguageHelper.getStringInCurrentLanguage(Me.Text)
@@ -61,7 +62,7 @@ Public Class DeviceInfoDialog
         Me.lblSN.Text = LanguageHelper.getStringInCurrentLanguage("(no device connected)")
         Me.lblfv.Text = LanguageHelper.getStringInCurrentLanguage("(no device connected)")
         Me.lblModel.Text = LanguageHelper.getStringInCurrentLanguage(Me.lblModel.Text)
-        Me.lblGuiVersion.Text &= " " & Me.GuiVersionSuffix
+        Me.lblGuiVersion.Text = GuiVersionText()
 
         Me.Text = LanguageHelper.getStringInCurrentLanguage(Me.Text)
         Me.Label6.Text = LanguageHelper.getStringInCurrentLanguage("Model: ")
@@ -169,6 +170,11 @@ Public Class DeviceInfoDialog
         End If
     End Sub
 
+    Private Function GuiVersionText() As String
+        If guiVersionBase Is Nothing Then guiVersionBase = Me.lblGuiVersion.Text
+        Return guiVersionBase & " " & GuiVersionSuffix
+    End Function
+
     Private Sub ApplyGuiSupplier()
         If GuiSupplier <> "Berkeley" And GuiSupplier <> "Zurich" And GuiSupplier <> "Torrance" And GuiSupplier <> "AlroLorRus" Then
             Me.PictureBox1.BackgroundImage = Nothing
@@ -182,8 +188,10 @@ Public Class DeviceInfoDialog
     End Sub
 
     Private Sub DeviceInfoDialog_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        Me.Hide()
-        ' Cancelling the close keeps the form and its handle alive for later Show calls.
-        e.Cancel = True
+        If e.CloseReason = System.Windows.Forms.CloseReason.UserClosing Then
+            Me.Hide()
+            ' Cancelling the close keeps the form and its handle alive for later Show calls.
+            e.Cancel = True
+        End If
     End Sub
 End Class

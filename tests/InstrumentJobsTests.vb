@@ -359,6 +359,8 @@ Public Class InstrumentJobsTests
         Try
             Assert.True(WaitFor(Function() dlg.lblSN.Text = "110-045000011-0001" AndAlso dlg.lblfv.Text = "2.10.5"))
             Assert.True(WaitFor(Function() dlg.lbl_device_options.Text.Contains("FS")))
+            ' Filled in by both Show calls, the version carries its suffix once.
+            Assert.Equal(MainForm.sVersion & " " & dlg.GuiVersionSuffix, Ui(Function() dlg.lblGuiVersion.Text))
         Finally
             Ui(Sub() dlg.Hide())
         End Try
