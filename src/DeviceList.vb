@@ -45,6 +45,8 @@ Public Class DeviceList
     Public Sub removeDevice(ByVal number As Integer)
         If (number = conDev) Then
             conDev = -1
+        ElseIf (number < conDev) Then
+            conDev = conDev - 1
         End If
 
         Device.RemoveAt(number)
