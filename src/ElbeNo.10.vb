@@ -485,9 +485,9 @@ Partial Public Class ElbeNo
 
         Dim mx As String = uFunc.attrVal(SettingsCategory.frequency_modulation_settings, "internal_frequency_max")
         If mx <> "" Then
-            ' Integer digits for the internal frequency maximum, e.g. 50000 gives Ceiling(4.70) =
+            ' Integer digits for the internal frequency maximum, e.g. 50000 gives Floor(4.70) + 1 =
             ' 5.
-            n_digits_int = Math.Ceiling(Math.Log10(APConv.StrToD(mx)))
+            n_digits_int = Math.Floor(Math.Log10(APConv.StrToD(mx))) + 1
             apFmPmFreq.DigitsInt = n_digits_int
             apFmPmFreq.MaxVal = APConv.StrToD(mx)
         End If

@@ -104,8 +104,8 @@ Partial Public Class ElbeNo
 
         str = attrVal(SettingsCategory.phase_modulation_settings, "internal_frequency_max")
         If str <> "" Then
-            ' Integer digits from the maximum. For example, 50000 gives Ceiling(4.699) = 5.
-            L10 = Math.Ceiling(Math.Log10(StrToD(str)))
+            ' Integer digits from the maximum. For example, 50000 gives Floor(4.699) + 1 = 5.
+            L10 = Math.Floor(Math.Log10(StrToD(str))) + 1
             pmFreq.DigitsInt = L10
             pmFreq.MaxVal = StrToD(str)
         End If
@@ -281,7 +281,7 @@ Partial Public Class ElbeNo
         maxstr = attrVal(SettingsCategory.amplitude_modulation_settings, "internal_frequency_max")
         If maxstr <> "" Then
             val = StrToD(maxstr)
-            L10 = Math.Ceiling(Math.Log10(val))
+            L10 = Math.Floor(Math.Log10(val)) + 1
             apAmIntFreq.DigitsInt = L10
             apAmIntFreq.MaxVal = val
         End If
@@ -467,7 +467,7 @@ Partial Public Class ElbeNo
             If rcvstr <> "" Then
                 Dim L10 As Double
                 ' Same integer-digit rule: 50000 gives 5.
-                L10 = Math.Ceiling(Math.Log10(StrToD(rcvstr)))
+                L10 = Math.Floor(Math.Log10(StrToD(rcvstr))) + 1
                 apAmIntFreq.DigitsInt = L10
                 apAmIntFreq.MaxVal = StrToD(rcvstr)
             End If
@@ -588,11 +588,15 @@ Partial Public Class ElbeNo
     End Sub
 
     Private Sub fmsenscb(ByVal result As ViStatus, ByVal rcvstr As String)
-        setFmSensValue_GUI(StrToD(rcvstr))
+        If result = VI_SUCCESS Then
+            setFmSensValue_GUI(StrToD(rcvstr))
+        End If
     End Sub
 
     Private Sub fmdevcb(ByVal result As ViStatus, ByVal rcvstr As String)
-        setFmDevValue_GUI(StrToD(rcvstr))
+        If result = VI_SUCCESS Then
+            setFmDevValue_GUI(StrToD(rcvstr))
+        End If
     End Sub
 
     Private Sub fmcoup(ByVal result As ViStatus, ByVal rcvstr As String)
@@ -694,7 +698,7 @@ Partial Public Class ElbeNo
             End If
             If rcvstr <> "" Then
                 Dim L10 As Double
-                L10 = Math.Ceiling(Math.Log10(StrToD(rcvstr)))
+                L10 = Math.Floor(Math.Log10(StrToD(rcvstr))) + 1
                 apFmPmFreq.DigitsInt = L10
                 apFmPmFreq.MaxVal = StrToD(rcvstr)
             End If

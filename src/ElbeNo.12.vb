@@ -116,7 +116,9 @@ Partial Public Class ElbeNo
   End Sub
 
   Private Sub pmsenscb(result As ViStatus, rcvstr As String)
-    setPmSensValue_GUI(APConv.StrToD(rcvstr))
+    If result = ViStatus.VI_SUCCESS Then
+      setPmSensValue_GUI(APConv.StrToD(rcvstr))
+    End If
   End Sub
 
   Private Sub pmshapcb(result As ViStatus, rcvstr As String)
@@ -130,7 +132,9 @@ Partial Public Class ElbeNo
   End Sub
 
   Private Sub pmdevcb(result As ViStatus, rcvstr As String)
-    setPmDevValue_GUI(APConv.StrToD(rcvstr))
+    If result = ViStatus.VI_SUCCESS Then
+      setPmDevValue_GUI(APConv.StrToD(rcvstr))
+    End If
   End Sub
 
   Private Sub pmstatcb(result As ViStatus, rcvstr As String)

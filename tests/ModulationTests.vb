@@ -107,6 +107,8 @@ Public Class ModulationTests
     <Fact>
     Public Sub AmSendsItsSettingsAndSwitchesOnAndOff()
         ShowTab(Form.tbAM)
+        ' The stand-in's maximum, 100000, takes six integer digits.
+        Assert.Equal(6, Ui(Function() Form.apAmIntFreq.DigitsInt))
         TypeIn(Form.apAmIntFreq, "2500")
         Assert.True(Received("AM:INT:FREQ 2500"))
         TypeIn(Form.apAmDept, "40")
