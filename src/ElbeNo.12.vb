@@ -93,8 +93,8 @@ Partial Public Class ElbeNo
   Private Sub pmfreqmaxcb(result As ViStatus, rcvstr As String)
     If result = ViStatus.VI_ERR_NONE Then
       If rcvstr <> "" Then
-        ' Integer digits are ceiling(log10(max)), so a maximum of 50000 gives ceiling(4.699) = 5.
-        Dim slDigits As Double = Math.Ceiling(Math.Log10(APConv.StrToD(rcvstr)))
+        ' Integer digits are floor(log10(max)) + 1, so a maximum of 50000 gives floor(4.699) + 1 = 5.
+        Dim slDigits As Double = Math.Floor(Math.Log10(APConv.StrToD(rcvstr))) + 1
         pmFreq.DigitsInt = slDigits
         pmFreq.MaxVal = APConv.StrToD(rcvstr)
       End If
@@ -403,11 +403,12 @@ Partial Public Class ElbeNo
   End Sub
   Private Sub listcouncb(result As ViStatus, rcvStr As String)
     If result = ViStatus.VI_ERR_NONE Then
-      ' A reply containing INF checks the infinite box; any other reply goes straight into the
-      ' count text.
+      ' A reply containing INF checks the infinite box; any other reply clears it and goes
+      ' straight into the count text.
       If rcvStr.Contains("INF") Then
         cbLSweepRepInf.Checked = True
       Else
+        cbLSweepRepInf.Checked = False
         tbLSweepRep.Text = rcvStr
       End If
     End If
