@@ -191,7 +191,7 @@ Partial Public Class ElbeNo
     Private Sub exportconf()
 
         saveform()
-        sfdconfig.ShowDialog()
+        If sfdconfig.ShowDialog() <> DialogResult.OK Then Exit Sub
         Dim foname As String
 
         foname = sfdconfig.FileName
@@ -210,7 +210,7 @@ Partial Public Class ElbeNo
     Private Sub importconf(id As Integer)
 
 
-        opfconfig.ShowDialog()
+        If opfconfig.ShowDialog() <> DialogResult.OK Then Exit Sub
         Dim foname As String = opfconfig.FileName
         If foname <> "" Then
             If my_application_path <> "" Then

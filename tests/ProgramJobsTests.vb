@@ -97,10 +97,16 @@ Public Class ProgramJobsTests
     End Function
 
     ''' <summary>Fills in the file dialog the program has open (Mono's own dialog form) and accepts it.</summary>
+    ''' <summary>Answers the file dialog with the file, or cancels it when file is Nothing.</summary>
     Private Shared Sub ChooseFile(ByVal dialog As FileDialog, ByVal file As String)
         Dim nonPublic = BindingFlags.Instance Or BindingFlags.NonPublic
         Dim dlgForm = CType(GetType(CommonDialog).GetField("form", nonPublic).GetValue(dialog), Form)
         Assert.True(WaitFor(Function() dlgForm.Visible), "the file dialog did not open")
+        If file Is Nothing Then
+            Ui(Sub() CType(GetType(FileDialog).GetField("cancelButton", nonPublic).GetValue(dialog), Button).PerformClick())
+            Assert.True(WaitFor(Function() Not dlgForm.Visible), "the file dialog did not close")
+            Return
+        End If
         Ui(Sub()
                CType(GetType(FileDialog).GetField("fileNameComboBox", nonPublic).GetValue(dialog), ComboBox).Text = file
                CType(GetType(FileDialog).GetField("openSaveButton", nonPublic).GetValue(dialog), Button).PerformClick()
@@ -311,6 +317,14 @@ Public Class ProgramJobsTests
             Later(Sub() Form.ExportConfigToolStripMenuItem.PerformClick())
             ChooseFile(Form.sfdconfig, exported)
             Assert.True(WaitFor(Function() File.Exists(exported)))
+
+            ' A second export, cancelled, leaves the file as it was.
+            Dim before = File.ReadAllText(exported)
+            Ui(Sub() Form.tabs.SelectedIndex = 0)
+            Later(Sub() Form.ExportConfigToolStripMenuItem.PerformClick())
+            ChooseFile(Form.sfdconfig, Nothing)
+            Ui(Sub() Form.tabs.SelectedIndex = 2)
+            Assert.Equal(before, File.ReadAllText(exported))
 
             ' A fresh profile: an empty settings folder, and the form changed.
             Dim fresh = Path.Combine(folder, "fresh")
