@@ -143,6 +143,7 @@ Partial Public Class ElbeNo
                 ' Setting Value outside Minimum..Maximum throws. A change raises
                 ' chirpCount_ValueChanged, which sends CHIR:COUN and restarts the chirp.
                 chirpCount.Value = APConv.StrToD(rcvStr)
+                chirpCountInf.Checked = False
             End If
         End If
 
@@ -547,9 +548,9 @@ Partial Public Class ElbeNo
 
     Private Sub sweepFreqStartCallback(ByVal status As ViStatus, ByVal rcvStr As String)
         Dim freq As Double
-        Try : freq = APConv.StrToD(rcvStr) : Catch ex As Exception : End Try
-        ' If parsing fails, freq keeps its default of 0 and 0 is still stored. The second Try
-        ' covers a CurrentChannel that is outside Channels.
+        If Not APConv.TryStrToD(rcvStr, freq) Then Return
+        ' If parsing fails, nothing is stored. The Try covers a CurrentChannel that is outside
+        ' Channels.
         Try : mySyncSweepData.Channels(mySyncSweepData.CurrentChannel).START_FREQ = freq : Catch ex As Exception : End Try
     End Sub
 
@@ -612,7 +613,7 @@ Partial Public Class ElbeNo
 
     Private Sub sweepNumPointsCallback(ByVal status As ViStatus, ByVal rcvStr As String)
         Dim numPoints As Integer
-        Try : numPoints = APConv.StrToI32(rcvStr) : Catch ex As Exception : End Try
+        If Not Integer.TryParse(rcvStr, numPoints) Then Return
         Try : mySyncSweepData.Points = numPoints : Catch ex As Exception : End Try
     End Sub
 
