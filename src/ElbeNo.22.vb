@@ -189,6 +189,7 @@ Partial Public Class ElbeNo
         If apc.connected() = True Then
             If InteractiveIO_ToolStripItem.Checked = True Then
                 InteractiveIODialog.Hide()
+                InteractiveIODialog.Dispose()
                 InteractiveIO_ToolStripItem.Checked = False
             Else
                 ' Each opening creates a new dialog. A hidden one is not reused.
