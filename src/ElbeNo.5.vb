@@ -375,8 +375,8 @@ Partial Public Class ElbeNo
             pmDev = apPmSensDev.GetVal()
 
 
-            apPmSensDev.SetVal(pmSens, True)
             apPmSensDev.MaxVal = pmSensMax
+            apPmSensDev.SetVal(pmSens, True)
             If reEnable Then
                 apsin_puts("PM:STAT ON")
                 setSLM(SLMEnum.PM_EXT)
@@ -392,8 +392,8 @@ Partial Public Class ElbeNo
             apsin_puts("PM:SOUR INT")
             pmSens = apPmSensDev.GetVal()
 
-            apPmSensDev.SetVal(pmDev, True)
             apPmSensDev.MaxVal = pmDevMax
+            apPmSensDev.SetVal(pmDev, True)
             If reEnable Then
                 apsin_puts("PM:STAT ON")
                 setSLM(SLMEnum.PM_INT)
@@ -919,7 +919,7 @@ Partial Public Class ElbeNo
     End Sub
 
     Private Sub appulsewidth_update(val As Double) Handles apsinpoll.pulm_pulse_width_changed
-        If val = Appulsewidth1.GetVal * 1000 Then
+        If val * 1000 = Appulsewidth1.GetVal Then
             Exit Sub
         End If
         Appulsewidth1.SetVal(val * 1000, True)
