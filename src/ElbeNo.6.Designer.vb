@@ -731,7 +731,7 @@ Partial Class ElbeNo
         '
         'opfconfig
         '
-        Me.opfconfig.DefaultExt = "pcr"
+        Me.opfconfig.DefaultExt = "gds"
         Me.opfconfig.Filter = "GDS files|*.gds|All files|*.*"
         '
         'opftable
