@@ -44,7 +44,7 @@ Partial Public Class ElbeNo
     End Sub
 
     Private Sub appwPulmIntPer_update(val As Double) Handles apsinpoll.pulm_int_period_changed
-        If (val <> appwPulmIntPer.GetVal * 1000) Then
+        If (val * 1000 <> appwPulmIntPer.GetVal) Then
             appwPulmIntPer.SetVal(val * 1000, True)
         End If
     End Sub
@@ -492,8 +492,7 @@ Partial Public Class ElbeNo
 
     Private Function openSpecific(Optional IPAddr As String = Nothing) As Object
         If Not IPAddr Is Nothing Then
-            openSpecificAddress(IPAddr)
-            Return 1
+            Return openSpecificAddress(IPAddr)
         End If
 
         If lv1.SelectedItems.Count = 1 Then
