@@ -76,7 +76,7 @@ Partial Public Class ElbeNo
         StatusStrip1.Update()
 
         ' Checked before the index is used to build the status text below.
-        If device_list.Device.Count() < device_list.getConDev() Then
+        If device_list.Device.Count() <= device_list.getConDev() Then
             busyWinDoHide()
             txtRecv1.Text = MyConnectionErrorMsg
             Return
@@ -125,10 +125,12 @@ Partial Public Class ElbeNo
             If cbModelAuto.Checked Then
                 If CInt(apc.synchronousQuery("*IDN?", Reply)) <> 0 Then
                     MsgBox(LanguageHelper.getStringInCurrentLanguage("Connection to device FAILED!"))
+                    CloseConnection()
                     busyWinDoHide()
                     Exit Sub
                 End If
                 setIDNInfoToDevice(Reply)
+                If Not apc.connected() Then Exit Sub
             End If
 
             If IPAddr IsNot Nothing Then
@@ -153,6 +155,7 @@ Partial Public Class ElbeNo
                             End If
                         Next
                     Else
+                        CloseConnection()
                         device_list.removeDevice(device_list.getConDev)
                         busyWinDoHide()
                         MsgBox(LanguageHelper.getStringInCurrentLanguage("Wrong GPIB Address"))
@@ -166,6 +169,7 @@ Partial Public Class ElbeNo
                     ' Reply is empty when automatic model detection is off, so nothing is parsed.
                     If Not Reply.Equals("") Then
                         setIDNInfoToDevice(Reply)
+                        If Not apc.connected() Then Exit Sub
                     End If
 
                     If device_list.getConDev >= 0 Then
@@ -549,8 +553,10 @@ Partial Public Class ElbeNo
     Private Sub fwUpdater(ByVal result As ViStatus, ByVal rcvstr As String)
         If result = ViStatus.VI_SUCCESS AndAlso rcvstr <> "" Then
             Dim IDNparts As String() = rcvstr.Split(","c)
-            Dim mCheckForUpdates As New Thread(AddressOf doCheckForUpdate)
-            mCheckForUpdates.Start(IDNparts(3))
+            If IDNparts.Length > 3 Then
+                Dim mCheckForUpdates As New Thread(AddressOf doCheckForUpdate)
+                mCheckForUpdates.Start(IDNparts(3))
+            End If
         End If
     End Sub
 
