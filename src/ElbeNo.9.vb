@@ -455,6 +455,10 @@ Partial Public Class ElbeNo
                     rbIlsLoc.Checked = True
                     setBtnOn(ILSstart)
                     setSLM(SLMEnum.ILS)
+                    ' LOC and GS share ils90Cb and ils150Cb, so those callbacks cannot tell which of
+                    ' the two an answer belongs to.
+                    apc.AJob(New APQUERY("SOUR" + selectedChannel.ToString + ":ILS:LOC:AM0?", AddressOf ils90Cb))
+                    apc.AJob(New APQUERY("SOUR" + selectedChannel.ToString + ":ILS:LOC:AM1?", AddressOf ils150Cb))
                 Case "0"
             End Select
         End If
@@ -467,6 +471,8 @@ Partial Public Class ElbeNo
                     rbIlsGs.Checked = True
                     setBtnOn(ILSstart)
                     setSLM(SLMEnum.ILS)
+                    apc.AJob(New APQUERY("SOUR" + selectedChannel.ToString + ":ILS:GS:AM0?", AddressOf ils90Cb))
+                    apc.AJob(New APQUERY("SOUR" + selectedChannel.ToString + ":ILS:GS:AM1?", AddressOf ils150Cb))
                 Case "0"
             End Select
         End If
@@ -530,19 +536,7 @@ Partial Public Class ElbeNo
             setBtnOff(ILSstart)
             apc.AJob(New APQUERY("SOUR" + selectedChannel.ToString + ":ILS:LOC?", AddressOf ilsLocStateCallback))
             apc.AJob(New APQUERY("SOUR" + selectedChannel.ToString + ":ILS:GS?", AddressOf ilsGsStateCallback))
-
-            'if one of them is on
-            If rbIlsLoc.Checked = True Then
-                ' LOC and GS share ils90Cb and ils150Cb, so those callbacks cannot tell which of
-                ' the two an answer belongs to.
-                apc.AJob(New APQUERY("SOUR" + selectedChannel.ToString + ":ILS:LOC:AM0?", AddressOf ils90Cb))
-                apc.AJob(New APQUERY("SOUR" + selectedChannel.ToString + ":ILS:LOC:AM1?", AddressOf ils150Cb))
-            End If
-
-            If rbIlsGs.Checked = True Then
-                apc.AJob(New APQUERY("SOUR" + selectedChannel.ToString + ":ILS:GS:AM0?", AddressOf ils90Cb))
-                apc.AJob(New APQUERY("SOUR" + selectedChannel.ToString + ":ILS:GS:AM1?", AddressOf ils150Cb))
-            End If
+            'if one of them is on, its state callback queues the AM0/AM1 queries
 
             'VOR - MOD Modulation Inquiry Commands
             apc.AJob(New APQUERY("SOUR" + selectedChannel.ToString + ":VOR:BEAR?", AddressOf vorBearCb))
