@@ -250,6 +250,11 @@ Partial Public Class ElbeNo
         If result = VI_SUCCESS Then
             apc.AJob(New APWRITE("DIAG:FW:UPD", AddressOf FwUpdateCommandSent, ReplaceID.NONE))
         Else
+            FwUpdateTransfer = False
+            Timer1.Stop()
+            myFwBusyWin.Hide()
+            myFwBusyWin.Dispose()
+            myFwBusyWin = Nothing
             nothingConnected()
             connectionerror()
         End If
@@ -313,7 +318,7 @@ Partial Public Class ElbeNo
 
         myFwBusyWin.UpdateBar(currentProgress)
 
-        ' The window and timer are released only here. FwUpdateShowProgressBar opens a new window
+        ' The window and timer are released here, or when the package upload fails. FwUpdateShowProgressBar opens a new window
         ' only after myFwBusyWin has been set back to Nothing.
         If currentProgress >= 1 Then
             myFwBusyWin.Hide()
