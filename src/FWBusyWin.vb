@@ -29,7 +29,7 @@ Public Class FWBusyWin
   Overloads Sub SetDesktopLocation(ByVal X As Integer, ByVal Y As Integer)
     MyBase.SetDesktopLocation(X, Y)
     ' Restores the size captured at construction after moving the window.
-    ClientSize = New Size(W, H)
+    Me.Size = New Size(W, H)
   End Sub
 
   ''' <summary>
