@@ -53,6 +53,7 @@ Public Class ImageMsgBox
             .AutoSize = True
         End With
 
+        RemoveHandler btn.Click, AddressOf Ok_Click
         AddHandler btn.Click, AddressOf Ok_Click
         frm.FormBorderStyle = Windows.Forms.FormBorderStyle.Fixed3D
         frm.Text = LanguageHelper.getStringInCurrentLanguage(title)
