@@ -58,7 +58,7 @@ Public Class InteractiveIO
         Dim currentText As String = tbAnswer.Text
         tbAnswer.Text = lastSend + vbNewLine
         If result <> ViStatus.VI_SUCCESS Then
-            tbAnswer.Text = failureText + vbNewLine
+            tbAnswer.Text += failureText + vbNewLine
         End If
         tbAnswer.Text += currentText
 
@@ -82,7 +82,10 @@ Public Class InteractiveIO
         ' Empty input queues nothing and leaves lastQuery unchanged.
         If command <> "" Then
             lastQuery = command
-            apc.AJob(New APQUERY(command, AddressOf InteractiveIOCb))
+            apc.AJob(New APQUERY(command, Sub(result As ViStatus, rcvStr As String)
+                                              lastQuery = command
+                                              InteractiveIOCb(result, rcvStr)
+                                          End Sub))
         End If
     End Sub
 
@@ -100,11 +103,11 @@ Public Class InteractiveIO
 
     Private Sub InteractiveIOCb(result As ViStatus, rcvStr As String)
         If result <> ViStatus.VI_SUCCESS Then
-            tbAnswer.Text = LanguageHelper.getStringInCurrentLanguage("Failure!")
+            tbAnswer.Text = LanguageHelper.getStringInCurrentLanguage("Failure!") + vbNewLine + tbAnswer.Text
         End If
         Dim currentText As String = tbAnswer.Text
-        ' The reply is labelled with lastQuery as it stands when the callback runs, not when the
-        ' job was queued.
+        ' The reply is labelled with lastQuery, which the job's callback first sets back to the
+        ' command that the job was queued with.
         tbAnswer.Text = lastQuery + " --> "
         If rcvStr <> "" Then
             tbAnswer.Text += rcvStr + vbNewLine
