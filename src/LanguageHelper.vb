@@ -99,7 +99,7 @@ Public Module LanguageHelper
                 Case "Please close List Editor first!"
                     resultText = "Пожалуйста, сначала закройте редактор списков!"
                 Case "Error receiving List - "
-                    resultText = "Ошибка при получении"
+                    resultText = "Ошибка при получении списка - "
                 Case "SIGNAL GENERATOR error"
                     resultText = "Ошибка генератора сигналов"
                 Case "Specified Port invalid"
@@ -318,7 +318,7 @@ Public Module LanguageHelper
                 Case "Serial No. updated"
                     resultText = "Серийный номер обновлен."
                 Case "Error receiving AM data - "
-                    resultText = "Ошибка при получении данных AM."
+                    resultText = "Ошибка при получении данных AM - "
                 Case "Firmware not valid for this model!"
                     resultText = "Прошивка не подходит для этой модели."
                 ' The callback-name prefix is kept verbatim in the Russian value. Only the message
