@@ -26,7 +26,7 @@ Public Class PortSettings
     ''' </summary>
     Public Function write_default_port(port As String) As Boolean
         If StringValidation.isValidTcpPort(port) Then
-            default_port = Convert.ToInt32(port)
+            default_port = CInt(port)
             Dim profile = SerializationHelper.getSerialData(application_path)
             SerializationHelper.writeToFile(profile, "connections", "default_port", default_port)
             SerializationHelper.setSerialData(profile, application_path)
