@@ -12,7 +12,11 @@ Partial Public Class PortSettingsWindow
         ' Entries are separated and terminated by backslashes; cutting at the last one drops the
         ' trailing zero padding. For example "A\B\" followed by zero bytes gives "A\B", which
         ' becomes two items.
-        Dim int_list_string As String = int_list_string_padded.Substring(0, int_list_string_padded.LastIndexOf("\"))
+        Dim last_separator As Integer = int_list_string_padded.LastIndexOf("\")
+        If last_separator < 0 Then
+            Exit Sub
+        End If
+        Dim int_list_string As String = int_list_string_padded.Substring(0, last_separator)
         Dim str_array As String()
         str_array = int_list_string.Split(New [Char]() {"\"c})
         network_interface.Items.AddRange(str_array)
