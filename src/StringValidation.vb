@@ -18,12 +18,12 @@ Public Module StringValidation
     End Function
 
     ''' <summary>
-    ''' Only 1 to 65535 passes, so 0 is rejected. CInt rounds fractions, so "80.6" is accepted as
+    ''' Only 1 to 65535 passes, so 0 is rejected. Fractions are rounded, so "80.6" is accepted as
     ''' 81.
     ''' </summary>
     Public Function isValidTcpPort(ByVal port_string As String) As Boolean
         If (IsNumeric(port_string)) Then
-            Dim port As Integer = CInt(port_string)
+            Dim port As Double = Math.Round(CDbl(port_string))
             If (port >= 1 And port <= 65535) Then
                 Return True
             Else

@@ -224,6 +224,8 @@ Public Class ConnectionJobsTests
             Ui(Sub()
                    win.tbPort.Text = "0"
                    win.btn_set_port_default.PerformClick()
+                   win.tbPort.Text = "99999999999"
+                   win.btn_set_port_default.PerformClick()
                End Sub)
             Assert.Equal(18, ps.get_default_port())
             Ui(Sub()
