@@ -218,15 +218,6 @@ Partial Public Class SyncSweep
         Label63.Text = LanguageHelper.getStringInCurrentLanguage(Label63.Text)
         Label64.Text = LanguageHelper.getStringInCurrentLanguage(Label64.Text)
 
-        GroupBox70.Text = LanguageHelper.getStringInCurrentLanguage(GroupBox70.Text)
-        GroupBox71.Text = LanguageHelper.getStringInCurrentLanguage(GroupBox71.Text)
-        GroupBox72.Text = LanguageHelper.getStringInCurrentLanguage(GroupBox72.Text)
-        GroupBox73.Text = LanguageHelper.getStringInCurrentLanguage(GroupBox73.Text)
-        GroupBox74.Text = LanguageHelper.getStringInCurrentLanguage(GroupBox74.Text)
-        GroupBox75.Text = LanguageHelper.getStringInCurrentLanguage(GroupBox75.Text)
-        GroupBox76.Text = LanguageHelper.getStringInCurrentLanguage(GroupBox76.Text)
-        GroupBox77.Text = LanguageHelper.getStringInCurrentLanguage(GroupBox77.Text)
-
         Me.ElbeNo = apgui
         ' The parameter has the same name as the field, so Me is needed to reach the field. The
         ' channel checks below read the stored field.
