@@ -140,7 +140,7 @@ Partial Public Class ElbeNo
         a.IP = IPAddrStr
         device_list.addDevice(a)
         update_listview(device_list)
-        Return buffersize
+        Return buffersize + 1
 
     End Function
 
@@ -353,6 +353,7 @@ Partial Public Class ElbeNo
         If Not (MultiStr.Length = 4) Then
             MsgBox(LanguageHelper.getStringInCurrentLanguage("Invalid *IDN? response string, firmware update recommended"))
             ' must have a firmware update.  The *IDN? has been modified.
+            busyWinDoHide()
             Return
         End If
 
