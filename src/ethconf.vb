@@ -31,7 +31,7 @@ Public Class ethconf
             MsgBox(LanguageHelper.getStringInCurrentLanguage("No device connected."), vbCritical, LanguageHelper.getStringInCurrentLanguage("Connection Error"))
         End If
 
-        If (init_ok) Then
+        If (init_ok AndAlso formatAddresses()) Then
             sendConfig()
             MsgBox(LanguageHelper.getStringInCurrentLanguage("Device is loading the new network settings. This may take a while. The current connection will be closed in the meantime.") + vbLf + LanguageHelper.getStringInCurrentLanguage("You may reboot the device if it does not load the new configuration within 30 seconds."), vbOKOnly, LanguageHelper.getStringInCurrentLanguage("Network settings changed"))
         End If
