@@ -130,8 +130,7 @@ Public Class fcpListEditor
     End Sub
 
     ''' <summary>
-    ''' True when a grid value differs at the same position or the grid holds more values. A shorter
-    ''' grid counts as unmodified.
+    ''' True when a grid value differs at the same position or the grid holds more or fewer values.
     ''' </summary>
     Private Function was_table_modified() As Boolean
         Dim index As UInt32 = 0
@@ -146,6 +145,9 @@ Public Class fcpListEditor
                 End If
                 index = index + 1
             Next
+            If index < freq_list_manager.getListValues.Count Then
+                Return True
+            End If
         End If
 
         Return False
@@ -201,6 +203,7 @@ Public Class fcpListEditor
     Private Sub listEditor_EditingControlShowing(sender As Object, e As DataGridViewEditingControlShowingEventArgs) Handles listEditor.EditingControlShowing
         If listEditor.CurrentCell.ColumnIndex = 0 Then
             ' The column 0 editor is cast to TextBox to attach the key filter.
+            RemoveHandler CType(e.Control, TextBox).KeyPress, AddressOf TextBox_keyPress
             AddHandler CType(e.Control, TextBox).KeyPress, AddressOf TextBox_keyPress
         End If
     End Sub
