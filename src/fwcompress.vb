@@ -18,7 +18,7 @@ Public Class fwcompress
     Public Shared Function uncompress(ByVal src As String, ByVal dest As String) As Integer
         Dim tmpfn As String = dest + Path.DirectorySeparatorChar + "gui_signalgenerator_tmppkg"
         Dim tmpfile As New FileInfo(src)
-        tmpfile.CopyTo(tmpfn)
+        tmpfile.CopyTo(tmpfn, True)
 
         Dim tpfi As New FileInfo(tmpfn)
         tpfi.IsReadOnly = False
