@@ -92,7 +92,7 @@ Class FrequencyListManager
         Next
 
         ' Drops the final comma, so {5, 7} gives "5,7".
-        convertedVal = convertedVal.Remove(convertedVal.Length - 1)
+        convertedVal = convertedVal.TrimEnd(",")
 
         Return convertedVal
     End Function
