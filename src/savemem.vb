@@ -24,6 +24,10 @@ Public Class savemem
         Try
             ' Slots 1 to 10 map to 0 to 9, so choosing "3" sends "*SAV 2".
             n = (APConv.StrToI32(cmbmemory.Text) - 1)
+            If n < 0 OrElse n > 9 Then
+                n = -1
+                MsgBox("Invalid memory selection! Select memory no 1 to 10.")
+            End If
         Catch ex As Exception
             n = -1
             MsgBox("Invalid memory selection! Select memory no 1 to 10.")
