@@ -98,14 +98,14 @@ Public Class serial_def
             DeviceModel = APConv.StrToI32(serial_list(0)(1))
             DeviceControl = APConv.StrToI32(serial_list(0)(2))
             ControlDisp = APConv.StrToI32(serial_list(1)(0))
-            ControlHC = APConv.StrToI32(serial_list(1)(0))
-            Controller = APConv.StrToI32(serial_list(1)(0))
-            DDS = APConv.StrToI32(serial_list(1)(0))
-            OUT = APConv.StrToI32(serial_list(1)(0))
-            OUT_20G = APConv.StrToI32(serial_list(1)(0))
-            batterie = APConv.StrToI32(serial_list(1)(0))
-            PE = APConv.StrToI32(serial_list(1)(0))
-            GPIB = APConv.StrToI32(serial_list(1)(0))
+            ControlHC = APConv.StrToI32(serial_list(1)(1))
+            Controller = APConv.StrToI32(serial_list(1)(2))
+            DDS = APConv.StrToI32(serial_list(1)(3))
+            OUT = APConv.StrToI32(serial_list(1)(4))
+            OUT_20G = APConv.StrToI32(serial_list(1)(5))
+            batterie = APConv.StrToI32(serial_list(1)(6))
+            PE = APConv.StrToI32(serial_list(1)(7))
+            GPIB = APConv.StrToI32(serial_list(1)(8))
         End If
     End Sub
 End Class
