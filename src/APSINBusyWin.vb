@@ -108,7 +108,7 @@ Public Class APSINBusyWin
         If iAPC IsNot Nothing And COMobj IsNot Nothing Then
             ' Sets the timeout to the expected period plus 12000 ms so the *OPC? query does not
             ' time out first, e.g. 3000 becomes 15000.
-            iAPC.AJob(New APSETTMO(CType(Int(dPeriod) + Int(12000L), Integer), Nothing))
+            iAPC.AJob(New APSETTMO(CType(Int(dPeriod) + APSINConst.DEFAULT_TMO, Integer), Nothing))
             iAPC.AJob(New APQUERY("*OPC?", AddressOf WaitOPCCallback))
         End If
     End Sub
@@ -132,7 +132,7 @@ Public Class APSINBusyWin
         If iAPC IsNot Nothing Then
             ' Restores the 12000 ms timeout and hides only once it is applied; if Hide already
             ' cleared iAPC, nothing is queued.
-            iAPC.AJob(New APSETTMO(12000, AddressOf WaitSetTmoCallback))
+            iAPC.AJob(New APSETTMO(APSINConst.DEFAULT_TMO, AddressOf WaitSetTmoCallback))
         End If
     End Sub
 

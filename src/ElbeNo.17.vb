@@ -286,7 +286,7 @@ Partial Public Class ElbeNo
     ''' gone.
     ''' </summary>
     Private Sub sendCalCallback(status As ViStatus, rcvBuf As String)
-        APSINcomm.COMobj.set_timeout_ms(apc.sock_id, 12000)
+        APSINcomm.COMobj.set_timeout_ms(apc.sock_id, APSINConst.DEFAULT_TMO)
         apsinpoll.resu()
         If status = ViStatus.VI_SUCCESS Then
             If rcvBuf.Contains("No error") Then
@@ -453,7 +453,7 @@ Partial Public Class ElbeNo
                     sweepwin.Show(ProgressObj, FILEDIR.SEND)
                     ' The timeout is set as a queued job ahead of the write rather than directly
                     ' on the socket. The callback queues the same 12000 ms again.
-                    apc.AJob(New APSETTMO(Int(12000), Nothing))
+                    apc.AJob(New APSETTMO(APSINConst.DEFAULT_TMO, Nothing))
                     apc.AJob(New WRITEFILETOFILE("tcas/", pth, ProgressObj, New WRITEFILETOFILE.CallbackDel(AddressOf sendAttCalCallback)))
                 End If
             End If
@@ -463,7 +463,7 @@ Partial Public Class ElbeNo
     End Sub
 
     Private Sub sendAttCalCallback(status As ViStatus, rcvBuf As String)
-        apc.AJob(New APSETTMO(12000, Nothing))
+        apc.AJob(New APSETTMO(APSINConst.DEFAULT_TMO, Nothing))
         apsinpoll.resu()
 
         If status = ViStatus.VI_SUCCESS Then

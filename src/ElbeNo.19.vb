@@ -251,7 +251,7 @@ Partial Public Class ElbeNo
         ' The self-test is given up to 300000 ms. The I/O timeout is raised to that plus the 12000
         ' ms base, 312000 ms, so the *TST? reply is not cut off.
         Dim ts = 300000
-        apc.AJob(New APSETTMO(Int(ts) + Int(12000L), Nothing))
+        apc.AJob(New APSETTMO(Int(ts) + APSINConst.DEFAULT_TMO, Nothing))
         apc.AJob(New APQUERY("*TST?", AddressOf selftestCallback))
         busyWin.Show(LanguageHelper.getStringInCurrentLanguage("Running Diagnostic Self Test..."), apc, ts)
     End Sub
@@ -260,7 +260,7 @@ Partial Public Class ElbeNo
         busyWin.Hide()
         Dim selftestrec = StrToI32(rcvStr)
         ' Restores the 12000 ms base timeout that tsmiSelftest_Click raised.
-        apc.AJob(New APSETTMO(Int(12000L), Nothing))
+        apc.AJob(New APSETTMO(APSINConst.DEFAULT_TMO, Nothing))
         Dim saveFileName = "selftest_report.txt"
         Dim filedialog As New SaveFileDialog()
         filedialog.Filter = "Text File|*.txt|Comma Separated Values|*.csv"
@@ -303,7 +303,7 @@ Partial Public Class ElbeNo
         apc.AJob(New APWRITE("SOUR:ROSC:LOCK:TEST", Nothing, ReplaceID.NONE))
 
         ' The timeout is raised to the 2000 ms wait plus the 12000 ms base, 14000 ms.
-        apc.AJob(New APSETTMO(Int(tms) + Int(12000L), Nothing))
+        apc.AJob(New APSETTMO(Int(tms) + APSINConst.DEFAULT_TMO, Nothing))
         busyWin.Show(LanguageHelper.getStringInCurrentLanguage("Checking if reference is locked..."), apc, tms)
     End Sub
 

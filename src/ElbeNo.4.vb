@@ -354,7 +354,7 @@ Partial Public Class ElbeNo
 
         ' The I/O timeout scales with list length: 200 points give 200 * 5 + 12000 = 13000.
         ' ListStopCb sets it back to 12000.
-        apc.AJob(New APSETTMO(ListPoin * 5 + Int(12000)))
+        apc.AJob(New APSETTMO(ListPoin * 5 + APSINConst.DEFAULT_TMO))
 
         If (Not cbLSweepRepInf.Checked) And (rbTrigSourImm.Checked) And rbTrigContOn.Checked Then
             apsin_puts("STAT:OPER:PTR 0")
@@ -398,7 +398,7 @@ Partial Public Class ElbeNo
         apsinpoll.StopPollStatOperEven()
 
         ' Restores the base timeout that ListStart raised.
-        apc.AJob(New APSETTMO(Int(12000)))
+        apc.AJob(New APSETTMO(APSINConst.DEFAULT_TMO))
         ' Both modes return to fixed, whichever of them were swept.
         apsin_puts("FREQ:MODE FIX;:POW:MODE FIX")
         CwAlcSettings()

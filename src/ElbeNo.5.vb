@@ -719,7 +719,7 @@ Partial Public Class ElbeNo
                 gbPulmAlcHold.Enabled = True
 
                 ' Restores the 12 s timeout lowered before switching on.
-                APSINcomm.COMobj.set_timeout_ms(apc.sock_id, 12000)
+                APSINcomm.COMobj.set_timeout_ms(apc.sock_id, APSINConst.DEFAULT_TMO)
 
 
             End If

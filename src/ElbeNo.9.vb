@@ -124,7 +124,7 @@ Partial Public Class ElbeNo
             busyWin.setProgressManual()
             busyWin.Hide()
         End If
-        APSINcomm.COMobj.set_timeout_ms(apc.sock_id, 12000)
+        APSINcomm.COMobj.set_timeout_ms(apc.sock_id, APSINConst.DEFAULT_TMO)
         If GetApsinModelCompletedCb IsNot Nothing Then
             GetApsinModelCompletedCb.Invoke()
         End If

@@ -213,7 +213,7 @@ Partial Public Class ElbeNo
             ' Stale bytes are dropped and a 12000 ms timeout is set before the first commands of a
             ' new session.
             APSINcomm.COMobj.clear_buffer(apc.sock_id)
-            APSINcomm.COMobj.set_timeout_ms(apc.sock_id, 12000)
+            APSINcomm.COMobj.set_timeout_ms(apc.sock_id, APSINConst.DEFAULT_TMO)
         Else
             ' With no connection the busy window is hidden and nothing is queued.
             MsgBox(LanguageHelper.getStringInCurrentLanguage("Connection Error"))
