@@ -20,10 +20,10 @@ Partial Public Class commdebug
     End Sub
 
     ''' <summary>
-    ''' This handles FormClosing despite its name. Closing is always cancelled, so the same instance
-    ''' survives, and the parent is told through DebugClose.
+    ''' Closing is always cancelled, so the same instance survives, and the parent is told through
+    ''' DebugClose.
     ''' </summary>
-    Private Sub commdebug_Load(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub commdebug_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         MyParent.DebugClose()
         e.Cancel = True
     End Sub
