@@ -232,7 +232,7 @@ Public Class ProgramJobsTests
     <Fact>
     Public Sub HelpAsksAndOpensTheManualInTheBrowser()
         ' Mono's Help.ShowHelp runs the program named by MONO_HELP_VIEWER with the address: the browser stand-in.
-        Dim opened = Path.Combine(Path.GetTempPath(), "issue10-opened-" & Guid.NewGuid().ToString("N") & ".txt")
+        Dim opened = Path.Combine(Path.GetTempPath(), "browser-opened-" & Guid.NewGuid().ToString("N") & ".txt")
         Environment.SetEnvironmentVariable("BROWSER_STANDIN_LOG", opened)
         Environment.SetEnvironmentVariable("MONO_HELP_VIEWER", Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "browser.exe"))
         Dim count = MessageCount()
@@ -267,7 +267,7 @@ Public Class ProgramJobsTests
 
         ' The box the handler shows after the QR step, with the address the handler gives its provider:
         ' its button opens the support form in the browser (stand-in) and closes the box.
-        Dim opened = Path.Combine(Path.GetTempPath(), "issue10-opened-" & Guid.NewGuid().ToString("N") & ".txt")
+        Dim opened = Path.Combine(Path.GetTempPath(), "browser-opened-" & Guid.NewGuid().ToString("N") & ".txt")
         Environment.SetEnvironmentVariable("BROWSER_STANDIN_LOG", opened)
         Environment.SetEnvironmentVariable("MONO_HELP_VIEWER", Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "browser.exe"))
         Dim url = "https://www.vendor.example/support/?product-name=" & dev.DeviceName & "&serial-number=" & dev.SerialNumber & "#support-form"
@@ -303,7 +303,7 @@ Public Class ProgramJobsTests
 
     <Fact>
     Public Sub ExportedConfigurationImportedOnAFreshProfileRestoresTheSettings()
-        Dim folder = Path.Combine(Path.GetTempPath(), "issue10-" & Guid.NewGuid().ToString("N"))
+        Dim folder = Path.Combine(Path.GetTempPath(), "exported-config-" & Guid.NewGuid().ToString("N"))
         Directory.CreateDirectory(folder)
         Dim exported = Path.Combine(folder, "exported.gds")
         Dim profile = CStr(Field("my_application_path"))
