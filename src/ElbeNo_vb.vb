@@ -251,10 +251,7 @@ Partial Public Class ElbeNo
             apc.AJob(New APWRITE("DIAG:FW:UPD", AddressOf FwUpdateCommandSent, ReplaceID.NONE))
         Else
             FwUpdateTransfer = False
-            Timer1.Stop()
-            myFwBusyWin.Hide()
-            myFwBusyWin.Dispose()
-            myFwBusyWin = Nothing
+            FwUpdateCloseProgressBar()
             nothingConnected()
             connectionerror()
         End If
@@ -318,16 +315,23 @@ Partial Public Class ElbeNo
 
         myFwBusyWin.UpdateBar(currentProgress)
 
-        ' The window and timer are released here, or when the package upload fails. FwUpdateShowProgressBar opens a new window
-        ' only after myFwBusyWin has been set back to Nothing.
         If currentProgress >= 1 Then
-            myFwBusyWin.Hide()
-            myFwBusyWin.Dispose()
-            myFwBusyWin = Nothing
-
-            Timer1.Stop()
+            FwUpdateCloseProgressBar()
         End If
 
+    End Sub
+
+    ''' <summary>
+    ''' Releases the window and the timer, when the bar runs out or the package upload fails.
+    ''' FwUpdateShowProgressBar opens a new window only after myFwBusyWin has been set back to
+    ''' Nothing.
+    ''' </summary>
+    Private Sub FwUpdateCloseProgressBar()
+        myFwBusyWin.Hide()
+        myFwBusyWin.Dispose()
+        myFwBusyWin = Nothing
+
+        Timer1.Stop()
     End Sub
 
     'Problem bei Konfliktbehandlung
