@@ -7,7 +7,6 @@ Public Class DeviceInfoDialog
     Public GuiVersionSuffix As String = ""
     Public GuiSupplier As String = ""
     Public GuiTitle As String = ""
-    Private guiVersionBase As String = Nothing
 
     ''' <summary>
     ''' Diesen Dialog anzeigen
@@ -170,9 +169,11 @@ Public Class DeviceInfoDialog
         End If
     End Sub
 
+    ''' <summary>
+    ''' The version that SetGuiSupplier stored as GuiTitle, with the suffix once.
+    ''' </summary>
     Private Function GuiVersionText() As String
-        If guiVersionBase Is Nothing Then guiVersionBase = Me.lblGuiVersion.Text
-        Return guiVersionBase & " " & GuiVersionSuffix
+        Return GuiTitle & " " & GuiVersionSuffix
     End Function
 
     Private Sub ApplyGuiSupplier()
