@@ -96,18 +96,17 @@ Public Class ProgramJobsTests
         Return False
     End Function
 
-    ''' <summary>Fills in the file dialog the program has open (Mono's own dialog form) and accepts it.</summary>
-    ''' <summary>Answers the file dialog with the file, or cancels it when file is Nothing.</summary>
+    ''' <summary>Fills in the file dialog the program has open (Mono's own dialog form) and accepts it,
+    ''' or cancels it when file is Nothing.</summary>
     Private Shared Sub ChooseFile(ByVal dialog As FileDialog, ByVal file As String)
         Dim nonPublic = BindingFlags.Instance Or BindingFlags.NonPublic
         Dim dlgForm = CType(GetType(CommonDialog).GetField("form", nonPublic).GetValue(dialog), Form)
         Assert.True(WaitFor(Function() dlgForm.Visible), "the file dialog did not open")
-        If file Is Nothing Then
-            Ui(Sub() CType(GetType(FileDialog).GetField("cancelButton", nonPublic).GetValue(dialog), Button).PerformClick())
-            Assert.True(WaitFor(Function() Not dlgForm.Visible), "the file dialog did not close")
-            Return
-        End If
         Ui(Sub()
+               If file Is Nothing Then
+                   CType(GetType(FileDialog).GetField("cancelButton", nonPublic).GetValue(dialog), Button).PerformClick()
+                   Return
+               End If
                CType(GetType(FileDialog).GetField("fileNameComboBox", nonPublic).GetValue(dialog), ComboBox).Text = file
                CType(GetType(FileDialog).GetField("openSaveButton", nonPublic).GetValue(dialog), Button).PerformClick()
            End Sub)
