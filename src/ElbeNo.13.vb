@@ -166,12 +166,18 @@ Partial Public Class ElbeNo
 
         End Try
 
-        s_my = s_my.Replace(".", "")
-        s_server = s_server.Replace(".", "")
+        Dim p_my = s_my.Split("."c)
+        Dim p_server = s_server.Split("."c)
 
         Try
-            Dim d_my = APConv.StrToD(s_my)
-            Dim d_server = APConv.StrToD(s_server)
+            ' The first segment that differs decides; a missing segment counts as 0.
+            Dim d_my As Double = 0
+            Dim d_server As Double = 0
+            For i = 0 To Math.Max(p_my.Length, p_server.Length) - 1
+                d_my = If(i < p_my.Length, APConv.StrToD(p_my(i)), 0)
+                d_server = If(i < p_server.Length, APConv.StrToD(p_server(i)), 0)
+                If d_my <> d_server Then Exit For
+            Next
             If d_server > d_my Or (d_server = d_my And beta) Then
                 updateAvail = True
             End If
@@ -273,6 +279,7 @@ Partial Public Class ElbeNo
             Dim _WebClient As New System.Net.WebClient()
             _WebClient.DownloadFile(_URL, _SaveAs)
         Catch ex As Exception
+            Throw
         End Try
 
     End Sub

@@ -209,6 +209,9 @@ Public Class ProgramJobsTests
         Disconnect()
         Ui(Sub() Form.DisableUpdateCheckingToolStripMenuItem.PerformClick())
         Assert.Equal("False", Stored("tool", "disable_firmware_update_checking"))
+        ' A failed download reaches the callers' error message through their Catch.
+        Dim missing = Path.Combine(Path.GetTempPath(), "missing-package-" & Guid.NewGuid().ToString("N") & ".tar")
+        Assert.ThrowsAny(Of Exception)(Sub() Run("DownloadFile", "https://updates.signal-tools.example/files/missing.tar", missing))
     End Sub
 
     <Fact>
@@ -223,6 +226,7 @@ Public Class ProgramJobsTests
         Assert.False(CBool(Run("checkForUpdate", "", True)))
         ' Firmware: a higher server version, or the same version over a beta, is newer.
         Assert.True(CBool(Run("compareFirmwareVersion", "2.10.5", "2.11.0")))
+        Assert.True(CBool(Run("compareFirmwareVersion", "2.10.15", "2.11.0")))
         Assert.False(CBool(Run("compareFirmwareVersion", "2.10.5", "2.10.5")))
         Assert.False(CBool(Run("compareFirmwareVersion", "2.11.0", "2.10.5")))
         Assert.True(CBool(Run("compareFirmwareVersion", "2.10.5b", "2.10.5")))
