@@ -91,9 +91,10 @@ Public Class allCom
         Dim buffer() As Char
         Dim version As String
         version = ""
-        buffer = version
+        ' The formatter takes no length, so the buffer leaves room for any version text.
+        ReDim buffer(63)
         ap_comm_formatVersionString(ap_comm_getVersion(), buffer)
-        version = New String(buffer)
+        version = New String(buffer).TrimEnd(ChrW(0))
         Return version
     End Function
 
@@ -385,10 +386,10 @@ Public Class APConv
     End Function
 
     Public Shared Function StrToUI16(ByVal Str As String) As UInt16
-        Dim S As Short = 0
-        ' A failed parse leaves S at 0.
-        Short.TryParse(Str, S)
-        Return CType(S, UInt16)
+        Dim S As UInt16 = 0
+        ' A failed parse, a negative value included, leaves S at 0.
+        UInt16.TryParse(Str, S)
+        Return S
     End Function
 
     Public Shared Function StrToB(ByVal Str As String) As Boolean

@@ -233,6 +233,7 @@ Public Class SweepTests
             Assert.Equal({"LIST:DIR DOWN", "LIST:COUN 3", "INIT:CONT OFF", "ABOR", "FREQ:MODE LIST;:POW:MODE LIST"},
                          Instr.Log.SkipWhile(Function(l) Not l.StartsWith("LIST:DIR")).Take(5))
             Assert.True(WaitFor(Function() Form.btnLsweep.Text = "ON"))
+            Assert.Equal(CUShort(40000), APConv.StrToUI16("40000"))
             ' A running list stops when the user presses the button, changes the repeats or ticks Infinite.
             Instr.ClearLog()
             Ui(Sub() Form.btnLsweep.PerformClick())

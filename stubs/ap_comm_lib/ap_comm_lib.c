@@ -217,7 +217,8 @@ int32_t ap_comm_getVersion(void) { return (1 << 16) | (0 << 8) | 0; }
 
 void ap_comm_formatVersionString(int32_t version, void *buffer)
 {
-    (void)version; (void)buffer;  /* the only caller passes an empty array */
+    /* Mono passes the caller's Char() array in only, so nothing written here would reach it */
+    (void)version; (void)buffer;
 }
 
 int32_t ap_comm_loadVisa(void) { return 0; }
