@@ -723,7 +723,7 @@ Partial Public Class ElbeNo
             Else
                 device_list.serial.DeviceModel = serial_def.DeviceModel_def.NO
             End If
-            device_list.serial.PE = cbModelPE.Checked
+            device_list.serial.PE = If(cbModelPE.Checked, CType(APConv.StrToI32(tbPEVersion.Text), serial_def.PE_def), serial_def.PE_def.NO)
 
 
             GetAPSINModel(Nothing)
@@ -732,21 +732,21 @@ Partial Public Class ElbeNo
 
     Private Sub cbModel6G_CheckedChanged(sender As Object, e As EventArgs) Handles cbModel6G.CheckedChanged
         If cbModelAuto.Checked = False Then
-            device_list.serial.DeviceModel = cbModel6G.Checked
+            device_list.serial.DeviceModel = If(cbModel6G.Checked, serial_def.DeviceModel_def.APSIN6010, serial_def.DeviceModel_def.NO)
             GetAPSINModel(Nothing)
         End If
     End Sub
 
     Private Sub cb20g_CheckedChanged(sender As Object, e As EventArgs) Handles cb20g.CheckedChanged
         If cbModelAuto.Checked = False Then
-            device_list.serial.DeviceModel = cb20g.Checked
+            device_list.serial.DeviceModel = If(cb20g.Checked, serial_def.DeviceModel_def.APSIN20G, serial_def.DeviceModel_def.NO)
             GetAPSINModel(Nothing)
         End If
     End Sub
 
     Private Sub cbModelPE_CheckedChanged(sender As Object, e As EventArgs) Handles cbModelPE.CheckedChanged
         If cbModelAuto.Checked = False Then
-            device_list.serial.PE = APConv.StrToI32(tbPEVersion.Text)
+            device_list.serial.PE = If(cbModelPE.Checked, CType(APConv.StrToI32(tbPEVersion.Text), serial_def.PE_def), serial_def.PE_def.NO)
             GetAPSINModel(Nothing)
         End If
     End Sub

@@ -316,7 +316,7 @@ Partial Public Class ElbeNo
         End If
 
         ' In manual mode the model comes from the check boxes, with 6G taking precedence over 20G.
-        ' The PE value is read from the text box.
+        ' The PE value is read from the text box while the PE box is ticked, else it is NO.
         If cbModel6G.Checked Then
             device_list.serial.DeviceModel = serial_def.DeviceModel_def.APSIN6010
         ElseIf cb20g.Checked Then
@@ -327,7 +327,7 @@ Partial Public Class ElbeNo
 
         ' The text box value is converted straight to the PE enumeration without checking its
         ' range.
-        device_list.serial.PE = CType(APConv.StrToI32(tbPEVersion.Text), serial_def.PE_def)
+        device_list.serial.PE = If(cbModelPE.Checked, CType(APConv.StrToI32(tbPEVersion.Text), serial_def.PE_def), serial_def.PE_def.NO)
         busyWinDoHide()
         Return
     End Sub
@@ -379,8 +379,8 @@ Partial Public Class ElbeNo
             t.Start(MultiStr(3))
         End If
 
-        'connected to the net but not set up yet
-        EntryIndex = lv1.SelectedItems(0).Index
+        'connected to the net but not set up yet; the list shows the devices in device_list order
+        EntryIndex = device_list.getConDev()
         ' Name and serial are copied into the list only for a device whose stored serial is still
         ' "0". Rows already filled in keep their text.
         If device_list.Device(device_list.getConDev()).SerialNumber = "0" Then

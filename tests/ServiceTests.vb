@@ -297,6 +297,8 @@ Public Class ServiceTests
            End Sub)
         Assert.Equal(serial_def.DeviceModel_def.APSIN20G, serial.DeviceModel)
         Assert.Equal(serial_def.PE_def.PE2, serial.PE)
+        Ui(Sub() Form.cbModelPE.Checked = False)
+        Assert.Equal(serial_def.PE_def.NO, serial.PE)
 
         ' Back to auto: the boxes follow the stored model after SYST:ERR:ALL?.
         Instr.ClearLog()
