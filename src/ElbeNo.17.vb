@@ -723,7 +723,7 @@ Partial Public Class ElbeNo
             Else
                 device_list.serial.DeviceModel = serial_def.DeviceModel_def.NO
             End If
-            device_list.serial.PE = If(cbModelPE.Checked, CType(APConv.StrToI32(tbPEVersion.Text), serial_def.PE_def), serial_def.PE_def.NO)
+            device_list.serial.PE = ManualModelPE()
 
 
             GetAPSINModel(Nothing)
@@ -746,7 +746,7 @@ Partial Public Class ElbeNo
 
     Private Sub cbModelPE_CheckedChanged(sender As Object, e As EventArgs) Handles cbModelPE.CheckedChanged
         If cbModelAuto.Checked = False Then
-            device_list.serial.PE = If(cbModelPE.Checked, CType(APConv.StrToI32(tbPEVersion.Text), serial_def.PE_def), serial_def.PE_def.NO)
+            device_list.serial.PE = ManualModelPE()
             GetAPSINModel(Nothing)
         End If
     End Sub

@@ -390,7 +390,7 @@ Partial Public Class ElbeNo
         ' The PE version is applied only when automatic model detection is off and a serial entry
         ' exists.
         If (cbModelAuto.Checked = False And device_list.serial IsNot Nothing) Then
-            device_list.serial.PE = If(cbModelPE.Checked, CType(APConv.StrToI32(tbPEVersion.Text), serial_def.PE_def), serial_def.PE_def.NO)
+            device_list.serial.PE = ManualModelPE()
             GetAPSINModel(Nothing)
         End If
     End Sub

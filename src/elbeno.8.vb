@@ -325,12 +325,18 @@ Partial Public Class ElbeNo
             device_list.serial.DeviceModel = serial_def.DeviceModel_def.NO
         End If
 
-        ' The text box value is converted straight to the PE enumeration without checking its
-        ' range.
-        device_list.serial.PE = If(cbModelPE.Checked, CType(APConv.StrToI32(tbPEVersion.Text), serial_def.PE_def), serial_def.PE_def.NO)
+        device_list.serial.PE = ManualModelPE()
         busyWinDoHide()
         Return
     End Sub
+
+    ''' <summary>
+    ''' The PE that the manual model boxes give: the version box while the PE box is ticked, else NO.
+    ''' The text box value is converted straight to the PE enumeration without checking its range.
+    ''' </summary>
+    Private Function ManualModelPE() As serial_def.PE_def
+        Return If(cbModelPE.Checked, CType(APConv.StrToI32(tbPEVersion.Text), serial_def.PE_def), serial_def.PE_def.NO)
+    End Function
 
     Private Sub GetAPSINModelCallback(ByVal vi As ViStatus, ByVal RcvStr As String)
         ' Comm error
